@@ -1,0 +1,595 @@
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.Shared
+Imports System.Runtime.Serialization.Formatters.Binary
+Imports System.Data.OleDb
+Imports PopupNotifier
+Imports System.IO
+Imports System.Management
+Imports System.Security.Cryptography
+Imports System.Threading
+Partial Public Class Main
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Runs once when the main window loads. It reads settings in a fixed order, raises the startup
+    ''' pop-ups, fills the status bar and sets up the menus for the licence type. Every query shares
+    ''' one command object, so each reader must be closed before the next ExecuteReader.
+    ''' </summary>
+    Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim PType As Integer
+
+        State()
+
+        ' Runs whatever statement Sql holds at this point; it is set before this method is
+        ' entered.
+        cmd.CommandText = Sql
+        cmd.ExecuteNonQuery()
+
+        cmd.CommandText = "Select * from Settings where settingId = 6"
+        Dr = cmd.ExecuteReader
+        ' Keeps the value of the last matching row. With no row for setting 6, PType stays 0 and
+        ' the first-run branch below is taken.
+        Do While Dr.Read
+            PType = Dr("setting_value")
+        Loop
+        Dr.Close()
+        ' Setting 6 is set to 1 before setting 5 is written, so this block runs only while setting
+        ' 6 is still 0. Setting 5 becomes 0 for month-first or ISO local formats and 1 for
+        ' day-month-name formats. Any other LocalFormat leaves setting 5 as it was.
+        If PType = 0 Then
+            Sql = "update settings set setting_value=1 where settingId=6"
+            cmd.CommandText = Sql
+            cmd.ExecuteNonQuery()
+            Select Case LocalFormat
+                Case "M/d/yyyy", "M/d/yy", "MM/dd/yy", "MM/dd/yyyy", "yy/MM/dd", "yyyy-MM-dd"
+                    Sql = "update settings set setting_value=0 where settingid=5"
+
+                    cmd.CommandText = Sql
+                    cmd.ExecuteNonQuery()
+                Case "dd-MMM-yy", "dd-MMM-yyyy"
+
+                    Sql = "update settings set setting_value=1 where settingId=5"
+                    cmd.CommandText = Sql
+                    cmd.ExecuteNonQuery()
+            End Select
+        End If
+        State()
+        Dim Interval As Integer
+        Dim SStartup As Byte
+        Dim mTimer As Thread
+        cmd.CommandText = "select * from reminder"
+
+        Dr = cmd.ExecuteReader
+        ' Assumes the reminder table has at least one row. With none, reading Intervals below
+        ' throws.
+        Dr.Read()
+        Interval = Dr("Intervals")
+
+        poup = Dr("Popup")
+        Delay = Dr("Delay")
+        ' Intervals is in minutes; for example 5 gives 300000 ms. Windows Forms rejects an
+        ' interval of 0, so Intervals must be at least 1.
+        Timer1.Interval = CInt(60000 * Interval)
+
+        SStartup = Dr("StartUp")
+
+        mTimer = New Thread(AddressOf Timer)
+        If poup = 1 Then
+            ' The flag is cleared after one check, so the birthday lookup does not repeat while it
+            ' stays False.
+            If birth = True Then
+                Dim day As Integer = DateTime.Today.Day
+                Dim month As Integer = DateTime.Today.Month
+                cmd.CommandText = "SELECT PATIENT_DETAILS.patientId, PATIENT_DETAILS.patient_firstname+' '+PATIENT_DETAILS.patient_mi+' '+PATIENT_DETAILS.patient_lastname AS PName, PATIENT_DETAILS.patient_dob, PATIENT_DETAILS.patient_email FROM PATIENT_DETAILS " & " where day(patient_dob)= " & day & _
+                       " and month(patient_dob)=" & month & " and patient_doctor in (" & All_Doctors & ") " & _
+                       " ORDER BY PATIENT_DETAILS.patient_firstname+' '+PATIENT_DETAILS.patient_mi+' '+PATIENT_DETAILS.patient_lastname"
+
+                ' The reader from the reminder query is still open and would block a second reader
+                ' on the same command.
+                If Dr.IsClosed = False Then Dr.Close()
+
+                Dr = cmd.ExecuteReader
+                ' A single matching patient is enough to raise the pop-up; the rows themselves are
+                ' shown by the reminder window.
+                If Dr.Read Then
+
+                    FrmReminder.Birth.Select()
+                    FrmReminder.Birth.Show()
+                    PN.TitleText = "Patient's Birthday"
+
+                    PN.Popup()
+                End If
+                birth = False
+            End If
+        End If
+        ' StartUp 0 gives this one summary pop-up. StartUp 1 instead starts the flashing reminder
+        ' window further down. Each category adds its line only when its query returns a row, but
+        ' the pop-up is shown even if none do.
+        If SStartup = 0 And poup = 1 Then
+            Dim PopTitle As String
+            PopTitle = "Pending Reminders :" & vbCrLf
+
+            State()
+            If Dr.IsClosed = False Then Dr.Close()
+            cmd.CommandText = "SELECT followup_call.follow_id,PATIENT_DETAILS.patient_firstname +' ' + PATIENT_DETAILS.patient_mi +' ' + PATIENT_DETAILS.patient_lastname as name, EMPLOYEES.emp_firstname+ ' ' + EMPLOYEES.emp_lastname as provider, followup_call.follow_date, followup_call.follow_time,PATIENT_DETAILS.patient_mobile,PATIENT_DETAILS.patient_phone,PATIENT_DETAILS.patient_email,followup_call.follow_notes FROM (followup_call  INNER JOIN PATIENT_DETAILS  ON PATIENT_DETAILS.patientId = followup_call.follow_patientid) INNER JOIN EMPLOYEES ON EMPLOYEES.empId = followup_call.follow_doctorid where follow_doctorid in (" & All_Doctors & ") and follow_date=# " & Date.Today & " #"
+            Dr = cmd.ExecuteReader
+            If Dr.Read Then
+                PopTitle = PopTitle & " Follow Up Calls " & vbCrLf
+            End If
+
+            If Dr.IsClosed = False Then Dr.Close()
+
+            ' Lists products whose quantity is at or below the reorder limit. The LEFT JOIN keeps
+            ' products with no supplier, but products without a matching form or category drop
+            ' out.
+            cmd.CommandText = "SELECT Pharmacy_CATEGORY.Exp_Name AS Category, Products.Item_Name+' '+Form.Form_Name+' '+Products.Item_stregnth+' x '+Products.Item_size+' ('+Products.Generic+')' AS Product, Products.Quantity, Products.Limit AS [Reorder Limit], Suppliers.Sup_name AS Supplier, Products.Product_Id, Products.Sup_Id FROM ((Products INNER JOIN Form ON Products.Form_Id = Form.Form_Id) INNER JOIN Pharmacy_CATEGORY ON Products.Cat_Id = Pharmacy_CATEGORY.CatId) LEFT JOIN Suppliers ON Products.Sup_Id = Suppliers.SupId WHERE(((Products.Quantity) <= [Products].[Limit]))"
+
+            Dr = cmd.ExecuteReader
+            If Dr.HasRows Then
+                PopTitle = PopTitle & " Re-order Products " & vbCrLf
+
+            End If
+
+            If Dr.IsClosed = False Then Dr.Close()
+
+            cmd.CommandText = "select ev_name,ev_alarm_date,ev_alarm_time,ev_notes from events where ev_alarm_date= #" & Date.Today & "# and empId in (" & All_Doctors & ")"
+
+            Dr = cmd.ExecuteReader
+            If Dr.Read Then
+                PopTitle = PopTitle & " Events " & vbCrLf
+
+            End If
+
+            If Dr.IsClosed = False Then Dr.Close()
+            cmd.CommandText = "Select * from r_Inv_View"
+            Dr = cmd.ExecuteReader
+            If Dr.HasRows Then
+                PopTitle = PopTitle & " Invoices Due " & vbCrLf
+
+            End If
+            Dr.Close()
+            ' Every expense whose status is neither 1 nor 4 counts toward the Unpaid Expenses
+            ' line.
+            cmd.CommandText = "SELECT expenses.expId,Cat_Test.Exp_Name,expenses.exp_paid,expenses.exp_balance as Balance,expenses.exp_date_modified,PAYMENT_STATUS.payment_status,Suppliers.Sup_name,suppliers.Sup_contact_person,Suppliers.Sup_phoneno,Suppliers.Sup_mobileno,Suppliers.Sup_email,Suppliers.Sup_fax FROM (((expenses left outer join Cat_Test on expenses.exp_category = Cat_Test.CatId) left outer join PAYMENT_STATUS on expenses.exp_status=PAYMENT_STATUS.payment_statusId)left outer join Suppliers on Suppliers.SupId=expenses.exp_supplier )where (expenses.exp_status <> 1 and expenses.exp_status <> 4) "
+            Dr = cmd.ExecuteReader
+
+
+            If Dr.HasRows Then
+                PopTitle = PopTitle & " Unpaid Expenses " & vbCrLf
+            End If
+
+            Dr.Close()
+            PN.CloseButton = False
+            PopTitle = PopTitle & " click here to show Reminders"
+            PN.TitleText = PopTitle
+            ' Delay is held in seconds and ShowDelay takes milliseconds; for example Delay 5 gives
+            ' 5000.
+            PN.ShowDelay = Delay * 1000
+
+            PN.TitleColor = Color.Black
+
+            PN.Popup()
+        End If
+        ' The activation and data-selection windows are no longer needed once the main window is
+        ' up.
+        FrmActivation.Close()
+        frmDataSelect.Close()
+
+        ' This uses the date format held from before the setup row is read below. The label can be
+        ' overwritten again when setting 5 is 0 or 1.
+        If Gd_DateFormat = 0 Then
+            ToolStripStatusLabel2.Text = Now.ToString("dd-MMM-yyyy  hh:mm  tt")
+        ElseIf Gd_DateFormat = 1 Then
+            ToolStripStatusLabel2.Text = Now.ToString("MMM dd, yyyy  hh:mm  tt")
+        ElseIf Gd_DateFormat = 2 Then
+            ToolStripStatusLabel2.Text = Now.ToString("MMMM dd, yyyy  hh:mm  tt")
+        ElseIf Gd_DateFormat = 3 Then
+            ToolStripStatusLabel2.Text = Now.ToString("dd/MM/yyyy  hh:mm  tt")
+        ElseIf Gd_DateFormat = 4 Then
+            ToolStripStatusLabel2.Text = Now.ToString("MM/dd/yyyy  hh:mm  tt")
+
+        End If
+
+
+        State()
+        Sql = "select * from setup"
+        cmd.CommandText = Sql
+
+        Dr = cmd.ExecuteReader
+        Dr.Read()
+        ' With no setup row, file numbering is turned off, prefixes are empty and date format 2 is
+        ' used.
+        If Dr.HasRows Then
+            Gd_Patient_File_No = Dr("setup_patient_file_no")
+            Gs_Patient_File_Prefix = Dr("setup_patient_file_prefix")
+            Gd_Invoice_File_No = Dr("setup_invoice_file_no")
+            Gs_Invoice_File_Prefix = Dr("setup_invoice_file_prefix")
+            Text = ClinicTitelAD & Dr("setup_clinic")
+            Gd_DateFormat = Dr("setup_Dateformat")
+
+            ' Empty tax columns become 0 rather than DBNull.
+            Doctors_Ava.PublicTax1 = IIf(IsDBNull(Dr("Setup_Tax1")), 0, Dr("Setup_Tax1"))
+            Doctors_Ava.PublicTax2 = IIf(IsDBNull(Dr("Setup_Tax2")), 0, Dr("Setup_Tax2"))
+            Doctors_Ava.PublicTaxType = IIf(IsDBNull(Dr("Setup_Tax_Type")), 0, Dr("Setup_Tax_Type"))
+        Else
+            Text = ClinicTitelAD
+            Gd_Patient_File_No = FileNoType.FileNoNone
+            Gs_Patient_File_Prefix = ""
+            Gd_Invoice_File_No = FileNoType.FileNoNone
+            Gs_Invoice_File_Prefix = ""
+            Gd_DateFormat = 2
+        End If
+        Dr.Close()
+
+        If User_Reminder <> 0 Then
+            Sql = "select * from reminder"
+            cmd.CommandText = Sql
+
+            Dr = cmd.ExecuteReader
+            Dr.Read()
+            If Dr.HasRows Then
+                ' StartUp 1 starts the flashing reminder timer. Flash gives the number of show and
+                ' close cycles and must fit in a Byte (0 to 255).
+                Gi_ShowReminder = Dr("StartUp")
+
+                Flash = Dr("flash")
+            Else
+                Gi_ShowReminder = 0
+
+            End If
+            Dr.Close()
+            If Gi_ShowReminder = 1 Then
+                Reminder.Start()
+            End If
+        End If
+        State()
+        If Not Dr.IsClosed Then Dr.Close()
+
+        Dim LByte As Integer
+        cmd.CommandText = "Select * from Settings where settingId = 5"
+        Dr = cmd.ExecuteReader
+        Do While Dr.Read
+            LByte = Dr("setting_value")
+        Loop
+        Dr.Close()
+        ' Values other than 0 and 1 leave the status text and DateFormate untouched.
+        Select Case LByte
+            Case 1
+                ToolStripStatusLabel2.Text = Now.ToString("dd MMMMM-yyyy  hh:mm  tt")
+                DateFormate = "dd MMM, yyyy"
+            Case 0
+                ToolStripStatusLabel2.Text = Now.ToString("MMMMM dd-yyyy  hh:mm  tt")
+                DateFormate = "MMM dd, yyyy"
+        End Select
+
+        ' Only this exact path under the application folder is labelled Local; any other appPath
+        ' is labelled Server.
+        If appPath <> System.AppDomain.CurrentDomain.BaseDirectory & "database\PelnoTro08.mdb" Then
+            StatusStrip.Items("DatabaseLocation").Text = "Date:" & ToolStripStatusLabel2.Text & Space(10) & "DataBase Location:Server"
+            StatusStrip.Items("DatabaseLocation").ToolTipText = "DataBase Path Is:" & appPath
+            ToolTip.SetToolTip(StatusStrip, "DataBase Path Is:" & appPath)
+        Else
+            StatusStrip.Items("DatabaseLocation").Text = "Date:" & ToolStripStatusLabel2.Text & Space(10) & "DataBase Location:Local"
+            StatusStrip.Items("DatabaseLocation").ToolTipText = "DataBase Path Is:" & appPath
+            ToolTip.SetToolTip(StatusStrip, "DataBase Path Is:" & appPath)
+        End If
+
+
+        Me.BackColor = Color.Lavender
+
+
+        If MyVersion = Version_Type.Advanced Then
+            RegisterProductToolStripMenuItem.Visible = False
+            ToolStripSeparator9.Visible = False
+        End If
+        ' Trial copies get no update timer or update menu. Other copies tick Timer2 every 1000 ms.
+        If MyVersion = Version_Type.Trial Then
+            Timer2.Enabled = False
+            CheckForUpdateToolStripMenuItem.Visible = False
+        Else
+            Timer2.Enabled = True
+            Timer2.Interval = 1000
+            CheckForUpdateToolStripMenuItem.Visible = True
+        End If
+    End Sub
+
+
+    Private Sub LogOffToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LogOffToolStripMenuItem.Click, LogOffToolStripMenuItem1.Click
+        ' Child windows are closed before the question, so they stay closed even if the answer is
+        ' No.
+        closeall()
+        If MsgBox("Would you like to Logof now !!?", MsgBoxStyle.YesNo, msgTitle) = MsgBoxResult.Yes Then
+            ' Resets the path to the application folder so that the data-selection window starts
+            ' from the default.
+            appPath = System.AppDomain.CurrentDomain.BaseDirectory
+            frmDataSelect.Show()
+            Me.Hide()
+            frmLogin.txtPassword.Text = ""
+
+        Else
+            Exit Sub
+        End If
+    End Sub
+
+    Private Sub TimeDateToolStripMenuItem_Click( _
+    ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        ' Any failure to launch the Date and Time panel is ignored.
+        On Error Resume Next
+        Shell("rundll32.exe shell32.dll,Control_RunDLL timedate.cpl", vbMaximizedFocus)
+
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        ' Fires every Intervals minutes as set in Main_Load.
+        Timer()
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
+        frmAbout.Show()
+    End Sub
+
+    Private Sub OptionToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionToolStripMenuItem.Click, OptionToolStripMenuItem1.Click
+        closeall()
+        Dim frm As Form = ActiveMdiChild
+        frm.MdiParent = CType(Me, Form)
+        frmOption.Show()
+
+    End Sub
+
+    Private Sub ClinicDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClinicDataToolStripMenuItem.Click
+        closeall()
+        frmClinicData.MdiParent = CType(Me, Form)
+        frmClinicData.Show()
+
+    End Sub
+
+    Private Sub TrearmentsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrearmentsToolStripMenuItem.Click, TreatmentsToolStripMenuItem.Click
+        closeall()
+        frmTreatment.MdiParent = CType(Me, Form)
+        frmTreatment.Show()
+
+    End Sub
+
+    Private Sub DoctorsStuffToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DoctorsStuffToolStripMenuItem.Click, DoctorStaffToolStripMenuItem.Click
+        closeall()
+        frmDoctorStuff.MdiParent = CType(Me, Form)
+        frmDoctorStuff.Show()
+
+    End Sub
+
+    Private Sub InsurancesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsurancesToolStripMenuItem.Click, InsurancesToolStripMenuItem1.Click
+        closeall()
+        frmInsurance.MdiParent = CType(Me, Form)
+        frmInsurance.Show()
+
+    End Sub
+
+    Private Sub InsurancesPriceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsurancesPriceToolStripMenuItem.Click, ProvidersToolStripMenuItem.Click
+        closeall()
+        frmGroups.MdiParent = CType(Me, Form)
+        frmGroups.Show()
+
+    End Sub
+
+    Private Sub ExpencesCategoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExpencesCategoryToolStripMenuItem.Click, ExpenseCategoryToolStripMenuItem.Click
+        closeall()
+        frmExpensesCat.MdiParent = CType(Me, Form)
+        frmExpensesCat.Show()
+
+    End Sub
+
+    Private Sub DiseaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DiseaseToolStripMenuItem.Click, DiseasesToolStripMenuItem.Click
+        closeall()
+        frmReferrall.MdiParent = CType(Me, Form)
+        frmReferrall.Show()
+
+    End Sub
+
+    Private Sub SpecilityToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SpecilityToolStripMenuItem.Click, SpecialitiesToolStripMenuItem.Click
+        closeall()
+        frmSpecialities.MdiParent = CType(Me, Form)
+        frmSpecialities.Show()
+
+    End Sub
+
+    Private Sub ReferralToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReferralToolStripMenuItem.Click, ReferralsToolStripMenuItem.Click
+        closeall()
+        frmReferral.MdiParent = CType(Me, Form)
+        frmReferral.Show()
+
+    End Sub
+
+    Private Sub SupplierToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SupplierToolStripMenuItem.Click, SuppliersToolStripMenuItem.Click
+        closeall()
+        frmSupplier.MdiParent = CType(Me, Form)
+        frmSupplier.Show()
+
+    End Sub
+
+    Private Sub AccessRightsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AccessRightsToolStripMenuItem.Click, AccessRightsToolStripMenuItem1.Click
+        closeall()
+        frmAccessRights.MdiParent = CType(Me, Form)
+        frmAccessRights.Show()
+
+    End Sub
+
+    Private Sub PatientFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatientFileToolStripMenuItem.Click, PatientFileToolStripMenuItem1.Click
+        closeall()
+        frmPatFile.MdiParent = CType(Me, Form)
+        frmPatFile.Show()
+        Hidepanel()
+
+    End Sub
+
+    Private Sub PatientMedicalRecordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatientMedicalRecordToolStripMenuItem.Click, PatientMedicalRecordToolStripMenuItem1.Click, ToolStripButton6.Click
+        closeall()
+        Hidepanel()
+
+    End Sub
+
+    Private Sub PatientsToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatientsToolStripMenuItem1.Click, PhotoRecordsXrayToolStripMenuItem.Click, ToolStripButton8.Click
+        closeall()
+        frmnewPatPhoto.MdiParent = CType(Me, Form)
+        frmnewPatPhoto.Show()
+        Hidepanel()
+
+    End Sub
+
+    Private Sub DailyAppointmentsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DailyAppointmentsToolStripMenuItem.Click, DailyAppointmentsToolStripMenuItem1.Click
+        closeall()
+        frmApp.MdiParent = CType(Me, Form)
+        frmApp.Show()
+        Hidepanel()
+
+    End Sub
+
+    Private Sub InvoicesToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InvoicesToolStripMenuItem1.Click, InvoicesToolStripMenuItem2.Click, PicInvoice.Click
+        closeall()
+        frmInvoice.MdiParent = CType(Me, Form)
+        frmInvoice.Show()
+        Hidepanel()
+    End Sub
+
+    Private Sub PatientPrescriptionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatientPrescriptionToolStripMenuItem.Click, PatientPrescriptionToolStripMenuItem1.Click, ToolStripButton7.Click
+        closeall()
+        PatientPrescription.MdiParent = CType(Me, Form)
+        PatientPrescription.Show()
+        Hidepanel()
+
+    End Sub
+
+    ''' <summary>
+    ''' Disposal ends the flashing, so the timer is stopped with it.
+    ''' </summary>
+    Private Sub Reminder_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Reminder.Disposed
+        Reminder.Stop()
+
+    End Sub
+
+    Private Sub Reminder_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Reminder.Tick
+        FirstLoad = False
+        If Showme = True Then
+            Showme = False
+        Else
+            Showme = True
+        End If
+        If Showme = True Then
+            If I = Flash * 2 - 1 Then FirstLoad = True
+            FrmReminder.MdiParent = CType(Me, Form)
+            FrmReminder.Show()
+        Else
+            FrmReminder.Close()
+        End If
+        I += 1
+
+        If I = Flash * 2 Then
+            Reminder.Dispose()
+
+        End If
+    End Sub
+
+    Private Sub ReminderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReminderToolStripMenuItem.Click, ReminderToolStripMenuItem1.Click
+        closeall()
+        ' Marks the window as opened from the menu rather than by the flashing timer.
+        FirstLoad = True
+        FrmReminder.MdiParent = CType(Me, Form)
+        FrmReminder.Show()
+        Hidepanel()
+
+    End Sub
+
+
+    Private Sub ExpensesToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExpensesToolStripMenuItem1.Click, ExpensesToolStripMenuItem3.Click, PicExpenses.Click
+        closeall()
+        Hidepanel()
+        frmExpenses.MdiParent = CType(Me, Form)
+        frmExpenses.Show()
+
+    End Sub
+
+    Private Sub FollowUpCallsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FollowUpCallsToolStripMenuItem.Click, FollowUpCallsToolStripMenuItem1.Click, ToolStripButton9.Click
+        closeall()
+        frmfollowupcall.MdiParent = CType(Me, Form)
+        frmfollowupcall.Show()
+        Hidepanel()
+
+    End Sub
+
+    Private Sub ProfitLossToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        closeall()
+        FrmProfit.MdiParent = CType(Me, Form)
+        FrmProfit.Show()
+
+    End Sub
+
+    Private Sub ExpensesToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub PharmacyCategoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductCategoryToolStripMenuItem.Click
+        closeall()
+        frmPharmacyCat.MdiParent = CType(Me, Form)
+        frmPharmacyCat.Show()
+
+    End Sub
+
+    Private Sub PurchaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseToolStripMenuItem1.Click, ToolStripButton11.Click
+        closeall()
+        frmPurchases.MdiParent = CType(Me, Form)
+        frmPurchases.Show()
+        Hidepanel()
+
+    End Sub
+
+    Private Sub DispenseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DispenseToolStripMenuItem1.Click, ToolStripButton12.Click
+        ' Unlike the other module windows, this one does not call closeall first, so open child
+        ' windows stay open.
+        frmDispense.MdiParent = CType(Me, Form)
+        frmDispense.Show()
+        Hidepanel()
+
+    End Sub
+
+    Private Sub BToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackUpDataBaseToolStripMenuItem.Click
+        closeall()
+        frmBackup.MdiParent = CType(Me, Form)
+        frmBackup.Show()
+
+    End Sub
+
+    Private Sub RestoreDataBaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RestoreDataBaseToolStripMenuItem1.Click
+        closeall()
+        frmRestore.MdiParent = CType(Me, Form)
+        frmRestore.Show()
+
+    End Sub
+
+    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        closeall()
+
+    End Sub
+
+    Private Sub ProductsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductsToolStripMenuItem1.Click
+        closeall()
+        frmProducts.MdiParent = CType(Me, Form)
+        frmProducts.Show()
+
+    End Sub
+
+    Private Sub ProfitLossToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        closeall()
+        FrmProfit.MdiParent = CType(Me, Form)
+        FrmProfit.Show()
+
+    End Sub
+
+    Private Sub SexToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' The report type must be set before frmReport is shown, because the report window uses
+        ' Gd_Report to pick the report.
+        Gd_Report = ReportsType.GRSex
+        frmReport.MdiParent = CType(Me, Form)
+        frmReport.Show()
+
+    End Sub
+End Class

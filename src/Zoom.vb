@@ -1,0 +1,6 @@
+''' <summary>
+''' Inherits Form in the designer partial, which creates its component container.
+''' </summary>
+Public Class Zoom
+
+End Class
