@@ -15,7 +15,7 @@ Partial Public Class Main
     ''' pop-ups, fills the status bar and sets up the menus for the licence type. Every query shares
     ''' one command object, so each reader must be closed before the next ExecuteReader.
     ''' </summary>
-    Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim PType As Integer
 
         State()
@@ -331,7 +331,7 @@ Partial Public Class Main
 
     Private Sub OptionToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionToolStripMenuItem.Click, OptionToolStripMenuItem1.Click
         closeall()
-        Dim frm As Form = ActiveMdiChild
+        Dim frm As Form = frmOption
         frm.MdiParent = CType(Me, Form)
         frmOption.Show()
 
@@ -414,7 +414,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub PatientFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatientFileToolStripMenuItem.Click, PatientFileToolStripMenuItem1.Click
+    Private Sub PatientFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatientFileToolStripMenuItem.Click, PatientFileToolStripMenuItem1.Click, PicPat.Click
         closeall()
         frmPatFile.MdiParent = CType(Me, Form)
         frmPatFile.Show()
@@ -422,13 +422,13 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub PatientMedicalRecordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatientMedicalRecordToolStripMenuItem.Click, PatientMedicalRecordToolStripMenuItem1.Click, ToolStripButton6.Click
+    Private Sub PatientMedicalRecordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatientMedicalRecordToolStripMenuItem.Click, PatientMedicalRecordToolStripMenuItem1.Click, ToolStripButton6.Click, PicMid.Click
         closeall()
         Hidepanel()
 
     End Sub
 
-    Private Sub PatientsToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatientsToolStripMenuItem1.Click, PhotoRecordsXrayToolStripMenuItem.Click, ToolStripButton8.Click
+    Private Sub PatientsToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatientsToolStripMenuItem1.Click, PhotoRecordsXrayToolStripMenuItem.Click, ToolStripButton8.Click, PicPhoto.Click
         closeall()
         frmnewPatPhoto.MdiParent = CType(Me, Form)
         frmnewPatPhoto.Show()
@@ -436,7 +436,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub DailyAppointmentsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DailyAppointmentsToolStripMenuItem.Click, DailyAppointmentsToolStripMenuItem1.Click
+    Private Sub DailyAppointmentsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DailyAppointmentsToolStripMenuItem.Click, DailyAppointmentsToolStripMenuItem1.Click, PicApp.Click
         closeall()
         frmApp.MdiParent = CType(Me, Form)
         frmApp.Show()
@@ -451,7 +451,7 @@ Partial Public Class Main
         Hidepanel()
     End Sub
 
-    Private Sub PatientPrescriptionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatientPrescriptionToolStripMenuItem.Click, PatientPrescriptionToolStripMenuItem1.Click, ToolStripButton7.Click
+    Private Sub PatientPrescriptionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatientPrescriptionToolStripMenuItem.Click, PatientPrescriptionToolStripMenuItem1.Click, ToolStripButton7.Click, PicPres.Click
         closeall()
         PatientPrescription.MdiParent = CType(Me, Form)
         PatientPrescription.Show()
@@ -489,7 +489,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub ReminderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReminderToolStripMenuItem.Click, ReminderToolStripMenuItem1.Click
+    Private Sub ReminderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReminderToolStripMenuItem.Click, ReminderToolStripMenuItem1.Click, PicReminder.Click
         closeall()
         ' Marks the window as opened from the menu rather than by the flashing timer.
         FirstLoad = True
@@ -508,7 +508,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub FollowUpCallsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FollowUpCallsToolStripMenuItem.Click, FollowUpCallsToolStripMenuItem1.Click, ToolStripButton9.Click
+    Private Sub FollowUpCallsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FollowUpCallsToolStripMenuItem.Click, FollowUpCallsToolStripMenuItem1.Click, ToolStripButton9.Click, PicFollow.Click
         closeall()
         frmfollowupcall.MdiParent = CType(Me, Form)
         frmfollowupcall.Show()
@@ -527,14 +527,14 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub PharmacyCategoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductCategoryToolStripMenuItem.Click
+    Private Sub PharmacyCategoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductCategoryToolStripMenuItem.Click, PharmacyCategoryToolStripMenuItem.Click
         closeall()
         frmPharmacyCat.MdiParent = CType(Me, Form)
         frmPharmacyCat.Show()
 
     End Sub
 
-    Private Sub PurchaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseToolStripMenuItem1.Click, ToolStripButton11.Click
+    Private Sub PurchaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseToolStripMenuItem1.Click, ToolStripButton11.Click, PurchaseToolStripMenuItem.Click, PicPur.Click
         closeall()
         frmPurchases.MdiParent = CType(Me, Form)
         frmPurchases.Show()
@@ -542,7 +542,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub DispenseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DispenseToolStripMenuItem1.Click, ToolStripButton12.Click
+    Private Sub DispenseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DispenseToolStripMenuItem1.Click, ToolStripButton12.Click, DispenseToolStripMenuItem.Click
         ' Unlike the other module windows, this one does not call closeall first, so open child
         ' windows stay open.
         frmDispense.MdiParent = CType(Me, Form)
@@ -551,26 +551,81 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub BToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackUpDataBaseToolStripMenuItem.Click
+    Private Sub BToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackUpDataBaseToolStripMenuItem.Click, BToolStripMenuItem.Click
         closeall()
         frmBackup.MdiParent = CType(Me, Form)
         frmBackup.Show()
 
     End Sub
 
-    Private Sub RestoreDataBaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RestoreDataBaseToolStripMenuItem1.Click
+    Private Sub RestoreDataBaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RestoreDataBaseToolStripMenuItem1.Click, RestoreDataBaseToolStripMenuItem.Click
         closeall()
         frmRestore.MdiParent = CType(Me, Form)
         frmRestore.Show()
 
     End Sub
 
-    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
         closeall()
 
     End Sub
 
-    Private Sub ProductsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductsToolStripMenuItem1.Click
+    Private Sub CascadeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CascadeToolStripMenuItem.Click
+        Me.LayoutMdi(MdiLayout.Cascade)
+    End Sub
+
+    Private Sub TileVerticalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileVerticalToolStripMenuItem.Click
+        Me.LayoutMdi(MdiLayout.TileVertical)
+    End Sub
+
+    Private Sub TileHorizontalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileHorizontalToolStripMenuItem.Click
+        Me.LayoutMdi(MdiLayout.TileHorizontal)
+    End Sub
+
+    ''' <summary>
+    ''' Both copies are CheckOnClick: the clicked one gives the new state and its namesake follows.
+    ''' </summary>
+    Private Sub ToolBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolBarToolStripMenuItem.Click, ToolbarToolStripMenuItem1.Click
+        ToolStrip.Visible = sender.Checked
+        ToolBarToolStripMenuItem.Checked = ToolStrip.Visible
+        ToolbarToolStripMenuItem1.Checked = ToolStrip.Visible
+    End Sub
+
+    Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusBarToolStripMenuItem.Click, StatusBarToolStripMenuItem1.Click
+        StatusStrip.Visible = sender.Checked
+        StatusBarToolStripMenuItem.Checked = StatusStrip.Visible
+        StatusBarToolStripMenuItem1.Checked = StatusStrip.Visible
+    End Sub
+
+    Private Sub CalculaterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalculaterToolStripMenuItem.Click, CalculaterToolStripMenuItem1.Click
+        Try
+            System.Diagnostics.Process.Start("calc.exe")
+        Catch ex As Exception
+            MsgBox("Your system doesn't support The Calculator!", MsgBoxStyle.Critical, Clinic)
+        End Try
+    End Sub
+
+    Private Sub NotepadToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NotepadToolStripMenuItem.Click, NotepadToolStripMenuItem1.Click
+        Try
+            System.Diagnostics.Process.Start("notepad.exe")
+        Catch ex As Exception
+            MsgBox("Your system doesn't support The Notepad!", MsgBoxStyle.Critical, Clinic)
+        End Try
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click, ExitToolStripMenuItem1.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The login window of the start stays open, hidden, for Log Off, so closing Main ends the
+    ''' whole program.
+    ''' </summary>
+    Private Sub Main_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        Application.Exit()
+    End Sub
+
+    Private Sub ProductsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductsToolStripMenuItem1.Click, ProductsToolStripMenuItem.Click
         closeall()
         frmProducts.MdiParent = CType(Me, Form)
         frmProducts.Show()

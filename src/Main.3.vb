@@ -52,7 +52,7 @@ Partial Public Class Main
     End Sub
 
   
-    Private Sub HelpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HelpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripMenuItem.Click
         Try
             ' Any exception from Process.Start is reported as a missing help file, whatever the
             ' actual cause.
@@ -68,7 +68,7 @@ Partial Public Class Main
     ''' Handles both the menu item and the toolbar button, so both paths close other children before
     ''' opening FrmReturns.
     ''' </summary>
-    Private Sub ReturnsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReturnsToolStripMenuItem1.Click, ToolStripButton13.Click
+    Private Sub ReturnsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReturnsToolStripMenuItem1.Click, ToolStripButton13.Click, ReturnsToolStripMenuItem.Click, PicRet.Click
         closeall()
         FrmReturns.MdiParent = Me
         FrmReturns.Show()
@@ -76,7 +76,7 @@ Partial Public Class Main
     End Sub
 
   
-    Private Sub GeniticToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeniticsToolStripMenuItem.Click
+    Private Sub GeniticToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeniticsToolStripMenuItem.Click, GeniticToolStripMenuItem.Click
         closeall()
         frmGenetic.MdiParent = Me
         frmGenetic.Show()
@@ -221,41 +221,41 @@ Partial Public Class Main
     ''' <summary>
     ''' Toolbar shortcuts call closeall() first, so only the chosen window stays open.
     ''' </summary>
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         closeall()
         frmPatFile.MdiParent = Me
         frmPatFile.Show()
     End Sub
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         closeall()
         frmApp.MdiParent = Me
         frmApp.Show()
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         closeall()
         frmInvoice.MdiParent = Me
         frmInvoice.Show()
     End Sub
 
-    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
         closeall()
         frmExpenses.MdiParent = Me
         frmExpenses.Show()
     End Sub
 
-    Private Sub OpenToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripButton.Click
         closeall()
     End Sub
 
-    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
         closeall()
         frmBackup.MdiParent = Me
         frmBackup.Show()
     End Sub
 
-    Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripButton.Click
         Try
             System.Diagnostics.Process.Start(System.AppDomain.CurrentDomain.BaseDirectory & "\Companyhelp.chm")
         Catch ex As Exception
@@ -267,7 +267,7 @@ Partial Public Class Main
     ''' Unlike the other toolbar shortcuts, the reminder window opens without closing the other
     ''' child windows.
     ''' </summary>
-    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
         FrmReminder.MdiParent = Me
         FrmReminder.Show()
     End Sub

@@ -121,13 +121,13 @@ Partial Public Class Main
     ''' <summary>
     ''' One handler serves the toolbar button, the menu item and the PicProfit picture.
     ''' </summary>
-    Private Sub ProfitLossToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton14.Click, ProfitLossToolStripMenuItem1.Click, PicProfit.Click
+    Private Sub ProfitLossToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton14.Click, ProfitLossToolStripMenuItem1.Click, PicProfit.Click, ProfitLossToolStripMenuItem.Click
         closeall()
         FrmProfit.MdiParent = Me
         FrmProfit.Show()
         Hidepanel()
     End Sub
-    Private Sub EventsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click, EventsToolStripMenuItem1.Click
+    Private Sub EventsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click, EventsToolStripMenuItem1.Click, EventsToolStripMenuItem.Click, PicEvent.Click
         closeall()
         FrmEvents.MdiParent = Me
         FrmEvents.Show()
@@ -256,55 +256,55 @@ Partial Public Class Main
         ' Restores PnlMain's colour so the picture blends back into the panel.
         Pic.BackColor = PnlMain.BackColor
     End Sub
-    Private Sub PictureBox15_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox15_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicPres.MouseLeave
         CL(PicPres)
     End Sub
-    Private Sub PictureBox15_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox15_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicPres.MouseMove
         CM(PicPres)
     End Sub
-    Private Sub PictureBox16_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox16_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicMid.MouseLeave
         CL(PicMid)
     End Sub
-    Private Sub PictureBox16_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox16_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicMid.MouseMove
         CM(PicMid)
     End Sub
 
-    Private Sub PictureBox14_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox14_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicPat.MouseLeave
         CL(PicPat)
     End Sub
-    Private Sub PictureBox14_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox14_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicPat.MouseMove
         CM(PicPat)
     End Sub
-    Private Sub PictureBox9_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox9_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicApp.MouseLeave
         CL(PicApp)
     End Sub
-    Private Sub PictureBox9_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox9_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicApp.MouseMove
         CM(PicApp)
     End Sub
-    Private Sub PictureBox10_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox10_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicEvent.MouseLeave
         CL(PicEvent)
     End Sub
-    Private Sub PictureBox10_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox10_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicEvent.MouseMove
         CM(PicEvent)
     End Sub
 
-    Private Sub PictureBox13_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox13_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicFollow.MouseLeave
         CL(PicFollow)
     End Sub
 
-    Private Sub PictureBox13_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox13_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicFollow.MouseMove
         CM(PicFollow)
     End Sub
-    Private Sub PictureBox11_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox11_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicRet.MouseLeave
         CL(PicRet)
     End Sub
-    Private Sub PictureBox11_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox11_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicRet.MouseMove
         CM(PicRet)
     End Sub
-    Private Sub PictureBox8_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox8_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicPur.MouseLeave
         CL(PicPur)
     End Sub
-    Private Sub PictureBox8_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox8_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicPur.MouseMove
         CM(PicPur)
     End Sub
     Private Sub PictureBox12_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -314,16 +314,16 @@ Partial Public Class Main
     Private Sub PictureBox12_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         CM(sender)
     End Sub
-    Private Sub PictureBox1_MouseLeave_1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox1_MouseLeave_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicPhoto.MouseLeave
         CL(PicPhoto)
     End Sub
-    Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicPhoto.MouseMove
         CM(PicPhoto)
     End Sub
-    Private Sub PictureBox3_MouseLeave_1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox3_MouseLeave_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicReminder.MouseLeave
         CL(PicReminder)
     End Sub
-    Private Sub PictureBox3_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PictureBox3_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicReminder.MouseMove
         CM(PicReminder)
     End Sub
 
@@ -363,7 +363,7 @@ Partial Public Class Main
     Private Sub PicAppMain_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicAppMain.MouseMove
         CM(PicAppMain)
     End Sub
-    Private Sub Main_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Main_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseClick
 
         Hidepanel()
     End Sub
@@ -398,7 +398,7 @@ Partial Public Class Main
     ''' each tier already held. For any other MyVersion value, ClickLink is still set and
     ''' Minimizeall still runs, but the form is never shown.
     ''' </summary>
-    Private Sub RegisterProductToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RegisterProductToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegisterProductToolStripMenuItem.Click
         ClickLink = True
         Minimizeall()
 

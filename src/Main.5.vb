@@ -13,7 +13,7 @@ Partial Public Class Main
     ''' Runs the update and activation check only when Interval reaches exactly 150000. The starting
     ''' Interval must therefore be a multiple of 1000 that is no larger than that.
     ''' </summary>
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         Timer2.Interval = Timer2.Interval + 1000
         ' From a reset to 1000 it takes 149 ticks, waiting 1000 + 2000 + ... + 149000 ms, which is
         ' 11,175,000 ms or about 3.1 hours.
@@ -145,7 +145,7 @@ Partial Public Class Main
     ''' Same check as Timer2_Tick, run on demand. Unlike the timer, it tells the user when retVal is
     ''' not 1.
     ''' </summary>
-    Private Sub CheckForUpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckForUpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForUpdateToolStripMenuItem.Click
         closeall()
 
 
@@ -304,7 +304,7 @@ Partial Public Class Main
         Return cpuInfo
     End Function
 
-    Private Sub MySerialToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MySerialToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MySerialToolStripMenuItem.Click
         closeall()
         MyCDKey.MdiParent = Me
         MyCDKey.Show()
