@@ -30,14 +30,14 @@ Public Class Advertsment
         If DBTree.Surv = True Then
             Me.StartPosition = FormStartPosition.CenterScreen
             Dim ss As String
-            ss = System.AppDomain.CurrentDomain.BaseDirectory & "Database\Avretsment.html"
+            ss = System.AppDomain.CurrentDomain.BaseDirectory & "Database/Avretsment.html"
             Me.WebBrowser1.Navigate(New Uri(ss))
        
         Else
 
 
             Dim pagePath As String
-            pagePath = System.AppDomain.CurrentDomain.BaseDirectory & "Database\Avretsment.html"
+            pagePath = System.AppDomain.CurrentDomain.BaseDirectory & "Database/Avretsment.html"
             Me.WebBrowser1.Navigate(New Uri(pagePath))
             Me.WebBrowser1.ObjectForScripting = Me
             Me.MdiParent = Main

@@ -264,7 +264,7 @@ Partial Public Class Main
 
         ' Only this exact path under the application folder is labelled Local; any other appPath
         ' is labelled Server.
-        If appPath <> System.AppDomain.CurrentDomain.BaseDirectory & "database\PelnoTro08.mdb" Then
+        If appPath <> System.AppDomain.CurrentDomain.BaseDirectory & "Database/PelnoTro08.mdb" Then
             StatusStrip.Items("DatabaseLocation").Text = "Date:" & ToolStripStatusLabel2.Text & Space(10) & "DataBase Location:Server"
             StatusStrip.Items("DatabaseLocation").ToolTipText = "DataBase Path Is:" & appPath
             ToolTip.SetToolTip(StatusStrip, "DataBase Path Is:" & appPath)

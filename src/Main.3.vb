@@ -56,7 +56,7 @@ Partial Public Class Main
         Try
             ' Any exception from Process.Start is reported as a missing help file, whatever the
             ' actual cause.
-            System.Diagnostics.Process.Start(System.AppDomain.CurrentDomain.BaseDirectory & "\Companyhelp.chm")
+            System.Diagnostics.Process.Start(System.AppDomain.CurrentDomain.BaseDirectory & "/Companyhelp.chm")
         Catch ex As Exception
             MsgBox("Help File Was Not Found!", MsgBoxStyle.Critical, Clinic)
         End Try
@@ -257,7 +257,7 @@ Partial Public Class Main
 
     Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripButton.Click
         Try
-            System.Diagnostics.Process.Start(System.AppDomain.CurrentDomain.BaseDirectory & "\Companyhelp.chm")
+            System.Diagnostics.Process.Start(System.AppDomain.CurrentDomain.BaseDirectory & "/Companyhelp.chm")
         Catch ex As Exception
             MsgBox("Help File Was Not Found!", MsgBoxStyle.Critical, Clinic)
         End Try

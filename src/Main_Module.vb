@@ -177,7 +177,7 @@ Module RMadule
     ''' <summary>
     ''' BaseDirectory ends with a path separator, so the folder name is appended without one.
     ''' </summary>
-    Public DataPath As String = appPath & "Database\PelnoTro08.mdb"
+    Public DataPath As String = appPath & "Database/PelnoTro08.mdb"
     Public msgTitle As String = "PelnoTro 2008"
     Public msgDeleted As String = "Your data deleted successfully !!!"
     Public msgSuccess As String = "Your data Saved successfully !!!"

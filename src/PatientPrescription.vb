@@ -673,7 +673,7 @@ Public Class PatientPrescription
             fileStream = Nothing
             Dim ds1 As New DataSet
             ds1.Tables.Add(tbl)
-            ds1.WriteXmlSchema(AppDomain.CurrentDomain.BaseDirectory & "\database\DSphoto.xsd")
+            ds1.WriteXmlSchema(AppDomain.CurrentDomain.BaseDirectory & "/Database/DSphoto.xsd")
             Return ds1
         Catch ex As Exception
         End Try
@@ -865,7 +865,7 @@ Public Class PatientPrescription
         ' the current folder.
         Dim ds As New DataSet
         ds.Tables.Add(tbl)
-        ds.WriteXmlSchema(IO.Directory.GetCurrentDirectory & "\Image.xsd")
+        ds.WriteXmlSchema(IO.Directory.GetCurrentDirectory & "/Image.xsd")
         ' load report
         Dim Rp As New crptPres
         Return tbl
@@ -885,7 +885,7 @@ Public Class PatientPrescription
         ds.Tables.Add("newImages")
         ds.Tables(0).Columns.Add("patid", System.Type.GetType("System.Int64"))
         ds.Tables(0).Columns.Add("img", System.Type.GetType("System.Byte[]"))
-        ds.WriteXmlSchema(IO.Directory.GetCurrentDirectory & "\DyImage.xsd")
+        ds.WriteXmlSchema(IO.Directory.GetCurrentDirectory & "/DyImage.xsd")
         AddImageRow(ds.Tables(0), patientId, photopath)
         Return ds
     End Function
@@ -914,7 +914,7 @@ Public Class PatientPrescription
             photopathlo = Dr(0).ToString
             ' One relative logo path is made absolute against the application folder. Other stored
             ' paths are used unchanged.
-            If photopathlo = "Images\galderix-logo.jpg" Then photopathlo = AppDomain.CurrentDomain.BaseDirectory & "\" & photopathlo
+            If photopathlo = "Images/galderix-logo.jpg" Then photopathlo = AppDomain.CurrentDomain.BaseDirectory & "/" & photopathlo
         End While
         ' rxId is 0 when no grid row has been clicked, so the formula then names record 0.
         If photopathlo = "0" Or photopathlo = "" Then

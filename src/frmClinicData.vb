@@ -48,8 +48,8 @@ Public Class frmClinicData
             ' the application folder. Any other stored path is used as it stands, and NULL means
             ' no logo.
             path1 = IIf(IsDBNull(Dr("setup_logo")), "", Dr("setup_logo"))
-            If path1 = "Images\galderix-logo.jpg" Then
-                path1 = AppDomain.CurrentDomain.BaseDirectory & "\" & path1
+            If path1 = "Images/galderix-logo.jpg" Then
+                path1 = AppDomain.CurrentDomain.BaseDirectory & "/" & path1
             End If
             If path1 <> "" Then
                 pbLogo.ImageLocation = path1
@@ -292,23 +292,23 @@ Public Class frmClinicData
         ' This drops the last two segments of appPath. For example, "C:\App\database\x.mdb" splits
         ' into 4 parts, the loop runs for i = 0 to 1, and the result is "C:\App\". Empty segments,
         ' such as a leading "\\", are kept as "\".
-        chLevel = Split(appPath, "\")
+        chLevel = appPath.Split("\/".ToCharArray)
         chdLev = ""
         For i = 0 To chLevel.Length - 3
             If chLevel(i) = "" Then
-                chdLev = chdLev & "\"
+                chdLev = chdLev & "/"
             Else
-                chdLev = chdLev & chLevel(i) & "\"
+                chdLev = chdLev & chLevel(i) & "/"
             End If
         Next
         ' Any failure leaves FilePath as it was, including when no file was picked in this
         ' session. The save still goes on.
         Try
-            If Not System.IO.Directory.Exists(chdLev & "\images") Then
-                System.IO.Directory.CreateDirectory(chdLev & "\images")
+            If Not System.IO.Directory.Exists(chdLev & "/images") Then
+                System.IO.Directory.CreateDirectory(chdLev & "/images")
             End If
-            System.IO.File.Copy(ofdUploadlogo.FileName, chdLev & "images" & ofdUploadlogo.FileName.Substring(ofdUploadlogo.FileName.LastIndexOf("\")), True)
-            FilePath = chdLev & "images" & ofdUploadlogo.FileName.Substring(ofdUploadlogo.FileName.LastIndexOf("\"))
+            System.IO.File.Copy(ofdUploadlogo.FileName, chdLev & "images" & ofdUploadlogo.FileName.Substring(ofdUploadlogo.FileName.LastIndexOfAny("\/".ToCharArray)), True)
+            FilePath = chdLev & "images" & ofdUploadlogo.FileName.Substring(ofdUploadlogo.FileName.LastIndexOfAny("\/".ToCharArray))
         Catch ex As Exception
         End Try
         If RdTax1.Checked = True Then
@@ -506,17 +506,17 @@ Public Class frmClinicData
             Exit Sub
         End If
         pbLogo.ImageLocation = FilePath
-        If appPath <> AppDomain.CurrentDomain.BaseDirectory & "database\PelnoTro08.mdb" Then
-            Spp = Split(appPath, "\")
+        If appPath <> AppDomain.CurrentDomain.BaseDirectory & "Database/PelnoTro08.mdb" Then
+            Spp = appPath.Split("\/".ToCharArray)
             IO = ""
             For i = 0 To Spp.Length - 2
                 If Spp(i) = "" Then
-                    IO = IO & "\"
+                    IO = IO & "/"
                 Else
-                    IO = IO & Spp(i) & "\"
+                    IO = IO & Spp(i) & "/"
                 End If
             Next
-            ArrioS = Split(FilePath, "\")
+            ArrioS = FilePath.Split("\/".ToCharArray)
             Dim g As String = ArrioS(ArrioS.Length - 1)
             IO = IO & g
             System.IO.File.Copy(FilePath, IO, True)

@@ -56,8 +56,8 @@ Partial Public Class frmInvoice
             ' The stored default logo path is relative, so it is resolved against the application
             ' folder; any other stored value is used as it is. If Setup has several rows, the last
             ' row read wins.
-            If logo = "Images\GaldeRix Logo small.jpg" Then
-                logo = System.AppDomain.CurrentDomain.BaseDirectory & "\" & logo
+            If logo = "Images/GaldeRix Logo small.jpg" Then
+                logo = System.AppDomain.CurrentDomain.BaseDirectory & "/" & logo
             End If
         End While
 
@@ -120,7 +120,7 @@ Partial Public Class frmInvoice
 
                 ' The schema is rewritten on every print. If the database folder is missing or
                 ' cannot be written, the fallback report is used.
-                ds.WriteXmlSchema(System.AppDomain.CurrentDomain.BaseDirectory & "\database\" & "DSphoto.xsd")
+                ds.WriteXmlSchema(System.AppDomain.CurrentDomain.BaseDirectory & "/Database/" & "DSphoto.xsd")
                 Select Case Me.cmdPrintInvo.Text
                     Case "Print Invoice"
                         Dim CRT_INVOICE_BRITISH As New CRT_INVOICE_BRITISH

@@ -42,7 +42,7 @@ Partial Public Class frmInvoice
         ' A stored "0" or an empty value falls back to the bundled blank image. When Setup has
         ' several rows, the last one read wins.
         If (logo = "0") Or (logo = "") Then
-            logo = System.AppDomain.CurrentDomain.BaseDirectory & "\Images\null.jpg"
+            logo = System.AppDomain.CurrentDomain.BaseDirectory & "/Images/null.jpg"
         End If
 
         Dim aFileStream As New System.IO.FileStream(logo, IO.FileMode.Open, IO.FileAccess.Read)
@@ -63,7 +63,7 @@ Partial Public Class frmInvoice
         DsPhoto.Tables.Add(TBLphoto)
         ' The schema is written beside the database so the subreport can be bound to the same
         ' table and column names.
-        DsPhoto.WriteXmlSchema(System.AppDomain.CurrentDomain.BaseDirectory & "\database\DSphoto.xsd")
+        DsPhoto.WriteXmlSchema(System.AppDomain.CurrentDomain.BaseDirectory & "/Database/DSphoto.xsd")
 
         Dim RptDoc As New CRT_INVOICE_BRITISH()
         RptDoc.OpenSubreport("crpttest.rpt").SetDataSource(DsPhoto)

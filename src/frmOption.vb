@@ -18,7 +18,7 @@ Public Class frmOption
                 Main.ToolStripStatusLabel2.Text = Now.ToString("dd MMMMM-yyyy  hh:mm  tt")
                 ' This is an exact string comparison, so any other path, even the same file with
                 ' different letter case, is shown as Server.
-                If appPath <> System.AppDomain.CurrentDomain.BaseDirectory + "database\PelnoTro08.mdb" Then
+                If appPath <> System.AppDomain.CurrentDomain.BaseDirectory + "Database/PelnoTro08.mdb" Then
 
                     Main.StatusStrip.Items("DatabaseLocation").Text = "Date:" + Main.ToolStripStatusLabel2.Text + Space(10) + "DataBase Location:Server"
                     Main.StatusStrip.Items("DatabaseLocation").ToolTipText = "DataBase Path Is:" & appPath
@@ -34,7 +34,7 @@ Public Class frmOption
 
             ElseIf dateforma = 0 Then
                 Main.ToolStripStatusLabel2.Text = Now.ToString("MMMMM dd-yyyy  hh:mm  tt")
-                If appPath <> System.AppDomain.CurrentDomain.BaseDirectory + "database\PelnoTro08.mdb" Then
+                If appPath <> System.AppDomain.CurrentDomain.BaseDirectory + "Database/PelnoTro08.mdb" Then
                     Main.StatusStrip.Items("DatabaseLocation").Text = "Date:" + Main.ToolStripStatusLabel2.Text + Space(10) + "DataBase Location:Server"
                     Main.StatusStrip.Items("DatabaseLocation").ToolTipText = "DataBase Path Is:" & appPath
                     Main.ToolTip.SetToolTip(Main.StatusStrip, "DataBase Path Is:" & appPath)

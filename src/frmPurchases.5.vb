@@ -189,7 +189,7 @@ Clear(Me)
             'end of the convert image to binary
             Dim ds As New DataSet
             ds.Tables.Add(tbl)
-            ds.WriteXmlSchema(AppDomain.CurrentDomain.BaseDirectory & "\database\DSphoto.xsd")
+            ds.WriteXmlSchema(AppDomain.CurrentDomain.BaseDirectory & "/Database/DSphoto.xsd")
             Dim rpt As New crptPurchase_info
             rpt.OpenSubreport("crpttest.rpt").SetDataSource(ds)
             Dim myConnectionInfo As New CrystalDecisions.Shared.ConnectionInfo
