@@ -29,7 +29,7 @@ Module MRights
 
     Public Sub GetRights()
 
-        Sql = "Select * from emp Rights where empid = " & Empid
+        Sql = "Select * from Rights where empid = " & Empid
         cmd.CommandText = Sql
         Dr = cmd.ExecuteReader
         If Dr.HasRows = False Then

@@ -114,7 +114,7 @@ Partial Public Class Main
     ''' <summary>
     ''' Clicking the popup opens the reminder list as an MDI child of this form.
     ''' </summary>
-    Private Sub PN_Click()
+    Private Sub PN_Click() Handles PN.Click
         FrmReminder.MdiParent = Me
         FrmReminder.Show()
     End Sub

@@ -169,6 +169,7 @@ Module RMadule
         remind_advanexpenses
         remind_reorder
         BALANCES_reminder
+        INVOICES_EMPLOYEE
     End Enum
 
 

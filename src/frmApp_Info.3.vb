@@ -430,4 +430,37 @@ ExitPoint:
         pPoss.Visible = True
         Label68.Visible = True
     End Sub
+
+    Private Sub cmbpn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbpn.SelectedIndexChanged
+        PASESR()
+    End Sub
+
+    Private Sub cmbrec_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbrec.SelectedIndexChanged
+        PASESR()
+    End Sub
+
+    ''' <summary>
+    ''' Takes the clicked search result as the appointment's customer: cell 0 is the hidden
+    ''' patientId, 1 the name and 4 the mobile, as PASESR lays them out.
+    ''' </summary>
+    Private Sub gridResult_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gridResult.CellClick
+        Dim R As Integer
+        Try
+            With gridResult
+                R = .CurrentCell.RowIndex
+                patientId = .Rows(R).Cells(0).Value
+                txtPatient.Text = .Rows(R).Cells(1).Value.ToString
+                TxtMobile.Text = .Rows(R).Cells(4).Value.ToString
+            End With
+            ' After the text assignment, whose TextChanged runs PASESR and shows pPoss again.
+            pPoss.Visible = False
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub Label68_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label68.Click
+        gridResult.Visible = False
+        pPoss.Visible = False
+        Label68.Visible = False
+    End Sub
 End Class

@@ -37,6 +37,13 @@ Partial Public Class frmDispense
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
     Friend WithEvents DataGridView2 As System.Windows.Forms.DataGridView
+    ' Category rows read by Fill_TreeView; nodesCount is the next free index.
+    Private nodesCount As Integer
+    Private nodesID() As Integer
+    Private nodesParentID() As Integer
+    Private nodesText() As String
+    Private nodesCode() As String
+    Private fload5 As Integer = 0
 
     Private Sub frmInvoice_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Normalizeall()

@@ -238,7 +238,7 @@ Partial Public Class frmExpenses
         ad.Fill(ds, "Expenses")
 
         ' Cleared first so the grid rebinds and rebuilds its columns from the new table.
-        expGridView.DataSource = ""
+        expGridView.DataSource = Nothing
         expGridView.DataSource = ds.Tables("Expenses")
         With expGridView
             .Columns(0).Visible = False
@@ -277,7 +277,7 @@ Partial Public Class frmExpenses
         ' With the command builder tied to this adapter, it can generate the insert, update and
         ' delete commands for edits made in the employee grid.
         cmdb.DataAdapter = ad
-        gridEmpExpenses.DataSource = ""
+        gridEmpExpenses.DataSource = Nothing
         gridEmpExpenses.DataSource = ds.Tables("Emp_Expenses")
         With gridEmpExpenses
             .Columns(0).Visible = False

@@ -219,7 +219,8 @@ Partial Public Class frmPatFile
                 cmd.ExecuteNonQuery()
             Next
         Else
-            MsgBox("Sorry, Your Search was Failed. Try Again Later  .... ", MsgBoxStyle.Information, Clinic)
+            ' NameS 4 is the unfiltered list: no customers yet is not a failed search.
+            If NameS <> 4 Then MsgBox("Sorry, Your Search was Failed. Try Again Later  .... ", MsgBoxStyle.Information, Clinic)
             txtSePatient.Focus()
             Dr.Close()
             ' SCond is cleared so the next search does not build on the conditions of this failed
@@ -239,6 +240,28 @@ Partial Public Class frmPatFile
             Exit Sub
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Runs DO_Search on the search boxes and lists the customers it finds in gridPatient, with
+    ''' every Patient_Details column in the order gridPatient_CellClick reads them. A search that
+    ''' found nothing leaves the list empty.
+    ''' </summary>
+    Friend Sub gridView()
+        ' DO_Search only appends to SCond, so each search starts from an empty condition.
+        SCond = ""
+        State()
+        DO_Search()
+        If SCond = "" Then
+            gridPatient.DataSource = Nothing
+            Exit Sub
+        End If
+        State()
+        Dim dtPatients As New DataTable
+        cmd.CommandText = SelectQ & SCond
+        ad.SelectCommand = cmd
+        ad.Fill(dtPatients)
+        gridPatient.DataSource = dtPatients
     End Sub
 
     Private Sub cmdPriPatient_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdPriPatient.Click

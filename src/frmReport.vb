@@ -32,25 +32,25 @@ Public Class frmReport
         ' Every ReportsType value that can reach this form needs a Case here. If none matches,
         ' crpt stays Nothing and the table loop below throws before the viewer is filled.
         Select Case Gd_Report
-            Case ReportsType.Charges
+            Case ReportsType.Treatment
                 crpt = New crptTreatment
                 myText = "Charges List"
-            Case ReportsType.TreatmentGroup
+            Case ReportsType.TreatmentGR
                 crpt = New crptTreatmentGR
                 myText = "Services List By Employees"
-            Case ReportsType.TreatmentReport
+            Case ReportsType.TreatmentTR
                 crpt = New crptTreatmentTR
                 myText = "Services List By Services"
-            Case ReportsType.TreatmentInsurance
+            Case ReportsType.TreatmentINC
                 crpt = New crptTreatmentINC
                 myText = "Services List By Insurance"
             Case ReportsType.TreatmentSpec
                 crpt = New crptTreatmentspec
                 myText = "Services List By Specialty"
-            Case ReportsType.EMPLOYEES
+            Case ReportsType.DoctorStuff
                 crpt = New crptDoctorStuff
                 myText = "Employees & Stuff"
-            Case ReportsType.insurance_PRIVATE
+            Case ReportsType.InsuranceCompanies
                 crpt = New crptInsuranceCompanies
                 myText = "Insurances' List"
             Case ReportsType.PATIENT_GROUP
@@ -62,79 +62,79 @@ Public Class frmReport
             Case ReportsType.Referral
                 crpt = New crptReferral
                 myText = "Sales Leads List"
-            Case ReportsType.SUPPLIERS_LIST
+            Case ReportsType.Suppliers
                 crpt = New crptSuppliers
                 myText = "Suppliers List"
             Case ReportsType.Disease
                 crpt = New crptDisease
                 myText = "Business Field"
-            Case ReportsType.Files
+            Case ReportsType.PatientFile
                 crpt = New crptPatientFile
                 myText = "Customer File"
-            Case ReportsType.PATIENT_FILE_EMPLOYEE
+            Case ReportsType.Patient_DoctorView, ReportsType.Patient_Doctor
                 crpt = New CrptPatientFile_Employee
                 myText = "Customer File By Employee"
-            Case ReportsType.PATIENT_FILE_CITY
+            Case ReportsType.Patient_City
                 crpt = New CrptPatientFile_City
                 myText = "Customer File By City"
-            Case ReportsType.PATIENT_FILE_SALESLEADS
+            Case ReportsType.Sales_Leads
                 crpt = New CrptPatientFile_SalesLeads
                 myText = "Customer File By Sales Leads"
-            Case ReportsType.PATIENT_FILE_TYPE
+            Case ReportsType.Customer_Type
                 crpt = New CrptPatientFile_Type
                 myText = "Customer File By Customer Type"
-            Case ReportsType.PATIENT_FILE_DESIGNATION
+            Case ReportsType.Customer_Designation
                 crpt = New CrptPatientFile_Designation
                 myText = "Customer File By Designation"
-            Case ReportsType.PATIENT_FILE_DEPARTMENT
+            Case ReportsType.Customer_Department
                 crpt = New CrptPatientFile_Department
                 myText = "Customer File By Department"
-            Case ReportsType.PATIENT_FILE_GRADE
+            Case ReportsType.Customer_Grade
                 crpt = New CrptPatientFile_Grade
                 myText = "Customer File By Grade"
-            Case ReportsType.PatientData
+            Case ReportsType.PatientInfo
                 crpt = New crptPatientInfo
                 myText = "Customer File"
             Case ReportsType.PatientMedical
                 crpt = New CrptPatientMedical
                 myText = "Employees & Stuff"
-            Case ReportsType.PatientPresecreption
+            Case ReportsType.Prescription, ReportsType.pres
                 crpt = New crptPres
                 myText = "Prescription"
-            Case ReportsType.PatientAppointment
+            Case ReportsType.Appointment
                 crpt = New crptApp
                 myText = "Appointments"
-            Case ReportsType.Doc_ALL_Appointment
+            Case ReportsType.AppointmentAll
                 crpt = New crptAppointmentAll
                 myText = "Appointments By Doctor"
-            Case ReportsType.Doc_ALL_Appointment_patient
+            Case ReportsType.AppointmentPatnt
                 crpt = New crptAppointmentPatntl
                 myText = "Employees & Stuff"
-            Case ReportsType.Doc_ALL_Appointment_Allpatient
+            Case ReportsType.AppointmentAllPatnt
                 crpt = New crptAppointmentAllPatnt
                 myText = "Employees & Stuff"
-            Case ReportsType.Doc_Pat_Med_Report
+            Case ReportsType.DoctorPatientMedReportttt
                 crpt = New DoctorPatientMedReport
                 myText = "Customer Medical Report"
-            Case ReportsType.Doc_All_Pat_Presc
+            Case ReportsType.DocPresDiffPatnt
                 crpt = New DocPresDiffPatnt
                 myText = "Prescriptions'"
-            Case ReportsType.MultiName
+            Case ReportsType.PatFileStateName
                 crpt = New crptPatFileStateName
                 myText = "Customers List"
-            Case ReportsType.PatMedicalALLNAMES
+            Case ReportsType.PatMidAllNames
                 crpt = New crptPatMidAllNames
                 myText = "Customer Medical"
-            Case ReportsType.DocMedicalALLNAMES
+            Case ReportsType.DocMidAllNames
                 crpt = New crptDocMidAllNames
                 myText = "Employees & Stuff"
             Case ReportsType.Expenses
                 crpt = New crptexpenses
                 myText = "Expenses List"
-            Case ReportsType.GR_Expenses_Date
+            Case ReportsType.GRExp
                 crpt = New crptGRExp
                 myText = "Expenses"
-            Case ReportsType.GR_Expenses_Year
+            Case ReportsType.GRExpYear
                 crpt = New CrptGrExpYear
                 myText = "Expenses"
             Case ReportsType.Invoices
@@ -143,151 +143,151 @@ Public Class frmReport
             Case ReportsType.INVOICES_EMPLOYEE
                 crpt = New CRT_INVOICE_BRITISH
                 myText = "Employee & Stuff"
-            Case ReportsType.Invoices_BalanceVoid
+            Case ReportsType.PBalance, ReportsType.GrInvoice
                 crpt = New CRT_BALANCES
                 myText = "Invoices Balance"
-            Case ReportsType.Invoices_BalanceReminder
+            Case ReportsType.BALANCES_reminder
                 crpt = New CRT_BALANCES_reminder
                 myText = "Invoices Balance"
             Case ReportsType.PROFIT_LOSS
                 crpt = New CRT_PROFIT_LOSS
                 myText = "Employees & Stuff"
-            Case ReportsType.GROUP
+            Case ReportsType.groups
                 crpt = New Crptgroup
                 myText = "Groups  List"
-            Case ReportsType.GR_Expenses_Month
+            Case ReportsType.GRExpcateg_month
                 crpt = New crptGRExpcateg_month
                 myText = "Expenses"
-            Case ReportsType.PATIENTS_PER_EMPLOYEE
+            Case ReportsType.GROneDocApp
                 crpt = New crptGROneDocApp
                 myText = "Appointments"
-            Case ReportsType.EMPLOYEES_PER_PATIENT
+            Case ReportsType.GRDoctorApp
                 crpt = New crptGRDoctorApp
                 myText = "Appointments"
-            Case ReportsType.PATIENT_SEX
+            Case ReportsType.GRSex
                 crpt = New crptGRSex
                 myText = "Customers/Sex"
-            Case ReportsType.PATIENT_PROVIDER
+            Case ReportsType.GrProviderpat
                 crpt = New crptGRPatProvider
                 myText = "Customer/Provider"
-            Case ReportsType.PATIENT_INSURANCE
+            Case ReportsType.PATIENT_INSURANCE, ReportsType.GRPatientGroups
                 crpt = New crptGRPatInsurance
                 myText = "Customer/Insurance"
-            Case ReportsType.PATIENT_WEIGHT
+            Case ReportsType.GRWeight
                 crpt = New crptGRWeight
                 myText = "Biologic"
-            Case ReportsType.PATIENT_TREATMENT
+            Case ReportsType.GRTreatment
                 crpt = New crptGRTreatment
                 myText = "Employees & Stuff"
-            Case ReportsType.PATIENT_NATIONALITY
+            Case ReportsType.PATIENT_NATIONALITY, ReportsType.GrNationality
                 crpt = New CrptGrNationality
                 myText = "Customers/Nationality"
-            Case ReportsType.PATIENT_CITY
+            Case ReportsType.Grpat_City
                 crpt = New CrptGrpat_City
                 myText = "Customers/City"
-            Case ReportsType.PATIENT_GRADE
+            Case ReportsType.GrCustomer_Grade
                 crpt = New crptGRCustomer_Grade
                 myText = "Customers/Customer Grade"
-            Case ReportsType.PATIENT_MEDICAL
+            Case ReportsType.GRDisease
                 crpt = New crptGRDisease
                 myText = "Customers/Buisiness Field"
 
-            Case ReportsType.PROD_ALL
+            Case ReportsType.Product
                 crpt = New crptProduct
                 myText = "Products List"
-            Case ReportsType.PROD_CAT
+            Case ReportsType.ProdCat
                 crpt = New crptProdCat
                 myText = "Products List By Category"
-            Case ReportsType.prod_form
+            Case ReportsType.ProdForm
                 crpt = New crptProdForm
                 myText = "Products List By Form"
-            Case ReportsType.prod_size
+            Case ReportsType.ProdSize
                 crpt = New crptProdSize
                 myText = "Products List By Size"
-            Case ReportsType.prod_strenght
+            Case ReportsType.ProdStrength
                 crpt = New crptProdStrength
                 myText = "Products List By Strength"
-            Case ReportsType.prod_price
+            Case ReportsType.ProdPrice
                 crpt = New crptProdPrice
                 myText = "Products List By Price"
 
             Case ReportsType.Dispense
                 crpt = New crptDespense
                 myText = "Sales Orders"
-            Case ReportsType.disp_two
+            Case ReportsType.Dispense_Info
                 crpt = New crptDespence_info
                 myText = "Sales Orders"
-            Case ReportsType.Disp_balance
+            Case ReportsType.Dispense_Balance
                 crpt = New crptdisp_balance
                 myText = "Sales Balance"
-            Case ReportsType.Purch_info
+            Case ReportsType.Purchase
                 crpt = New CrptPurchase
                 myText = "Purchase"
-            Case ReportsType.Purch_details
+            Case ReportsType.Purchase_Info
                 crpt = New crptPurchase_info
                 myText = "Purchase Order"
-            Case ReportsType.Purch_inout
+            Case ReportsType.Purchase_Product
                 crpt = New CrptPurchaseProduct
                 myText = "Purchase Order"
-            Case ReportsType.Profit_Loss_Statement
+            Case ReportsType.Profit
                 crpt = New CrptProfit_Loss
                 myText = "Profit & Loss"
-            Case ReportsType.INV_EMPLOYEE_PROFIT
+            Case ReportsType.invoice_doctor
                 crpt = New crptinvoice_doctor
                 myText = "Invoices By Employees"
-            Case ReportsType.INV_TREATMENT_PROFIT
+            Case ReportsType.invoice_dtreatment
                 crpt = New crptinvoice_dtreatment
                 myText = "Invoices By Charges"
-            Case ReportsType.INV_INSURANCE_PROFIT
+            Case ReportsType.invoice_insurance
                 crpt = New crptinvoice_insurance
                 myText = "Invoices By Insurance"
-            Case ReportsType.INV_PROVIDER_PROFIT
+            Case ReportsType.invoice_provider
                 crpt = New crptinvoice_provider
                 myText = "Invoices By Employees"
-            Case ReportsType.Prod_retail
+            Case ReportsType.ProdRetailPrice
                 crpt = New CrptProdRetailPrice
                 myText = "Products By Retail Price"
-            Case ReportsType.PROD_SUPPLIERS
+            Case ReportsType.Prodsupp
                 crpt = New CrptProdsupp
                 myText = "Products By Supplier"
-            Case ReportsType.Prescription_logo
+            Case ReportsType.pres_logo
                 crpt = New crptPres_logo
                 myText = "Prescription"
-            Case ReportsType.Doc_All_Pat_Presc_logo
+            Case ReportsType.DocPresDiffPatnt_logo
                 crpt = New DocPresDiffPatnt_logo
                 myText = "Prescription"
-            Case ReportsType.purch_details_logo
+            Case ReportsType.Purchase_Info_logo
                 crpt = New crptPurchase_info_logo
                 myText = "Purchase"
-            Case ReportsType.disp_two_logo
+            Case ReportsType.Dispense_Info_logo
                 crpt = New crptDespence_info_logo
                 myText = "Sales Orders"
 
-            Case ReportsType.CRT_INVOICE_BR_logo
+            Case ReportsType.INVOICE_BRITISH_logo
                 crpt = New CRT_INVOICE_BRITISH_logo
                 myText = "Invoice"
-            Case ReportsType.CRT_QUOTATION_BR_logo
+            Case ReportsType.Qoutation_BRITISH_logo
                 crpt = New CRT_Qoutation_BRITISH_logo
                 myText = "Invoice"
-            Case ReportsType.Graph_Invoice_Doc
+            Case ReportsType.Inv_Doc_Graph
                 crpt = New Crpt_Inv_Doc_Graph
                 myText = "Invoices/Employees"
-            Case ReportsType.Graph_Invoice_spec
+            Case ReportsType.Inv_spec_Graph
                 crpt = New Crpt_Inv_spec_Graph
                 myText = "Invoices/Specialty"
-            Case ReportsType.Graph_Invoice_insu
+            Case ReportsType.Inv_Insu_Graph
                 crpt = New Crpt_Inv_Insu_Graph
                 myText = "Invoices/Insurance"
-            Case ReportsType.Graph_Invoice_Prov
+            Case ReportsType.Inv_Prov_Graph
                 crpt = New Crpt_Inv_Prov_Graph
                 myText = "Invoices/Employees"
-            Case ReportsType.Graph_Invoice_Pay
+            Case ReportsType.Inv_pay_Graph
                 crpt = New Crpt_Inv_Pay_Graph
                 myText = "Invoices/Payment Mode"
-            Case ReportsType.Graph_Invoice_treat
+            Case ReportsType.Inv_treat_Graph
                 crpt = New Crpt_Inv_treat_Graph
                 myText = "Invoices/Charges"
-            Case ReportsType.prod_prescreption_graph
+            Case ReportsType.graph_pres_prod
                 crpt = New Crpt_graph_pres_prod
                 myText = "Product/Prescription"
             Case ReportsType.Invoices_patient
@@ -303,35 +303,35 @@ Public Class frmReport
                 crpt = New Crptinvoices_status
                 myText = "Invoices By Status"
 
-            Case ReportsType.purch_Supplier
+            Case ReportsType.Purchase_supplier
                 crpt = New CrptPurchase_supplier
                 myText = "Purchases By Supplier"
-            Case ReportsType.purch_doc
+            Case ReportsType.Purchase_doctor
                 crpt = New CrptPurchase_doctor
                 myText = "Purchases By Employees"
-            Case ReportsType.disp_doc
+            Case ReportsType.Despense_doctor
                 crpt = New crptDespense_doctor
                 myText = "Sales Orders By Employees"
-            Case ReportsType.disp_patient
+            Case ReportsType.Despense_patient
                 crpt = New crptDespense_patient
                 myText = "Sales Orders By Customer"
-            Case ReportsType.disp_product
+            Case ReportsType.Dis_product
                 crpt = New crptDis_product
                 myText = "Sales Orders By Product"
             Case ReportsType.STOCK
                 crpt = New CrptStock
                 myText = "Stock"
 
-            Case ReportsType.REMIND_FollowUp
+            Case ReportsType.remind_follow
                 crpt = New crpt_remind_follow
                 myText = "Follow up Calls"
             Case ReportsType.REMIND_event
                 crpt = New crpt_remind_event
                 myText = "Reminder Events"
-            Case ReportsType.REMIND_INVOICE
+            Case ReportsType.REMIND_INVOICE, ReportsType.remind_unpaidexpenses
                 crpt = New crpt_remind_unpaidexpenses
                 myText = "Reminder Unpaid Expenses"
-            Case ReportsType.REMIND_INVOICE_swap
+            Case ReportsType.remind_advanexpenses
                 crpt = New crpt_remind_advanexpenses
                 myText = "Reminder Advanced Expenses"
             Case ReportsType.REMIND_reorder
@@ -472,7 +472,7 @@ Public Class frmReport
         ' These four appointment reports take only the date range. The range is read from the same
         ' globals used for profit and loss.
         Select Case Gd_Report
-            Case ReportsType.PatientAppointment, ReportsType.Doc_ALL_Appointment, ReportsType.PATIENTS_PER_EMPLOYEE, ReportsType.EMPLOYEES_PER_PATIENT
+            Case ReportsType.Appointment, ReportsType.AppointmentAll, ReportsType.GROneDocApp, ReportsType.GRDoctorApp
                 crpt.SetParameterValue("DateFrom", CrptDateFrom)
                 crpt.SetParameterValue("DateTo", CrptDateTo)
         End Select

@@ -45,6 +45,7 @@ Partial Class frmnewPatPhoto
         Me.Label52 = New System.Windows.Forms.Label
         Me.cmbPatient = New System.Windows.Forms.ComboBox
         Me.Button1 = New System.Windows.Forms.Button
+        Me.cmdSlide = New System.Windows.Forms.Button
         Me.cmdDelete = New System.Windows.Forms.Button
         Me.cmdClear = New System.Windows.Forms.Button
         Me.cmdSave = New System.Windows.Forms.Button
@@ -307,6 +308,17 @@ Partial Class frmnewPatPhoto
         Me.Button1.TabIndex = 7
         Me.Button1.Text = "View Photo"
         Me.Button1.UseVisualStyleBackColor = True
+        '
+        'cmdSlide
+        '
+        Me.cmdSlide.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdSlide.ForeColor = System.Drawing.Color.Navy
+        Me.cmdSlide.Location = New System.Drawing.Point(580, 185)
+        Me.cmdSlide.Name = "cmdSlide"
+        Me.cmdSlide.Size = New System.Drawing.Size(104, 23)
+        Me.cmdSlide.TabIndex = 7
+        Me.cmdSlide.Text = "Slide Show"
+        Me.cmdSlide.UseVisualStyleBackColor = True
         '
         'cmdDelete
         '
@@ -635,6 +647,7 @@ Partial Class frmnewPatPhoto
         Me.Controls.Add(Me.cmdClearList)
         Me.Controls.Add(Me.cmdimport)
         Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.cmdSlide)
         Me.Controls.Add(Me.GroupBox3)
         Me.Controls.Add(Me.GroupBox2)
         Me.Controls.Add(Me.cmdDelete)
@@ -701,6 +714,7 @@ Partial Class frmnewPatPhoto
     Friend WithEvents Label52 As System.Windows.Forms.Label
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents cmdSlide As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents lvImgs As System.Windows.Forms.ListView
     Friend WithEvents cmdimport As System.Windows.Forms.Button

@@ -19,6 +19,15 @@ Public Class frmnewPatPhoto
     Dim unsecfilepath As String
     Dim unsecpass As String
     Dim unsecget As String
+    Dim globalfinal As String
+
+    ''' <summary>
+    ''' Encodes text for the folder lock's registry key and value with the program's password
+    ''' encoder (PwdEncoder); the result is left in globalfinal.
+    ''' </summary>
+    Private Sub encryption(ByVal strText As String)
+        globalfinal = PwdEncoder.EncryptPass(strText, "&%#@?,:*")
+    End Sub
 
     Public Sub PrintImage()
         Return
@@ -120,8 +129,17 @@ Public Class frmnewPatPhoto
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub cmdPrintImg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    Private Sub cmdPrintImg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdprint.Click
+        ' The preview draws the photos selected in the list through imgPD_PrintPage below.
+        If lvImgs.SelectedItems.Count = 0 Then
+            MsgBox("Select the photo to print", , msgTitle)
+            Exit Sub
+        End If
+        imgName = Split(lvImgs.SelectedItems(0).Text, vbCrLf)(0)
+        RemoveHandler frmPrintPreview.imgpd.PrintPage, AddressOf imgPD_PrintPage
+        AddHandler frmPrintPreview.imgpd.PrintPage, AddressOf imgPD_PrintPage
+        frmPrintPreview.MdiParent = Me.MdiParent
+        frmPrintPreview.Show()
     End Sub
     Private Sub frmPatPhoto_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
        
@@ -458,8 +476,16 @@ Public Class frmnewPatPhoto
     Public Sub ImportImagesOnCell()
         Return
     End Sub
-    Private Sub cmdSlide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Return
+    Private Sub cmdSlide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSlide.Click
+        ' The record's photos are the files in its folder, the one View Photo opens.
+        Dim folder As String = pathpat & "images/CGPhoto/'" & GetItemData(Me.cmbdoctor) & "'/" & TextBox1.Text
+        If Sepatientid = 0 OrElse Not IsInCustomerPhotoFolder(GetItemData(Me.cmbdoctor)) OrElse Not System.IO.Directory.Exists(folder) Then
+            MsgBox("no photo to display")
+            Exit Sub
+        End If
+        frmSlide.Photos = System.IO.Directory.GetFiles(folder)
+        frmSlide.MdiParent = Me.MdiParent
+        frmSlide.Show()
     End Sub
 
     Private Sub tmrSShow_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrSShow.Tick

@@ -1,0 +1,23 @@
+Option Strict Off
+Option Explicit On
+
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>
+''' Typed wrapper over CRT_Qoutation_BRITISH_logo.rpt (the .rpt resource itself is not in the repository).
+''' </summary>
+Public Class CRT_Qoutation_BRITISH_logo
+    Inherits ReportClass
+
+    '''<summary>
+    '''Returns the filename of this report.
+    '''</summary>
+    Public Overrides Property ResourceName() As String
+        Get
+            ' Must match the .rpt file name. Assignments are ignored.
+            Return "CRT_Qoutation_BRITISH_logo.rpt"
+        End Get
+        Set
+        End Set
+    End Property
+End Class

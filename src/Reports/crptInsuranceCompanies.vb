@@ -1,0 +1,23 @@
+Option Strict Off
+Option Explicit On
+
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>
+''' Typed wrapper over crptInsuranceCompanies.rpt (the .rpt resource itself is not in the repository).
+''' </summary>
+Public Class crptInsuranceCompanies
+    Inherits ReportClass
+
+    '''<summary>
+    '''Returns the filename of this report.
+    '''</summary>
+    Public Overrides Property ResourceName() As String
+        Get
+            ' Must match the .rpt file name. Assignments are ignored.
+            Return "crptInsuranceCompanies.rpt"
+        End Get
+        Set
+        End Set
+    End Property
+End Class

@@ -1,0 +1,23 @@
+Option Strict Off
+Option Explicit On
+
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>
+''' Typed wrapper over crptTreatmentTR.rpt (the .rpt resource itself is not in the repository).
+''' </summary>
+Public Class crptTreatmentTR
+    Inherits ReportClass
+
+    '''<summary>
+    '''Returns the filename of this report.
+    '''</summary>
+    Public Overrides Property ResourceName() As String
+        Get
+            ' Must match the .rpt file name. Assignments are ignored.
+            Return "crptTreatmentTR.rpt"
+        End Get
+        Set
+        End Set
+    End Property
+End Class

@@ -1,0 +1,191 @@
+Imports System.Drawing
+Imports System.Reflection
+Imports DordaNix.My
+Imports Mono.Data.Sqlite
+
+''' <summary>
+''' Appointments > Daily Appointments (frmApp and its grid) and the pending-reminders pop-up of Main.
+''' </summary>
+Public Class AppointmentTests
+
+    ''' <summary>Runs act while closing every message box it raises; returns how many there were.</summary>
+    Private Shared Function Answered(ByVal act As Action) As Integer
+        Dim n As Integer = 0
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If f.GetType().Name = "MessageBoxForm" Then
+                                       n += 1
+                                       f.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return n
+    End Function
+
+    Private Shared Function Sql(ByVal db As String, ByVal text As String, ParamArray values() As Object) As Object
+        Using cn As New SqliteConnection("Data Source=" & db)
+            cn.Open()
+            Using c As New SqliteCommand(text, cn)
+                For Each v In values
+                    c.Parameters.Add(New SqliteParameter With {.Value = v})
+                Next
+                Return c.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    Private Shared Sub LogIn()
+        Dim login = MyProject.Forms.frmLogin
+        login.Show()
+        login.txtLoginName.Text = "admin"
+        login.txtPassword.Text = "admin"
+        Answered(Sub() login.cmdLogin.PerformClick())
+    End Sub
+
+    ''' <summary>
+    ''' The admin works 09:00-12:00 in 30-minute slots with a break at 10:00, his week starts today and
+    ''' tomorrow is his day off; Ann Lee is booked today 11:00-12:00. Returns the appointment's id.
+    ''' </summary>
+    Private Shared Function BookedDay(ByVal db As String, ByRef statusColor As Integer) As Integer
+        Dim today As Date = Date.Today
+        Dim emp As Integer = CInt(Sql(db, "select empId from Rights where rightsId=1"))
+        Dim startDay As Integer = (CInt(today.DayOfWeek) + 6) Mod 7
+        Dim dayOff As Integer = (CInt(today.AddDays(1).DayOfWeek) + 1) Mod 7
+        Sql(db, "update EMPLOYEES set emp_starttime='1899-12-30 09:00:00', emp_closetime='1899-12-30 12:00:00', emp_appointment=3, " &
+            "emp_Break_from='1899-12-30 10:00:00', emp_Break_to='1899-12-30 10:30:00', emp_dayoff=?, Emp_StartDay=? where empId=?", CStr(dayOff), startDay, emp)
+        Sql(db, "update setup set Setup_StartUp_Doc_App=?", emp)
+        Dim pat As Integer = CInt(Sql(db, "insert into PATIENT_DETAILS (Pet_Owner_SP, patient_firstname, patient_lastname, patient_mobile, patient_doctor, patient_status) " &
+            "values (0, 'Ann', 'Lee', '0555', ?, 1); select last_insert_rowid()", emp))
+        statusColor = CInt(Sql(db, "select Color from App_Status where StatusId=2"))
+        Return CInt(Sql(db, "insert into appointments (app_patientId, app_doctor, app_status, app_date_created, app_date_modified, app_time_from, app_time_to) " &
+            "values (?, ?, 2, ?, ?, '1899-12-30 11:00:00', '1899-12-30 12:00:00'); select last_insert_rowid()",
+            pat, emp, today.ToString("yyyy-MM-dd 00:00:00"), today.ToString("yyyy-MM-dd 00:00:00")))
+    End Function
+
+    Private Shared Function OpenDailyAppointments() As frmApp
+        LogIn()
+        Assert.Equal(0, Answered(Sub() MyProject.Forms.Main.DailyAppointmentsToolStripMenuItem.PerformClick()))
+        Return MyProject.Forms.frmApp
+    End Function
+
+    ''' <summary>Moves the mouse onto cell (row, col) of the grid and clicks it with the left button.</summary>
+    Private Shared Function ClickCell(ByVal grid As AxMSFlexGridLib.AxMSFlexGrid, ByVal row As Integer, ByVal col As Integer) As Integer
+        Dim x As Integer = grid.ColWidth(col) \ 2
+        For c As Integer = 0 To col - 1
+            x += grid.ColWidth(c)
+        Next
+        Dim y As Integer = grid.RowHeight(row) \ 2
+        For r As Integer = 0 To row - 1
+            y += grid.RowHeight(r)
+        Next
+        Dim p As New Point(x \ 15, y \ 15)
+        Dim raise = Sub(name As String, b As MouseButtons)
+                        GetType(Control).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {GetType(MouseEventArgs)}, Nothing) _
+                            .Invoke(grid, {New MouseEventArgs(b, If(b = MouseButtons.None, 0, 1), p.X, p.Y, 0)})
+                    End Sub
+        Return Answered(Sub()
+                            raise("OnMouseMove", MouseButtons.None)
+                            raise("OnMouseDown", MouseButtons.Left)
+                            raise("OnMouseUp", MouseButtons.Left)
+                        End Sub)
+    End Function
+
+    <Fact>
+    Public Sub Daily_appointments_show_the_employees_slots_break_day_off_and_bookings()
+        Dim db = TestDb.UseCopy()
+        Dim color As Integer
+        BookedDay(db, color)
+        Dim grid = OpenDailyAppointments().grd_Apps
+        Try
+            Assert.Equal(8, grid.Rows)
+            Assert.Equal({"09:00", "09:30", "10:00", "10:30", "11:00", "11:30", "12:00"},
+                         Enumerable.Range(1, 7).Select(Function(r) grid.TextMatrix(r, 0)).ToArray())
+            Assert.StartsWith(Date.Today.DayOfWeek.ToString() & vbCr & "[", grid.TextMatrix(0, 1))
+            Assert.Equal("Break", grid.TextMatrix(3, 1))
+            Assert.Equal("", grid.TextMatrix(2, 1))
+            Assert.Equal("Ann Lee" & vbCr & "Mobile:0555" & vbCr & " ", grid.TextMatrix(5, 1))
+            Assert.Equal(grid.TextMatrix(5, 1), grid.TextMatrix(6, 1))
+            grid.Row = 5
+            grid.Col = 1
+            Assert.Equal(System.Drawing.Color.FromArgb(color).ToArgb(), grid.CellBackColor.ToArgb())
+            Assert.Equal("Weekend", grid.TextMatrix(5, 2))
+        Finally
+            MyProject.Forms.frmApp.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Clicking_a_booked_slot_opens_that_appointment()
+        Dim db = TestDb.UseCopy()
+        Dim color As Integer
+        Dim appId = BookedDay(db, color)
+        Dim grid = OpenDailyAppointments().grd_Apps
+        Try
+            Assert.Equal(0, ClickCell(grid, 6, 1))
+            Dim info = MyProject.Forms.FrmAPP_Info
+            Assert.True(info.Visible)
+            Assert.Equal(appId, info.AppID)
+            Assert.True(info.ISEDIT)
+            Assert.Equal("Ann Lee", info.txtPatient.Text)
+            Assert.Equal("11:00", info.TXTFORM)
+            Assert.Equal("12:00", info.TXTTO)
+        Finally
+            MyProject.Forms.frmApp.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Clicking_a_free_slot_opens_a_new_appointment_at_that_time()
+        Dim db = TestDb.UseCopy()
+        Dim color As Integer
+        BookedDay(db, color)
+        Dim grid = OpenDailyAppointments().grd_Apps
+        Try
+            Assert.Equal(0, ClickCell(grid, 2, 1))
+            Dim info = MyProject.Forms.FrmAPP_Info
+            Assert.True(info.Visible)
+            Assert.False(info.ISEDIT)
+            Assert.Equal(Date.Today, info.DtPicker.Value.Date)
+            Assert.Equal("09:30", info.CmbFrom.Text)
+            Assert.Equal("10:00", info.CmbTo.Text)
+        Finally
+            MyProject.Forms.frmApp.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Start_pops_up_pending_reminders_and_a_click_opens_Reminders()
+        Dim db = TestDb.UseCopy()
+        Dim emp As Integer = CInt(Sql(db, "select empId from Rights where rightsId=1"))
+        Sql(db, "update reminder set Popup=1, StartUp=0")
+        Dim pat As Integer = CInt(Sql(db, "insert into PATIENT_DETAILS (Pet_Owner_SP, patient_firstname, patient_lastname, patient_doctor, patient_status) " &
+            "values (0, 'Ann', 'Lee', ?, 1); select last_insert_rowid()", emp))
+        Sql(db, "insert into followup_call (follow_patientid, follow_doctorid, follow_date, follow_time) values (?, ?, ?, '1899-12-30 09:30:00')",
+            pat, emp, Date.Today.ToString("yyyy-MM-dd 00:00:00"))
+        ' Main's Load builds the pop-up: a fresh Main loads again.
+        If MyProject.Forms.Main.IsHandleCreated Then MyProject.Forms.Main.Dispose()
+        LogIn()
+        Dim main = MyProject.Forms.Main
+        Try
+            Assert.Contains(" Follow Up Calls ", main.PN.TitleText)
+            Assert.EndsWith(" click here to show Reminders", main.PN.TitleText)
+            Dim popup = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.GetType().DeclaringType Is GetType(PopupNotifier) AndAlso f.Visible)
+            Console.WriteLine("DBG popups=" & Application.OpenForms.Cast(Of Form)().Count(Function(f) f.GetType().DeclaringType Is GetType(PopupNotifier)))
+            Console.WriteLine("DBG boxes=" & Answered(Sub() GetType(Control).GetMethod("OnMouseUp", BindingFlags.Instance Or BindingFlags.NonPublic) _
+                         .Invoke(popup, {New MouseEventArgs(MouseButtons.Left, 1, popup.Width \ 2, popup.Height \ 2, 0)})))
+            Console.WriteLine("DBG rem=" & MyProject.Forms.FrmReminder.Visible & " " & (MyProject.Forms.FrmReminder.MdiParent Is main))
+            Assert.True(MyProject.Forms.FrmReminder.Visible)
+            Assert.Same(main, MyProject.Forms.FrmReminder.MdiParent)
+        Finally
+            main.Hide()
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,150 @@
+Imports System.Reflection
+Imports Xunit
+
+''' <summary>
+''' The jobs of Appointment information, Customer File, Sales Orders and Employees &amp; Staff, each
+''' run through the form's own controls on a fresh copy of the shipped database, logged in as
+''' the shipped admin (Rights row 1).
+''' </summary>
+Public Class FormsTests
+
+    ''' <summary>
+    ''' What frmLogin leaves behind for the admin: the rights flags, All_Doctors and allEmp.
+    ''' </summary>
+    Private Shared Sub LogIn()
+        TestDb.UseCopy()
+        State()
+        cmd.CommandText = "Select empId from Rights where rightsId = 1"
+        EmpId = CInt(cmd.ExecuteScalar)
+        GetRights()
+        Doctors_Ava.allEmp = ""
+        Doctors_Ava.AvailableDoc()
+    End Sub
+
+    Private Shared Function Scalar(ByVal sql As String) As Object
+        State()
+        cmd.Parameters.Clear()
+        cmd.CommandText = sql
+        Return cmd.ExecuteScalar
+    End Function
+
+    ''' <summary>
+    ''' Runs the action while answering Yes/OK to every message box it shows; returns their texts.
+    ''' </summary>
+    Private Shared Function Answering(ByVal action As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.Modal Then
+                                       Dim fld = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                       shown.Add(If(fld Is Nothing, f.Text, CStr(fld.GetValue(f))))
+                                       f.DialogResult = DialogResult.Yes
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return shown
+    End Function
+
+    <Fact>
+    Public Sub AppointmentInfo_BooksAWalkInCustomer()
+        LogIn()
+        Dim f = My.Forms.FrmAPP_Info
+        f.Show()
+        Answering(Sub() SelectCombo(f.cmbDoctor, EmpId, ""))
+        f.CmbFrom.SelectedIndex = 1
+        f.TXTFirst.Text = "Walk"
+        f.TXTLast.Text = "In"
+        f.txtPatient.Text = "Walk In"
+        f.TxtMobile.Text = "0555123"
+        f.CmbStatus.SelectedIndex = 1
+        Dim shown = Answering(Sub() f.cmdSave.PerformClick())
+
+        Assert.Contains("Data Saved Successfully!!!", shown)
+        Assert.Equal(1, CInt(Scalar("Select count(*) from appointments a inner join PATIENT_DETAILS p on a.app_patientId = p.patientId where p.patient_firstname = 'Walk' and a.app_doctor = " & EmpId)))
+    End Sub
+
+    <Fact>
+    Public Sub AppointmentInfo_CustomerSearchPicksTheCustomer()
+        LogIn()
+        Scalar("insert into PATIENT_DETAILS(patient_firstname,patient_lastname,patient_mobile,patient_doctor,Pet_Owner_SP) values('Zelda','Quinn','0777',1,0)")
+        Dim id = CInt(Scalar("Select max(patientId) from PATIENT_DETAILS"))
+        Dim f = My.Forms.FrmAPP_Info
+        f.Show()
+        f.cmbpn.SelectedIndex = 0
+        f.txtPatient.Text = "Zel"
+        Assert.True(f.pPoss.Visible)
+        f.gridResult.CurrentCell = f.gridResult.Rows(0).Cells(1)
+        f.gridResult.Rows(0).Cells(1).Selected = True
+        f.GetType().GetMethod("gridResult_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f.gridResult, New DataGridViewCellEventArgs(1, 0)})
+
+        Assert.Equal(id, f.patientId)
+        Assert.Equal("0777", f.TxtMobile.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CustomerFile_SearchListsOnlyTheMatches()
+        LogIn()
+        Scalar("insert into PATIENT_DETAILS(patient_firstname,patient_lastname,patient_doctor,Pet_Owner_SP) values('Alice','Stone'," & EmpId & ",0)")
+        Scalar("insert into PATIENT_DETAILS(patient_firstname,patient_lastname,patient_doctor,Pet_Owner_SP) values('Bob','Stone'," & EmpId & ",0)")
+        Dim f = My.Forms.frmPatFile
+        f.Show()
+        Assert.Equal(2, f.gridPatient.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+
+        ' Two searches in a row: the second must not keep the first one's condition.
+        For Each name In {"Ali", "Bo"}
+            f.txtSePatient.Text = name
+            f.cmdSearch.PerformClick()
+            Dim rows = f.gridPatient.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
+            Assert.Single(rows)
+            Assert.StartsWith(name, CStr(rows(0).Cells(10).Value))
+        Next
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SalesOrder_SavedFromDispense()
+        LogIn()
+        Scalar("insert into Products(Item_Name,Retail_Price,Item_Price,Quantity,Date_Created) values('Soap',2.5,1,20,'2024-01-01 00:00:00')")
+        Dim f = My.Forms.frmDispense
+        f.Show()
+        Dim productId = CInt(Scalar("Select max(Product_Id) from Products"))
+        SelectCombo(f.cmbProduct, productId, "")
+        f.TxtAmount.Text = "4"
+        f.GetType().GetMethod("LBLAdd_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f.LBLAdd, EventArgs.Empty})
+        SelectCombo(f.cmbDoctor, EmpId, "")
+        f.txtPaid.Text = "10"
+        Answering(Sub() f.cmdSave.PerformClick())
+
+        Assert.Equal(1, CInt(Scalar("Select count(*) from Dispense where Emp_Id = " & EmpId)))
+        Assert.Equal(4, CInt(Scalar("Select Quantity from Dispense_Category where Product_Id = " & productId)))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EmployeesStaff_AddsAnEmployee()
+        LogIn()
+        Dim f = My.Forms.frmDoctorStuff
+        f.Show()
+        f.cmbTitle.SelectedIndex = 1
+        f.txtFirstname.Text = "Nora"
+        f.txtLastName.Text = "Field"
+        SelectCombo(f.cmbDesignation, 0, "Admin")
+        f.CmbFrom.SelectedIndex = 1
+        f.CmbTo.SelectedIndex = f.CmbFrom.SelectedIndex
+        f.CmbWSDay.SelectedIndex = 1
+        Answering(Sub() f.cmdSave.PerformClick())
+
+        Dim id = CInt(Scalar("Select empId from EMPLOYEES where emp_firstname = 'Nora'"))
+        Assert.EndsWith("," & id, CStr(Scalar("Select All_Doctors from Rights where rightsId = 1")))
+        f.Close()
+    End Sub
+End Class

@@ -1,0 +1,79 @@
+Imports System.IO
+Imports DordaNix.My
+
+''' <summary>
+''' Backup and restore of the database, and the business fields (Masters > Business Fields).
+''' </summary>
+Public Class MissingFormsTests
+
+    ''' <summary>
+    ''' Runs act, answering Yes (or OK) to every message box it raises.
+    ''' </summary>
+    Private Shared Sub AnsweringYes(ByVal act As Action)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.Yes
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+    End Sub
+
+    Private Shared Function Scalar(ByVal sql As String) As Object
+        DordaNix.MainModule.State()
+        DordaNix.MainModule.cmd.CommandText = sql
+        Return DordaNix.MainModule.cmd.ExecuteScalar()
+    End Function
+
+    <Fact>
+    Public Sub Backup_then_restore_brings_the_old_data_back()
+        TestDb.UseCopy()
+        Dim bk = Path.Combine(Path.GetTempPath(), "dordanix-" & Guid.NewGuid().ToString("N") & ".bk")
+        Dim backup = MyProject.Forms.frmBackup
+        backup.Show()
+        backup.TextBox1.Text = bk
+        AnsweringYes(Sub() backup.cmdBackup.PerformClick())
+        Assert.True(File.Exists(bk))
+        Assert.False(backup.Visible)
+
+        Scalar("delete from DISEASES")
+        Assert.Equal(0, CInt(Scalar("select count(*) from DISEASES")))
+
+        Dim restore = MyProject.Forms.frmRestore
+        restore.Show()
+        restore.TextBox1.Text = bk
+        AnsweringYes(Sub() restore.cmdRestore.PerformClick())
+        Assert.Equal("General", Scalar("select disease_name from DISEASES where diseaseId=1"))
+        Assert.False(restore.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub Business_field_is_added_and_deleted_and_leaves_the_customers()
+        TestDb.UseCopy()
+        DordaNix.MRights.emp_All = True
+        DordaNix.MRights.emp_delete = True
+        Dim fields = MyProject.Forms.frmReferrall
+        fields.Show()
+        fields.txtDisease.Text = "Retail"
+        AnsweringYes(Sub() fields.cmdSave.PerformClick())
+        Dim id = CInt(Scalar("select diseaseId from DISEASES where disease_name='Retail'"))
+        Scalar("insert into patient_diseases(patientid,diseaseid) values(77," & id & ")")
+
+        Dim row = fields.grdDisease.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells(1).Value.ToString() = "Retail")
+        fields.grdDisease.CurrentCell = row.Cells(1)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+            .Invoke(fields.grdDisease, New Object() {New DataGridViewCellEventArgs(1, row.Index)})
+        AnsweringYes(Sub() fields.cmdDelete.PerformClick())
+
+        Assert.Equal(0, CInt(Scalar("select count(*) from DISEASES where disease_name='Retail'")))
+        Assert.Equal(0, CInt(Scalar("select count(*) from patient_diseases where diseaseid=" & id)))
+        Assert.Equal(0, fields.grdDisease.Rows.Cast(Of DataGridViewRow)().Count(Function(r) "Retail".Equals(r.Cells(1).Value)))
+        fields.Close()
+    End Sub
+End Class
