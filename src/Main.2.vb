@@ -625,6 +625,30 @@ Partial Public Class Main
         Application.Exit()
     End Sub
 
+    ''' <summary>
+    ''' Mono's DataGridView throws while it binds a grid whose columns size to their cells (AllCells,
+    ''' DisplayedCells, ...), because the new-record row has no cells yet. The grids of every child
+    ''' window therefore bind with fixed columns and size them to their cells once each binding is
+    ''' complete.
+    ''' </summary>
+    Private Sub Main_MdiClientGrids(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        For Each Ctl As Control In Me.Controls
+            If TypeOf Ctl Is MdiClient Then AddHandler Ctl.ControlAdded, Sub(s As Object, c As ControlEventArgs) SizeGridsAfterBinding(c.Control)
+        Next
+    End Sub
+
+    Friend Shared Sub SizeGridsAfterBinding(ByVal Parent As Control)
+        For Each Ctl As Control In Parent.Controls
+            Dim Grid As DataGridView = TryCast(Ctl, DataGridView)
+            If Grid IsNot Nothing AndAlso Grid.AutoSizeColumnsMode <> DataGridViewAutoSizeColumnsMode.None AndAlso Grid.AutoSizeColumnsMode <> DataGridViewAutoSizeColumnsMode.ColumnHeader AndAlso Grid.AutoSizeColumnsMode <> DataGridViewAutoSizeColumnsMode.Fill Then
+                Dim Mode As DataGridViewAutoSizeColumnsMode = Grid.AutoSizeColumnsMode
+                Grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
+                AddHandler Grid.DataBindingComplete, Sub() Grid.AutoResizeColumns(Mode)
+            End If
+            SizeGridsAfterBinding(Ctl)
+        Next
+    End Sub
+
     Private Sub ProductsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductsToolStripMenuItem1.Click, ProductsToolStripMenuItem.Click
         closeall()
         frmProducts.MdiParent = CType(Me, Form)
