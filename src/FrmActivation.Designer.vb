@@ -72,9 +72,9 @@ Partial Class FrmActivation
         '
         'TxtNewSerial
         '
-        Me.TxtNewSerial.Location = New System.Drawing.Point(98, 28)
+        Me.TxtNewSerial.Location = New System.Drawing.Point(108, 28)
         Me.TxtNewSerial.Name = "TxtNewSerial"
-        Me.TxtNewSerial.Size = New System.Drawing.Size(228, 20)
+        Me.TxtNewSerial.Size = New System.Drawing.Size(218, 20)
         Me.TxtNewSerial.TabIndex = 1
         '
         'GroupBox2
@@ -147,9 +147,9 @@ Partial Class FrmActivation
         '
         Me.Label3.Location = New System.Drawing.Point(10, 18)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(410, 32)
+        Me.Label3.Size = New System.Drawing.Size(410, 36)
         Me.Label3.TabIndex = 0
-        Me.Label3.Text = "This copy is not activated. It runs as a trial version: at most 10 records can be saved in each of customers, walk-in customers, invoices, products, purchase orders and sales orders."
+        Me.Label3.Text = "This copy is not activated and runs as a trial version: at most 10 records of each kind can be saved."
         '
         'Button2
         '
@@ -181,8 +181,7 @@ Partial Class FrmActivation
         'FrmActivation
         '
         Me.AcceptButton = Me.Button3
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(454, 300)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.GroupBox1)

@@ -626,12 +626,15 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
+    ''' Mono lays out no docked control of an AutoSize form, which leaves the MDI client area at one
+    ''' pixel and hides every child window; the main window is maximized and needs no auto size.
     ''' Mono's DataGridView throws while it binds a grid whose columns size to their cells (AllCells,
     ''' DisplayedCells, ...), because the new-record row has no cells yet. The grids of every child
     ''' window therefore bind with fixed columns and size them to their cells once each binding is
     ''' complete.
     ''' </summary>
-    Private Sub Main_MdiClientGrids(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Main_MonoLayout(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.AutoSize = False
         For Each Ctl As Control In Me.Controls
             If TypeOf Ctl Is MdiClient Then AddHandler Ctl.ControlAdded, Sub(s As Object, c As ControlEventArgs) SizeGridsAfterBinding(c.Control)
         Next

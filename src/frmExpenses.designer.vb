@@ -234,14 +234,13 @@ Partial Class frmExpenses
         Me.panExp.ForeColor = System.Drawing.Color.Navy
         Me.panExp.Location = New System.Drawing.Point(398, 4)
         Me.panExp.Name = "panExp"
-        Me.panExp.Size = New System.Drawing.Size(386, 262)
+        Me.panExp.Size = New System.Drawing.Size(386, 226)
         Me.panExp.TabIndex = 1
-        Me.panExp.Visible = False
         '
         'Label41
         '
         Me.Label41.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label41.Location = New System.Drawing.Point(6, 230)
+        Me.Label41.Location = New System.Drawing.Point(6, 193)
         Me.Label41.Name = "Label41"
         Me.Label41.Size = New System.Drawing.Size(372, 28)
         Me.Label41.TabIndex = 13
@@ -251,7 +250,7 @@ Partial Class frmExpenses
         '
         Me.lblRemainpaid.AutoSize = True
         Me.lblRemainpaid.ForeColor = System.Drawing.Color.Maroon
-        Me.lblRemainpaid.Location = New System.Drawing.Point(304, 210)
+        Me.lblRemainpaid.Location = New System.Drawing.Point(304, 174)
         Me.lblRemainpaid.Name = "lblRemainpaid"
         Me.lblRemainpaid.Size = New System.Drawing.Size(14, 13)
         Me.lblRemainpaid.TabIndex = 12
@@ -261,7 +260,7 @@ Partial Class frmExpenses
         '
         Me.lblpaid.AutoSize = True
         Me.lblpaid.ForeColor = System.Drawing.Color.Maroon
-        Me.lblpaid.Location = New System.Drawing.Point(304, 190)
+        Me.lblpaid.Location = New System.Drawing.Point(304, 156)
         Me.lblpaid.Name = "lblpaid"
         Me.lblpaid.Size = New System.Drawing.Size(14, 13)
         Me.lblpaid.TabIndex = 11
@@ -270,7 +269,7 @@ Partial Class frmExpenses
         'Label44
         '
         Me.Label44.AutoSize = True
-        Me.Label44.Location = New System.Drawing.Point(196, 210)
+        Me.Label44.Location = New System.Drawing.Point(196, 174)
         Me.Label44.Name = "Label44"
         Me.Label44.Size = New System.Drawing.Size(97, 13)
         Me.Label44.TabIndex = 10
@@ -279,7 +278,7 @@ Partial Class frmExpenses
         'Label43
         '
         Me.Label43.AutoSize = True
-        Me.Label43.Location = New System.Drawing.Point(196, 190)
+        Me.Label43.Location = New System.Drawing.Point(196, 156)
         Me.Label43.Name = "Label43"
         Me.Label43.Size = New System.Drawing.Size(88, 13)
         Me.Label43.TabIndex = 9
@@ -289,7 +288,7 @@ Partial Class frmExpenses
         '
         Me.Label15.AutoSize = True
         Me.Label15.ForeColor = System.Drawing.Color.Maroon
-        Me.Label15.Location = New System.Drawing.Point(100, 210)
+        Me.Label15.Location = New System.Drawing.Point(100, 174)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(14, 13)
         Me.Label15.TabIndex = 8
@@ -299,7 +298,7 @@ Partial Class frmExpenses
         '
         Me.Label14.AutoSize = True
         Me.Label14.ForeColor = System.Drawing.Color.Maroon
-        Me.Label14.Location = New System.Drawing.Point(100, 190)
+        Me.Label14.Location = New System.Drawing.Point(100, 156)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(14, 13)
         Me.Label14.TabIndex = 7
@@ -308,7 +307,7 @@ Partial Class frmExpenses
         'Label13
         '
         Me.Label13.AutoSize = True
-        Me.Label13.Location = New System.Drawing.Point(6, 210)
+        Me.Label13.Location = New System.Drawing.Point(6, 174)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(66, 13)
         Me.Label13.TabIndex = 6
@@ -317,7 +316,7 @@ Partial Class frmExpenses
         'Label12
         '
         Me.Label12.AutoSize = True
-        Me.Label12.Location = New System.Drawing.Point(6, 190)
+        Me.Label12.Location = New System.Drawing.Point(6, 156)
         Me.Label12.Name = "Label12"
         Me.Label12.Size = New System.Drawing.Size(59, 13)
         Me.Label12.TabIndex = 5
@@ -331,17 +330,17 @@ Partial Class frmExpenses
         Me.gridEmpExpenses.BackgroundColor = System.Drawing.Color.White
         Me.gridEmpExpenses.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.gridEmpExpenses.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.gridEmpExpenses.Location = New System.Drawing.Point(6, 44)
+        Me.gridEmpExpenses.Location = New System.Drawing.Point(6, 42)
         Me.gridEmpExpenses.MultiSelect = False
         Me.gridEmpExpenses.Name = "gridEmpExpenses"
         Me.gridEmpExpenses.RowHeadersWidth = 24
-        Me.gridEmpExpenses.Size = New System.Drawing.Size(372, 138)
+        Me.gridEmpExpenses.Size = New System.Drawing.Size(372, 108)
         Me.gridEmpExpenses.TabIndex = 4
         '
         'rbP
         '
         Me.rbP.AutoSize = True
-        Me.rbP.Location = New System.Drawing.Point(100, 22)
+        Me.rbP.Location = New System.Drawing.Point(100, 20)
         Me.rbP.Name = "rbP"
         Me.rbP.Size = New System.Drawing.Size(88, 17)
         Me.rbP.TabIndex = 3
@@ -352,7 +351,7 @@ Partial Class frmExpenses
         '
         Me.rbA.AutoSize = True
         Me.rbA.Checked = True
-        Me.rbA.Location = New System.Drawing.Point(8, 22)
+        Me.rbA.Location = New System.Drawing.Point(8, 20)
         Me.rbA.Name = "rbA"
         Me.rbA.Size = New System.Drawing.Size(67, 17)
         Me.rbA.TabIndex = 2
@@ -921,7 +920,7 @@ Partial Class frmExpenses
         Me.Panel1.Controls.Add(Me.Label52)
         Me.Panel1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Panel1.ForeColor = System.Drawing.Color.Navy
-        Me.Panel1.Location = New System.Drawing.Point(398, 6)
+        Me.Panel1.Location = New System.Drawing.Point(398, 4)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(386, 44)
         Me.Panel1.TabIndex = 10
@@ -951,9 +950,9 @@ Partial Class frmExpenses
         Me.GroupBox3.Controls.Add(Me.TabControl1)
         Me.GroupBox3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GroupBox3.ForeColor = System.Drawing.Color.Navy
-        Me.GroupBox3.Location = New System.Drawing.Point(398, 54)
+        Me.GroupBox3.Location = New System.Drawing.Point(398, 52)
         Me.GroupBox3.Name = "GroupBox3"
-        Me.GroupBox3.Size = New System.Drawing.Size(386, 170)
+        Me.GroupBox3.Size = New System.Drawing.Size(386, 176)
         Me.GroupBox3.TabIndex = 11
         Me.GroupBox3.TabStop = False
         Me.GroupBox3.Text = "Graphs"
@@ -965,7 +964,7 @@ Partial Class frmExpenses
         Me.TabControl1.Location = New System.Drawing.Point(8, 18)
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.SelectedIndex = 0
-        Me.TabControl1.Size = New System.Drawing.Size(370, 144)
+        Me.TabControl1.Size = New System.Drawing.Size(370, 150)
         Me.TabControl1.TabIndex = 0
         '
         'tabPerM
@@ -981,7 +980,7 @@ Partial Class frmExpenses
         Me.tabPerM.Location = New System.Drawing.Point(4, 22)
         Me.tabPerM.Name = "tabPerM"
         Me.tabPerM.Padding = New System.Windows.Forms.Padding(3)
-        Me.tabPerM.Size = New System.Drawing.Size(362, 118)
+        Me.tabPerM.Size = New System.Drawing.Size(362, 124)
         Me.tabPerM.TabIndex = 0
         Me.tabPerM.Text = "Monthly"
         Me.tabPerM.UseVisualStyleBackColor = True
@@ -1068,7 +1067,7 @@ Partial Class frmExpenses
         Me.tabYear.Location = New System.Drawing.Point(4, 22)
         Me.tabYear.Name = "tabYear"
         Me.tabYear.Padding = New System.Windows.Forms.Padding(3)
-        Me.tabYear.Size = New System.Drawing.Size(362, 118)
+        Me.tabYear.Size = New System.Drawing.Size(362, 124)
         Me.tabYear.TabIndex = 1
         Me.tabYear.Text = "Yearly"
         Me.tabYear.UseVisualStyleBackColor = True

@@ -43,6 +43,7 @@ Partial Class frmGenetic
         '
         'grdGenetic
         '
+        Me.grdGenetic.AllowUserToAddRows = False
         Me.grdGenetic.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.grdGenetic.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.grdGenetic.Location = New System.Drawing.Point(10, 96)

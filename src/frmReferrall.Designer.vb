@@ -43,6 +43,7 @@ Partial Class frmReferrall
         '
         'grdDisease
         '
+        Me.grdDisease.AllowUserToAddRows = False
         Me.grdDisease.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.grdDisease.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.grdDisease.Location = New System.Drawing.Point(10, 96)

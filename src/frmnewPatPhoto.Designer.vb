@@ -397,7 +397,6 @@ Partial Class frmnewPatPhoto
         '
         'GroupBox2
         '
-        Me.GroupBox2.Controls.Add(Me.cmdprint)
         Me.GroupBox2.Controls.Add(Me.cmbSePatient)
         Me.GroupBox2.Controls.Add(Me.Label5)
         Me.GroupBox2.Controls.Add(Me.txtSePatient)
@@ -413,10 +412,10 @@ Partial Class frmnewPatPhoto
         '
         'cmdprint
         '
-        Me.cmdprint.Location = New System.Drawing.Point(439, 21)
+        Me.cmdprint.Location = New System.Drawing.Point(224, 185)
         Me.cmdprint.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.cmdprint.Name = "cmdprint"
-        Me.cmdprint.Size = New System.Drawing.Size(98, 19)
+        Me.cmdprint.Size = New System.Drawing.Size(104, 23)
         Me.cmdprint.TabIndex = 34
         Me.cmdprint.Text = "Print"
         Me.cmdprint.UseVisualStyleBackColor = True
@@ -648,6 +647,7 @@ Partial Class frmnewPatPhoto
         Me.Controls.Add(Me.cmdimport)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.cmdSlide)
+        Me.Controls.Add(Me.cmdprint)
         Me.Controls.Add(Me.GroupBox3)
         Me.Controls.Add(Me.GroupBox2)
         Me.Controls.Add(Me.cmdDelete)

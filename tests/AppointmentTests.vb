@@ -178,10 +178,8 @@ Public Class AppointmentTests
             Assert.Contains(" Follow Up Calls ", main.PN.TitleText)
             Assert.EndsWith(" click here to show Reminders", main.PN.TitleText)
             Dim popup = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.GetType().DeclaringType Is GetType(PopupNotifier) AndAlso f.Visible)
-            Console.WriteLine("DBG popups=" & Application.OpenForms.Cast(Of Form)().Count(Function(f) f.GetType().DeclaringType Is GetType(PopupNotifier)))
-            Console.WriteLine("DBG boxes=" & Answered(Sub() GetType(Control).GetMethod("OnMouseUp", BindingFlags.Instance Or BindingFlags.NonPublic) _
-                         .Invoke(popup, {New MouseEventArgs(MouseButtons.Left, 1, popup.Width \ 2, popup.Height \ 2, 0)})))
-            Console.WriteLine("DBG rem=" & MyProject.Forms.FrmReminder.Visible & " " & (MyProject.Forms.FrmReminder.MdiParent Is main))
+            Answered(Sub() GetType(Control).GetMethod("OnMouseUp", BindingFlags.Instance Or BindingFlags.NonPublic) _
+                         .Invoke(popup, {New MouseEventArgs(MouseButtons.Left, 1, popup.Width \ 2, popup.Height \ 2, 0)}))
             Assert.True(MyProject.Forms.FrmReminder.Visible)
             Assert.Same(main, MyProject.Forms.FrmReminder.MdiParent)
         Finally

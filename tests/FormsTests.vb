@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports DordaNix.My
 Imports Xunit
 
 ''' <summary>
@@ -8,17 +9,14 @@ Imports Xunit
 ''' </summary>
 Public Class FormsTests
 
-    ''' <summary>
-    ''' What frmLogin leaves behind for the admin: the rights flags, All_Doctors and allEmp.
-    ''' </summary>
+    ''' <summary>Logs in as the shipped admin through frmLogin, on a fresh copy of the database.</summary>
     Private Shared Sub LogIn()
         TestDb.UseCopy()
-        State()
-        cmd.CommandText = "Select empId from Rights where rightsId = 1"
-        EmpId = CInt(cmd.ExecuteScalar)
-        GetRights()
-        Doctors_Ava.allEmp = ""
-        Doctors_Ava.AvailableDoc()
+        Dim login = MyProject.Forms.frmLogin
+        login.Show()
+        login.txtLoginName.Text = "admin"
+        login.txtPassword.Text = "admin"
+        Answering(Sub() login.cmdLogin.PerformClick())
     End Sub
 
     Private Shared Function Scalar(ByVal sql As String) As Object
@@ -36,7 +34,7 @@ Public Class FormsTests
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Modal Then
+                                   If f.GetType().Name = "MessageBoxForm" Then
                                        Dim fld = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                        shown.Add(If(fld Is Nothing, f.Text, CStr(fld.GetValue(f))))
                                        f.DialogResult = DialogResult.Yes
@@ -56,7 +54,7 @@ Public Class FormsTests
     <Fact>
     Public Sub AppointmentInfo_BooksAWalkInCustomer()
         LogIn()
-        Dim f = My.Forms.FrmAPP_Info
+        Dim f = MyProject.Forms.FrmAPP_Info
         f.Show()
         Answering(Sub() SelectCombo(f.cmbDoctor, EmpId, ""))
         f.CmbFrom.SelectedIndex = 1
@@ -74,9 +72,9 @@ Public Class FormsTests
     <Fact>
     Public Sub AppointmentInfo_CustomerSearchPicksTheCustomer()
         LogIn()
-        Scalar("insert into PATIENT_DETAILS(patient_firstname,patient_lastname,patient_mobile,patient_doctor,Pet_Owner_SP) values('Zelda','Quinn','0777',1,0)")
+        Scalar("insert into PATIENT_DETAILS(patient_firstname,patient_lastname,patient_mobile,patient_doctor,Pet_Owner_SP) values('Zelda','Quinn','0777',"& EmpId & ",0)")
         Dim id = CInt(Scalar("Select max(patientId) from PATIENT_DETAILS"))
-        Dim f = My.Forms.FrmAPP_Info
+        Dim f = MyProject.Forms.FrmAPP_Info
         f.Show()
         f.cmbpn.SelectedIndex = 0
         f.txtPatient.Text = "Zel"
@@ -95,7 +93,7 @@ Public Class FormsTests
         LogIn()
         Scalar("insert into PATIENT_DETAILS(patient_firstname,patient_lastname,patient_doctor,Pet_Owner_SP) values('Alice','Stone'," & EmpId & ",0)")
         Scalar("insert into PATIENT_DETAILS(patient_firstname,patient_lastname,patient_doctor,Pet_Owner_SP) values('Bob','Stone'," & EmpId & ",0)")
-        Dim f = My.Forms.frmPatFile
+        Dim f = MyProject.Forms.frmPatFile
         f.Show()
         Assert.Equal(2, f.gridPatient.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
 
@@ -114,7 +112,7 @@ Public Class FormsTests
     Public Sub SalesOrder_SavedFromDispense()
         LogIn()
         Scalar("insert into Products(Item_Name,Retail_Price,Item_Price,Quantity,Date_Created) values('Soap',2.5,1,20,'2024-01-01 00:00:00')")
-        Dim f = My.Forms.frmDispense
+        Dim f = MyProject.Forms.frmDispense
         f.Show()
         Dim productId = CInt(Scalar("Select max(Product_Id) from Products"))
         SelectCombo(f.cmbProduct, productId, "")
@@ -132,7 +130,7 @@ Public Class FormsTests
     <Fact>
     Public Sub EmployeesStaff_AddsAnEmployee()
         LogIn()
-        Dim f = My.Forms.frmDoctorStuff
+        Dim f = MyProject.Forms.frmDoctorStuff
         f.Show()
         f.cmbTitle.SelectedIndex = 1
         f.txtFirstname.Text = "Nora"

@@ -58,6 +58,8 @@ Public Class ReportTests
         TestDb.UseCopy()
         Dim photo = Path.GetTempFileName()
         File.WriteAllBytes(photo, New Byte() {1, 2, 3, 4})
+        ' The search box with the print button follows the logged-in user's search right.
+        MRights.emp_Search = True
         MyProject.Forms.frmPatFile.Show()
         MainModule.State()
         MainModule.cmd.CommandText = "INSERT INTO PATIENT_DETAILS (patient_firstname, patient_image) VALUES (?, ?)"

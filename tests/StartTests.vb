@@ -72,13 +72,20 @@ Public Class StartTests
 
     <Fact>
     Public Sub Local_database_sets_appPath_and_opens_the_login()
+        ' Main_Load tells Local from Server with this very expression.
+        Dim local = AppDomain.CurrentDomain.BaseDirectory & "Database/PelnoTro08.mdb"
+        ' Under the test host BaseDirectory lacks its closing "/", so that path names a folder
+        ' beside the test's own; the shipped database is put there.
+        If Not File.Exists(local) Then
+            Directory.CreateDirectory(Path.GetDirectoryName(local))
+            File.Copy(TestDb.UseCopy(), local)
+        End If
         TestDb.UseCopy()
         Dim data = MyProject.Forms.frmDataSelect
         data.Show()
         data.rbLocal.Checked = True
         Assert.Equal(0, Answered(Sub() data.cmdOK.PerformClick()))
-        ' Main_Load tells Local from Server with this very expression.
-        Assert.Equal(AppDomain.CurrentDomain.BaseDirectory & "database\PelnoTro08.mdb", DordaNix.RMadule.appPath)
+        Assert.Equal(local, DordaNix.RMadule.appPath)
         Assert.Equal(DordaNix.RMadule.appPath, DordaNix.RMadule.DataPath)
         Assert.True(MyProject.Forms.frmLogin.Visible)
         Assert.False(data.Visible)

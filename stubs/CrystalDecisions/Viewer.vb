@@ -28,6 +28,7 @@ Namespace CrystalDecisions.Windows.Forms
             txtReport.Multiline = True
             txtReport.ReadOnly = True
             txtReport.WordWrap = False
+            txtReport.TabStop = False
             txtReport.ScrollBars = Global.System.Windows.Forms.ScrollBars.Both
             txtReport.Dock = Global.System.Windows.Forms.DockStyle.Fill
             txtReport.BackColor = Global.System.Drawing.Color.White
@@ -113,6 +114,7 @@ Namespace CrystalDecisions.Windows.Forms
             sb.AppendLine("Zoom: " & m_ZoomFactor & "%")
             If report IsNot Nothing Then AppendReport(sb, report, "")
             txtReport.Text = sb.ToString()
+            txtReport.Select(0, 0)
         End Sub
 
         Private Shared Sub AppendReport(ByVal sb As StringBuilder, ByVal report As ReportDocument, ByVal indent As String)

@@ -648,9 +648,11 @@ Namespace Global.AxMSFlexGridLib
             VBar.Visible = needV
             If needV Then
                 VBar.Minimum = mFixedRows
-                VBar.LargeChange = Math.Max(1, maxTop - mFixedRows)
+                ' The page is the rows (columns) from the last first-row on; Maximum first, as the page may not exceed the range.
+                Dim pageVBar As Integer = Math.Max(1, mCells.Count - maxTop)
+                VBar.Maximum = maxTop + pageVBar - 1
+                VBar.LargeChange = pageVBar
                 VBar.SmallChange = 1
-                VBar.Maximum = maxTop + VBar.LargeChange - 1
                 VBar.Value = mTopRow
             End If
 
@@ -660,9 +662,11 @@ Namespace Global.AxMSFlexGridLib
             HBar.Visible = needH
             If needH Then
                 HBar.Minimum = mFixedCols
-                HBar.LargeChange = Math.Max(1, maxLeft - mFixedCols)
+                ' The page is the rows (columns) from the last first-row on; Maximum first, as the page may not exceed the range.
+                Dim pageHBar As Integer = Math.Max(1, mColInfo.Count - maxLeft)
+                HBar.Maximum = maxLeft + pageHBar - 1
+                HBar.LargeChange = pageHBar
                 HBar.SmallChange = 1
-                HBar.Maximum = maxLeft + HBar.LargeChange - 1
                 HBar.Value = mLeftCol
             End If
         End Sub

@@ -268,9 +268,10 @@ Namespace Global
                 End If
             End Sub
 
+            ''' <summary>Closes the window (a hidden one would still count as an open form); Popup makes a new one.</summary>
             Private Sub HideNotice()
                 HideTimer.Stop()
-                Hide()
+                Close()
             End Sub
 
             Private Sub HideTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles HideTimer.Tick
