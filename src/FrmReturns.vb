@@ -24,7 +24,7 @@ Public Class FrmReturns
     Private Sub CmbType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbType.SelectedIndexChanged
 
         If CmbType.SelectedIndex = 0 Then
-            PurchaseGrid.DataSource = ""
+            PurchaseGrid.DataSource = Nothing
             CmbNo.Enabled = False
 
         Else

@@ -76,7 +76,7 @@ Partial Public Class frmDispense
         End If
         ' The column indexes below follow this eight-column query, where Discount sits at 4 and
         ' Paid, Balance and Date are one place to the right of ShowBalance's layout.
-        cmd.CommandText = Sql : ad.SelectCommand = cmd : ad.Fill(ds, "Paid") : GrdPay.DataSource = "" : GrdPay.DataSource = ds.Tables("Paid") : GrdPay.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
+        cmd.CommandText = Sql : ad.SelectCommand = cmd : ad.Fill(ds, "Paid") : GrdPay.DataSource = Nothing : GrdPay.DataSource = ds.Tables("Paid") : GrdPay.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         With GrdPay
             .Columns(0).Visible = False
             .Columns(1).Visible = False

@@ -387,7 +387,7 @@ Partial Public Class frmInvoice
         ad.SelectCommand = cmd
         ad.Fill(ds, "Paid")
         ' Clearing DataSource first forces the grid to rebind to the new table.
-        GrdPay.DataSource = ""
+        GrdPay.DataSource = Nothing
         GrdPay.DataSource = ds.Tables("Paid")
         GrdPay.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         ' Columns are addressed by position, so this relies on the column order of inv_payments: 2

@@ -1,5 +1,8 @@
 Imports System.IO
 
+' The tests share the program's connection, globals and default form instances, so they run one at a time.
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Points the program at a fresh copy of the shipped database, as frmDataSelect does for Local,
 ''' so that each test starts from the rows the program ships with.
