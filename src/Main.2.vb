@@ -630,8 +630,8 @@ Partial Public Class Main
     ''' pixel and hides every child window; the main window is maximized and needs no auto size.
     ''' Mono's DataGridView throws while it binds a grid whose columns size to their cells (AllCells,
     ''' DisplayedCells, ...), because the new-record row has no cells yet. The grids of every child
-    ''' window therefore bind with fixed columns and size them to their cells once each binding is
-    ''' complete.
+    ''' window therefore keep fixed columns, sized to their cells whenever such a mode is asked for
+    ''' and after each binding.
     ''' </summary>
     Private Sub Main_MonoLayout(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.AutoSize = False
@@ -643,10 +643,25 @@ Partial Public Class Main
     Friend Shared Sub SizeGridsAfterBinding(ByVal Parent As Control)
         For Each Ctl As Control In Parent.Controls
             Dim Grid As DataGridView = TryCast(Ctl, DataGridView)
-            If Grid IsNot Nothing AndAlso Grid.AutoSizeColumnsMode <> DataGridViewAutoSizeColumnsMode.None AndAlso Grid.AutoSizeColumnsMode <> DataGridViewAutoSizeColumnsMode.ColumnHeader AndAlso Grid.AutoSizeColumnsMode <> DataGridViewAutoSizeColumnsMode.Fill Then
-                Dim Mode As DataGridViewAutoSizeColumnsMode = Grid.AutoSizeColumnsMode
-                Grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
-                AddHandler Grid.DataBindingComplete, Sub() Grid.AutoResizeColumns(Mode)
+            If Grid IsNot Nothing Then
+                Dim Mode As DataGridViewAutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
+                Dim Busy As Boolean = False
+                Dim Hold As Action = Sub()
+                                         If Busy Then Exit Sub
+                                         Select Case Grid.AutoSizeColumnsMode
+                                             Case DataGridViewAutoSizeColumnsMode.None, DataGridViewAutoSizeColumnsMode.ColumnHeader, DataGridViewAutoSizeColumnsMode.Fill
+                                                 Mode = DataGridViewAutoSizeColumnsMode.None
+                                             Case Else
+                                                 Mode = Grid.AutoSizeColumnsMode
+                                                 Busy = True
+                                                 Grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
+                                                 Busy = False
+                                                 Grid.AutoResizeColumns(Mode)
+                                         End Select
+                                     End Sub
+                Hold()
+                AddHandler Grid.AutoSizeColumnsModeChanged, Sub() Hold()
+                AddHandler Grid.DataBindingComplete, Sub() If Mode <> DataGridViewAutoSizeColumnsMode.None Then Grid.AutoResizeColumns(Mode)
             End If
             SizeGridsAfterBinding(Ctl)
         Next
