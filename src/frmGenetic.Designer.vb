@@ -34,7 +34,6 @@ Partial Class frmGenetic
         Me.cmdClear = New System.Windows.Forms.Button
         Me.cmdEdit = New System.Windows.Forms.Button
         Me.Err = New System.Windows.Forms.ErrorProvider(Me.components)
-        Me.cmdPrint = New System.Windows.Forms.Button
         Me.Panel1 = New System.Windows.Forms.Panel
         CType(Me.grdGenetic, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GroupBox1.SuspendLayout()
@@ -159,17 +158,6 @@ Partial Class frmGenetic
         '
         Me.Err.ContainerControl = Me
         '
-        'cmdPrint
-        '
-        Me.cmdPrint.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmdPrint.ForeColor = System.Drawing.Color.Navy
-        Me.cmdPrint.Location = New System.Drawing.Point(290, 58)
-        Me.cmdPrint.Name = "cmdPrint"
-        Me.cmdPrint.Size = New System.Drawing.Size(51, 23)
-        Me.cmdPrint.TabIndex = 44
-        Me.cmdPrint.Text = "Print"
-        Me.cmdPrint.UseVisualStyleBackColor = True
-        '
         'Panel1
         '
         Me.Panel1.ForeColor = System.Drawing.Color.Navy
@@ -183,7 +171,6 @@ Partial Class frmGenetic
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(374, 379)
-        Me.Controls.Add(Me.cmdPrint)
         Me.Controls.Add(Me.grdGenetic)
         Me.Controls.Add(Me.cmdClose)
         Me.Controls.Add(Me.cmdDelete)
@@ -217,7 +204,6 @@ Partial Class frmGenetic
     Friend WithEvents cmdClear As System.Windows.Forms.Button
     Friend WithEvents cmdEdit As System.Windows.Forms.Button
     Friend WithEvents Err As System.Windows.Forms.ErrorProvider
-    Friend WithEvents cmdPrint As System.Windows.Forms.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
 End Class

@@ -44,7 +44,6 @@ Public Class frmGenetic
         cmdEdit.BackColor = colors.cmd_edit
         cmdClose.BackColor = colors.cmd_close
         cmdDelete.BackColor = colors.cmd_delete
-        cmdPrint.BackColor = colors.cmd_print
 
         gridView()
 
@@ -195,15 +194,6 @@ Public Class frmGenetic
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Me.Close()
-    End Sub
-
-    Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
-        ReportState()
-        Me.Cursor = Cursors.WaitCursor
-        Gs_SelectionFormula = ""
-        Gd_Report = ReportsType.Genitic
-        frmReport.Show()
-        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub txtGenetic_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtGenetic.TextChanged
