@@ -57,7 +57,7 @@ Public Class FrmActivation
         Dim isUsermnger As Boolean = False
         Dim Promotion As Integer = 70006
         Try
-            CPUId = GetCPUId()
+            CPUId = Main.GetCPUId()
             StateUP()
             If RDBasic.Checked = True Then
                 sqlUP = "SELECT Product_Id, Status, Purchase_Status, Computer_Id, Ip_address, Exp_Value FROM galderix.CA_Activation where Computer_Id = @Computer_Id and Product_Id = @Product_Id"
@@ -137,20 +137,4 @@ Public Class FrmActivation
         Me.Hide()
         Advertsment.Show()
     End Sub
-
-    ''' <summary>
-    ''' Returns the ProcessorId of the first Win32_Processor instance, as Main's GetCPUId does (that
-    ''' one is Private to Main).
-    ''' </summary>
-    Private Function GetCPUId() As String
-        Dim cpuInfo As String = String.Empty
-        Dim mc As System.Management.ManagementClass = New System.Management.ManagementClass("Win32_Processor")
-        Dim moc As System.Management.ManagementObjectCollection = mc.GetInstances()
-        For Each mo As System.Management.ManagementObject In moc
-            If cpuInfo = String.Empty Then
-                cpuInfo = mo.Properties("ProcessorId").Value.ToString()
-            End If
-        Next
-        Return cpuInfo
-    End Function
 End Class

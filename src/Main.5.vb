@@ -289,7 +289,7 @@ Partial Public Class Main
     ''' Returns the ProcessorId of the first Win32_Processor instance, or an empty string when WMI
     ''' lists none.
     ''' </summary>
-    Private Function GetCPUId() As String
+    Friend Function GetCPUId() As String
 
         Dim cpuInfo As String = String.Empty
         Dim temp As String = String.Empty
