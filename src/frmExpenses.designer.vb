@@ -326,7 +326,7 @@ Partial Class frmExpenses
         '
         Me.gridEmpExpenses.AllowUserToAddRows = False
         Me.gridEmpExpenses.AllowUserToDeleteRows = False
-        Me.gridEmpExpenses.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        Me.gridEmpExpenses.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.gridEmpExpenses.BackgroundColor = System.Drawing.Color.White
         Me.gridEmpExpenses.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.gridEmpExpenses.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
