@@ -234,7 +234,7 @@ Partial Public Class frmDispense
             ds.Tables.Add(dt)
             ' The schema is written under database in the application folder. If that folder is
             ' missing or not writable, this throws before the report opens.
-            ds.WriteXmlSchema(AppDomain.CurrentDomain.BaseDirectory() + "\database\DSphoto.xsd")
+            ds.WriteXmlSchema(AppDomain.CurrentDomain.BaseDirectory() + "/Database/DSphoto.xsd")
             Dim rpt As New crptDespence_info
             ' Only the crpttest subreport receives the logo dataset. The main report reads its
             ' tables through the logon info below.

@@ -193,14 +193,14 @@ Partial Public Class frmPatFile
             ' record is still saved. An existing file at ImagePath is overwritten.
             Try
                 If Path = "" Then
-                    If Not System.IO.Directory.Exists(patpath & "Images\PatPhoto") Then
-                        System.IO.Directory.CreateDirectory(patpath & "Images\PatPhoto")
+                    If Not System.IO.Directory.Exists(patpath & "Images/PatPhoto") Then
+                        System.IO.Directory.CreateDirectory(patpath & "Images/PatPhoto")
                     End If
                 Else
 
 
-                    If System.IO.Directory.Exists(Path & "\PatPhoto") = False Then
-                        System.IO.Directory.CreateDirectory(Path & "\PatPhoto")
+                    If System.IO.Directory.Exists(Path & "/PatPhoto") = False Then
+                        System.IO.Directory.CreateDirectory(Path & "/PatPhoto")
                     End If
                 End If
                 System.IO.File.Copy(ofdPatientPhoto.FileName, ImagePath, True)

@@ -176,27 +176,27 @@ Partial Public Class frmPatFile
             ImagePath = ofdPatientPhoto.FileName
             ' FileName stays empty when the dialog is cancelled, and nothing changes then.
             If ImagePath = "" Then Exit Sub
-            imgname = ImagePath.Substring(ImagePath.LastIndexOf("\"))
+            imgname = ImagePath.Substring(ImagePath.LastIndexOfAny("\/".ToCharArray))
             pbPatient.ImageLocation = ofdPatientPhoto.FileName
             Dim SubPath As Object
 
             ' When the database is not in its default place under the application folder, images
             ' are placed two levels above the .mdb file. For example,
             ' "D:\Data\database\PelnoTro08.mdb" gives "D:\Data\Images\PatPhoto\<photo>".
-            If appPath <> AppDomain.CurrentDomain.BaseDirectory & "database\PelnoTro08.mdb" Then
-                SubPath = Split(appPath, "\")
+            If appPath <> AppDomain.CurrentDomain.BaseDirectory & "Database/PelnoTro08.mdb" Then
+                SubPath = appPath.Split("\/".ToCharArray)
                 For i As Integer = 0 To SubPath.Length - 3
 
                     ' Empty segments come from a leading "\\" network path and are kept as
                     ' backslashes. So "\\srv\share\database\x.mdb" yields "\\srv\share\".
                     If SubPath(i) = "" Then
-                        Path += "\"
+                        Path += "/"
                     Else
-                        Path = Path & SubPath(i) & "\"
+                        Path = Path & SubPath(i) & "/"
                     End If
 
                 Next
-                SubPath = Split(ImagePath, "\")
+                SubPath = ImagePath.Split("\/".ToCharArray)
                 ImagePath = ""
                 Dim photoName As String
                 photoName = SubPath(SubPath.Length - 1)
@@ -205,9 +205,9 @@ Partial Public Class frmPatFile
                 Path += "Images"
                 ' Only the destination path is computed here; the picture box still shows the file
                 ' that was picked.
-                ImagePath = Path & "\PatPhoto\" & photoName
+                ImagePath = Path & "/PatPhoto/" & photoName
             Else
-                ImagePath = patpath & "Images\PatPhoto" & imgname
+                ImagePath = patpath & "Images/PatPhoto" & imgname
             End If
 
         Catch ex As Exception

@@ -280,7 +280,7 @@ Partial Public Class frmPatFile
         ' A stored value of "0" or an empty value means no photo, so the placeholder image is
         ' used.
         If st = "0" Or st = "" Then
-            st = AppDomain.CurrentDomain.BaseDirectory & "\Images\null.jpg"
+            st = AppDomain.CurrentDomain.BaseDirectory & "/Images/null.jpg"
         End If
         'add base dircotry to image file in data base
         If st = "Images\PatPhoto\man.jpg" Or st = "Images\PatPhoto\female photo.jpg" Then
@@ -292,7 +292,7 @@ Partial Public Class frmPatFile
         Catch ex As Exception
             ' If the file cannot be opened, for example because it is missing, the placeholder is
             ' used so the report still gets an image.
-            fs = New FileStream(AppDomain.CurrentDomain.BaseDirectory & "\Images\null.jpg", FileMode.Open, FileAccess.Read)
+            fs = New FileStream(AppDomain.CurrentDomain.BaseDirectory & "/Images/null.jpg", FileMode.Open, FileAccess.Read)
         End Try
 
         'Begin reading the image with a BinaryReader
@@ -315,7 +315,7 @@ Partial Public Class frmPatFile
         fs = Nothing
         Dim ds As New DataSet
         ds.Tables.Add(dt)
-        ds.WriteXmlSchema(AppDomain.CurrentDomain.BaseDirectory & "\database\DSphoto.xsd")
+        ds.WriteXmlSchema(AppDomain.CurrentDomain.BaseDirectory & "/Database/DSphoto.xsd")
         Me.Cursor = Cursors.WaitCursor
         ' rpt is declared As Object, so OpenSubreport and Database are resolved at run time.
         Dim rpt As Object = New crptPatientInfo()
