@@ -109,8 +109,8 @@ Public Class frmnewPatPhoto
     ''' </summary>
     Private Function IsInCustomerPhotoFolder(ByVal doctor As Integer) As Boolean
         Try
-            Dim baseDir As String = System.IO.Path.GetFullPath(pathpat & "images\CGPhoto\'" & doctor & "'\")
-            Dim folder As String = System.IO.Path.GetFullPath(pathpat & "images\CGPhoto\'" & doctor & "'\" & TextBox1.Text)
+            Dim baseDir As String = System.IO.Path.GetFullPath(pathpat & "images/CGPhoto/'" & doctor & "'/")
+            Dim folder As String = System.IO.Path.GetFullPath(pathpat & "images/CGPhoto/'" & doctor & "'/" & TextBox1.Text)
             ' The length test rejects empty text, which resolves to the employee folder itself.
             Return folder.Length > baseDir.Length AndAlso folder.StartsWith(baseDir, StringComparison.OrdinalIgnoreCase)
         Catch ex As Exception
@@ -162,18 +162,18 @@ Public Class frmnewPatPhoto
         ' its last two segments. "D:\data\database\PelnoTro08.mdb" gives "D:\data\".
         ' "\\srv\share\db\x.mdb" splits with two leading empty parts, each turned back into "\",
         ' giving "\\srv\share\".
-        If appPath <> AppDomain.CurrentDomain.BaseDirectory & "database\PelnoTro08.mdb" Then
+        If appPath <> AppDomain.CurrentDomain.BaseDirectory & "Database/PelnoTro08.mdb" Then
             Dim str As Object
-            str = Split(appPath, "\")
+            str = appPath.Split("\/".ToCharArray)
             Dim MainstrPath As String = ""
 
             ' This loop uses the class field i, the same counter GetIndexofImg uses. ClearME below
             ' resets it to 0 through ClearList.
             For i = 0 To str.Length - 3
                 If str(i) = "" Then
-                    MainstrPath &= "\"
+                    MainstrPath &= "/"
                 Else
-                    MainstrPath &= str(i) & "\"
+                    MainstrPath &= str(i) & "/"
                 End If
             Next
             pathpat = MainstrPath
@@ -287,8 +287,8 @@ Public Class frmnewPatPhoto
             If Not IsInCustomerPhotoFolder(GetItemData(Me.cmbdoctor)) Then Throw New System.IO.DirectoryNotFoundException()
             ' GetFiles counts files only. A folder holding only subfolders passes this test, and
             ' the non-recursive Delete then throws into the Catch.
-            If System.IO.Directory.GetFiles(pathpat & "images\CGPhoto\'" & GetItemData(Me.cmbdoctor) & "'\" & TextBox1.Text).Length = 0 Then
-                System.IO.Directory.Delete(pathpat & "images\CGPhoto\'" & GetItemData(Me.cmbdoctor) & "'\" & TextBox1.Text)
+            If System.IO.Directory.GetFiles(pathpat & "images/CGPhoto/'" & GetItemData(Me.cmbdoctor) & "'/" & TextBox1.Text).Length = 0 Then
+                System.IO.Directory.Delete(pathpat & "images/CGPhoto/'" & GetItemData(Me.cmbdoctor) & "'/" & TextBox1.Text)
 
                 State()
                 Sql = "delete from Rxphotos where rxid=" & rxid
@@ -303,7 +303,7 @@ Public Class frmnewPatPhoto
 
             Else
                 MsgBox("can not delete this folder,must empty the folder", , msgTitle)
-                System.Diagnostics.Process.Start(pathpat & "images\CGPhoto\'" & GetItemData(Me.cmbdoctor) & "'\" & TextBox1.Text)
+                System.Diagnostics.Process.Start(pathpat & "images/CGPhoto/'" & GetItemData(Me.cmbdoctor) & "'/" & TextBox1.Text)
 
             End If
 
@@ -366,7 +366,7 @@ Public Class frmnewPatPhoto
             MsgBox("The Customer already exists", MsgBoxStyle.Information, msgTitle)
             Exit Sub
         End If
-        If Not System.IO.Directory.Exists(pathpat & "images\CGPhoto\'" & doctorid & "'\" & TextBox1.Text) Then System.IO.Directory.CreateDirectory(pathpat & "images\CGPhoto\'" & doctorid & "'\" & TextBox1.Text)
+        If Not System.IO.Directory.Exists(pathpat & "images/CGPhoto/'" & doctorid & "'/" & TextBox1.Text) Then System.IO.Directory.CreateDirectory(pathpat & "images/CGPhoto/'" & doctorid & "'/" & TextBox1.Text)
 
         ' allPathPhot is a comma-separated list of source files. A path containing a comma splits
         ' into two bad entries, and an empty list yields one empty entry whose copy fails and is
@@ -376,14 +376,14 @@ Public Class frmnewPatPhoto
         Dim strPath As String = ""
         For Each newfiles In files
             Dim str As String()
-            str = Split(newfiles, "\")
+            str = newfiles.Split("\/".ToCharArray)
             Try
 
                 ' The substring keeps the leading backslash, e.g. "C:\pics\a.jpg" gives "\a.jpg",
                 ' which is appended straight to the folder. Copy does not overwrite, so a file
                 ' already present by that name throws and is skipped.
-                System.IO.File.Copy(newfiles, pathpat & "images\CGPhoto\'" & doctorid & "'\" & TextBox1.Text & newfiles.Substring(newfiles.LastIndexOf("\")))
-                newfiles = pathpat & "images\CGPhoto\'" & doctorid & "'\" & TextBox1.Text & newfiles.Substring(newfiles.LastIndexOf("\"))
+                System.IO.File.Copy(newfiles, pathpat & "images/CGPhoto/'" & doctorid & "'/" & TextBox1.Text & newfiles.Substring(newfiles.LastIndexOfAny("\/".ToCharArray)))
+                newfiles = pathpat & "images/CGPhoto/'" & doctorid & "'/" & TextBox1.Text & newfiles.Substring(newfiles.LastIndexOfAny("\/".ToCharArray))
                 If strPath = "" Then
                     strPath = newfiles
                 Else
@@ -399,7 +399,7 @@ Public Class frmnewPatPhoto
         State()
         ' Only Notes and the folder name have quotes doubled; the other values are numbers or the
         ' formatted date.
-        cmd.CommandText = "insert into Rxphotos(patientId,Photo_dt,Notes,photopath,doctorid)values('" & Sepatientid & "','" & Format(dtpDate.Value, LocalFormat) & "','" & Replace(Trim(txtNotes.Text), "'", "''") & "','" & pathpat & "images\CGphoto\" & doctorid & "\" & Replace(TextBox1.Text, "'", "''") & "','" & GetItemData(Me.cmbdoctor) & "')" 'For New Recod
+        cmd.CommandText = "insert into Rxphotos(patientId,Photo_dt,Notes,photopath,doctorid)values('" & Sepatientid & "','" & Format(dtpDate.Value, LocalFormat) & "','" & Replace(Trim(txtNotes.Text), "'", "''") & "','" & pathpat & "images/CGphoto/" & doctorid & "/" & Replace(TextBox1.Text, "'", "''") & "','" & GetItemData(Me.cmbdoctor) & "')" 'For New Recod
         cmd.ExecuteNonQuery()
         MsgBox(msgSuccess, MsgBoxStyle.OkOnly, msgTitle)
         ClearME()
@@ -437,18 +437,18 @@ Public Class frmnewPatPhoto
             Exit Sub
         End If
 
-        If Not System.IO.Directory.Exists(Me.pathpat & "images\CGPhoto\'" & GetItemData(Me.cmbdoctor) & "'\'" & TextBox1.Text) Then System.IO.Directory.CreateDirectory(Me.pathpat & "images\CGPhoto\'" & GetItemData(Me.cmbdoctor) & "'\" & TextBox1.Text)
+        If Not System.IO.Directory.Exists(Me.pathpat & "images/CGPhoto/'" & GetItemData(Me.cmbdoctor) & "'/'" & TextBox1.Text) Then System.IO.Directory.CreateDirectory(Me.pathpat & "images/CGPhoto/'" & GetItemData(Me.cmbdoctor) & "'/" & TextBox1.Text)
 
         Dim files As Object = Split(allPathPhot, ",")
         Dim newfiles As String
         Dim strPath As String = ""
         For Each newfiles In files
             Dim str As String()
-            str = Split(newfiles, "\")
+            str = newfiles.Split("\/".ToCharArray)
             Try
 
-                System.IO.File.Copy(newfiles, Me.pathpat & "images\CGPhoto\'" & GetItemData(Me.cmbdoctor) & "'\" & TextBox1.Text & newfiles.Substring(newfiles.LastIndexOf("\")))
-                newfiles = Me.pathpat & "images\CGPhoto\'" & GetItemData(Me.cmbdoctor) & "'\" & TextBox1.Text & newfiles.Substring(newfiles.LastIndexOf("\"))
+                System.IO.File.Copy(newfiles, Me.pathpat & "images/CGPhoto/'" & GetItemData(Me.cmbdoctor) & "'/" & TextBox1.Text & newfiles.Substring(newfiles.LastIndexOfAny("\/".ToCharArray)))
+                newfiles = Me.pathpat & "images/CGPhoto/'" & GetItemData(Me.cmbdoctor) & "'/" & TextBox1.Text & newfiles.Substring(newfiles.LastIndexOfAny("\/".ToCharArray))
                 If strPath = "" Then
                     strPath = newfiles
                 Else
@@ -461,7 +461,7 @@ Public Class frmnewPatPhoto
         State()
         ' photopath is built from the doctorid field set at grid click, while the doctorid column
         ' takes the combo's current selection.
-        Sql = "update Rxphotos set patientId='" & Sepatientid & "',Photo_dt='" & Format(dtpDate.Value, LocalFormat) & "',Notes='" & Replace(Trim(txtNotes.Text), "'", "''") & "',photopath='" & pathpat & "images\CGphoto\" & doctorid & "\" & Replace(TextBox1.Text, "'", "''") & "',doctorid=" & GetItemData(Me.cmbdoctor) & " where rxid=" & rxid 'For Editing Record
+        Sql = "update Rxphotos set patientId='" & Sepatientid & "',Photo_dt='" & Format(dtpDate.Value, LocalFormat) & "',Notes='" & Replace(Trim(txtNotes.Text), "'", "''") & "',photopath='" & pathpat & "images/CGphoto/" & doctorid & "/" & Replace(TextBox1.Text, "'", "''") & "',doctorid=" & GetItemData(Me.cmbdoctor) & " where rxid=" & rxid 'For Editing Record
         cmd.CommandText = Sql
         cmd.ExecuteNonQuery()
         MsgBox(msgEdited, MsgBoxStyle.OkOnly, msgTitle)
@@ -510,7 +510,7 @@ Public Class frmnewPatPhoto
             Exit Sub
         End If
         Try
-            System.Diagnostics.Process.Start(pathpat & "images\CGPhoto\'" & GetItemData(Me.cmbdoctor) & "'\" & TextBox1.Text)
+            System.Diagnostics.Process.Start(pathpat & "images/CGPhoto/'" & GetItemData(Me.cmbdoctor) & "'/" & TextBox1.Text)
         Catch ex As Exception
             MsgBox("no photo to display")
         End Try
@@ -600,7 +600,7 @@ Public Class frmnewPatPhoto
             For Each f In op.FileNames
 
                 Dim filename As String = ""
-                filename = f.Substring(f.LastIndexOf("\"))
+                filename = f.Substring(f.LastIndexOfAny("\/".ToCharArray))
 
                 If allPathPhot = "" Then
                     allPathPhot = f
@@ -610,7 +610,7 @@ Public Class frmnewPatPhoto
                 If Not tmpArrPhoto = "" Then allPathPhot = tmpArrPhoto & "," & allPathPhot
 
                 ' After reversing, element 0 is the file name.
-                Dim str As String() = Split(f, "\")
+                Dim str As String() = f.Split("\/".ToCharArray)
                 System.Array.Reverse(str)
                 ' Add the file name as the key
                 Try
@@ -624,7 +624,7 @@ Public Class frmnewPatPhoto
                     ' The copy runs only when SelectedDirectory exists. Copy does not overwrite,
                     ' so an existing file name is reported in a message box.
                     If System.IO.Directory.Exists(SelectedDirectory) Then
-                        System.IO.File.Copy(f, SelectedDirectory & "\" & str(0))
+                        System.IO.File.Copy(f, SelectedDirectory & "/" & str(0))
                     End If
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
