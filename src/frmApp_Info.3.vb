@@ -449,8 +449,9 @@ ExitPoint:
             With gridResult
                 R = .CurrentCell.RowIndex
                 patientId = .Rows(R).Cells(0).Value
-                txtPatient.Text = .Rows(R).Cells(1).Value.ToString
+                ' The mobile is read first: the name's TextChanged runs PASESR, which refills the grid.
                 TxtMobile.Text = .Rows(R).Cells(4).Value.ToString
+                txtPatient.Text = .Rows(R).Cells(1).Value.ToString
             End With
             ' After the text assignment, whose TextChanged runs PASESR and shows pPoss again.
             pPoss.Visible = False

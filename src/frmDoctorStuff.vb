@@ -45,8 +45,9 @@ Partial Public Class frmDoctorStuff
 
     Private Sub frmDoctorStuff_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call FormValidate(Me)
-        dtpStartTime.Text = "# 08:00:00 AM #"
-        dtpClosingTime.Text = "# 06:00:00 PM #"
+        ' Through Value: Mono's DateTimePicker reads Text only in the picker's own format (HH:mm).
+        dtpStartTime.Value = Date.Parse("# 08:00:00 AM #")
+        dtpClosingTime.Value = Date.Parse("# 06:00:00 PM #")
         cmdClear.BackColor = colors.cmd_clear
         cmdSave.BackColor = colors.cmd_save
         cmdEdit.BackColor = colors.cmd_edit
@@ -99,8 +100,8 @@ Partial Public Class frmDoctorStuff
         TXTEmail.Text = ""
         txtNameSearch.Text = ""
         ' Same default working hours as set on form load.
-        dtpStartTime.Text = "# 08:00:00 AM #"
-        dtpClosingTime.Text = "# 06:00:00 PM #"
+        dtpStartTime.Value = Date.Parse("# 08:00:00 AM #")
+        dtpClosingTime.Value = Date.Parse("# 06:00:00 PM #")
         ' Index 1 selects the second entry, so the appointment list needs at least two items.
         cmbAppontment.SelectedIndex = 1
         ' This only moves the selection; the loop below clears the check marks.

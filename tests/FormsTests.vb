@@ -51,6 +51,16 @@ Public Class FormsTests
         Return shown
     End Function
 
+    ''' <summary>Clicks a cell of a grid as the mouse does: it becomes current, then CellClick is raised.</summary>
+    Private Shared Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal col As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(col)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(col, row)})
+    End Sub
+
+    Private Shared Function DataRows(ByVal grid As DataGridView) As List(Of DataGridViewRow)
+        Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
+    End Function
+
     <Fact>
     Public Sub AppointmentInfo_BooksAWalkInCustomer()
         LogIn()
@@ -72,20 +82,21 @@ Public Class FormsTests
     <Fact>
     Public Sub AppointmentInfo_CustomerSearchPicksTheCustomer()
         LogIn()
-        Scalar("insert into PATIENT_DETAILS(patient_firstname,patient_lastname,patient_mobile,patient_doctor,Pet_Owner_SP) values('Zelda','Quinn','0777',"& EmpId & ",0)")
-        Dim id = CInt(Scalar("Select max(patientId) from PATIENT_DETAILS"))
+        Scalar("insert into PATIENT_DETAILS(patient_firstname,patient_lastname,patient_mobile,patient_doctor,Pet_Owner_SP) values('Zelda','Quinn','0777'," & EmpId & ",0)")
         Dim f = MyProject.Forms.FrmAPP_Info
         f.Show()
-        f.cmbpn.SelectedIndex = 0
-        f.txtPatient.Text = "Zel"
-        Assert.True(f.pPoss.Visible)
-        f.gridResult.CurrentCell = f.gridResult.Rows(0).Cells(1)
-        f.gridResult.Rows(0).Cells(1).Selected = True
-        f.GetType().GetMethod("gridResult_CellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f.gridResult, New DataGridViewCellEventArgs(1, 0)})
+        Try
+            f.cmbpn.SelectedIndex = 0
+            f.txtPatient.Text = "Zel"
+            Assert.True(f.pPoss.Visible)
+            ClickCell(f.gridResult, 0, 1)
 
-        Assert.Equal(id, f.patientId)
-        Assert.Equal("0777", f.TxtMobile.Text)
-        f.Close()
+            Assert.Equal(CInt(Scalar("Select patientId from PATIENT_DETAILS where patient_firstname = 'Zelda'")), f.patientId)
+            Assert.Equal("0777", f.TxtMobile.Text)
+            Assert.False(f.pPoss.Visible)
+        Finally
+            f.Close()
+        End Try
     End Sub
 
     <Fact>
@@ -93,56 +104,66 @@ Public Class FormsTests
         LogIn()
         Scalar("insert into PATIENT_DETAILS(patient_firstname,patient_lastname,patient_doctor,Pet_Owner_SP) values('Alice','Stone'," & EmpId & ",0)")
         Scalar("insert into PATIENT_DETAILS(patient_firstname,patient_lastname,patient_doctor,Pet_Owner_SP) values('Bob','Stone'," & EmpId & ",0)")
+        MyProject.Forms.Main.PatientFileToolStripMenuItem.PerformClick()
         Dim f = MyProject.Forms.frmPatFile
-        f.Show()
-        Assert.Equal(2, f.gridPatient.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
-
-        ' Two searches in a row: the second must not keep the first one's condition.
-        For Each name In {"Ali", "Bo"}
-            f.txtSePatient.Text = name
-            f.cmdSearch.PerformClick()
-            Dim rows = f.gridPatient.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
-            Assert.Single(rows)
-            Assert.StartsWith(name, CStr(rows(0).Cells(10).Value))
-        Next
-        f.Close()
+        Try
+            Assert.Equal(2, DataRows(f.gridPatient).Count)
+            ' Two searches in a row: the second must not keep the first one's condition.
+            For Each name In {"Ali", "Bo"}
+                f.txtSePatient.Text = name
+                f.cmdSearch.PerformClick()
+                Assert.StartsWith(name, CStr(Assert.Single(DataRows(f.gridPatient)).Cells(10).Value))
+            Next
+        Finally
+            f.Close()
+        End Try
     End Sub
 
     <Fact>
     Public Sub SalesOrder_SavedFromDispense()
         LogIn()
+        Scalar("insert into PATIENT_DETAILS(patient_firstname,patient_lastname,patient_mi,patient_doctor,Pet_Owner_SP) values('Carl','Ray','',1,0)")
         Scalar("insert into Products(Item_Name,Retail_Price,Item_Price,Quantity,Date_Created) values('Soap',2.5,1,20,'2024-01-01 00:00:00')")
-        Dim f = MyProject.Forms.frmDispense
-        f.Show()
         Dim productId = CInt(Scalar("Select max(Product_Id) from Products"))
-        SelectCombo(f.cmbProduct, productId, "")
-        f.TxtAmount.Text = "4"
-        f.GetType().GetMethod("LBLAdd_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f.LBLAdd, EventArgs.Empty})
-        SelectCombo(f.cmbDoctor, EmpId, "")
-        f.txtPaid.Text = "10"
-        Answering(Sub() f.cmdSave.PerformClick())
+        MyProject.Forms.Main.DispenseToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmDispense
+        Try
+            SelectCombo(f.cmbDoctor, EmpId, "")
+            f.TextBox1.Text = "Car"
+            ClickCell(f.DataGridView1, 0, 1)
+            SelectCombo(f.cmbProduct, productId, "")
+            f.TxtAmount.Text = "4"
+            f.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.LBLAdd, New Object() {EventArgs.Empty})
+            f.txtPaid.Text = "10"
+            Answering(Sub() f.cmdSave.PerformClick())
 
-        Assert.Equal(1, CInt(Scalar("Select count(*) from Dispense where Emp_Id = " & EmpId)))
-        Assert.Equal(4, CInt(Scalar("Select Quantity from Dispense_Category where Product_Id = " & productId)))
-        f.Close()
+            Assert.Equal(1, CInt(Scalar("Select count(*) from Dispense where Emp_Id = " & EmpId)))
+            Assert.Equal(4, CInt(Scalar("Select Quantity from Dispense_Category where Product_Id = " & productId)))
+        Finally
+            f.Close()
+        End Try
     End Sub
 
     <Fact>
     Public Sub EmployeesStaff_AddsAnEmployee()
         LogIn()
+        MyProject.Forms.Main.DoctorsStuffToolStripMenuItem.PerformClick()
         Dim f = MyProject.Forms.frmDoctorStuff
-        f.Show()
-        f.cmbTitle.SelectedIndex = 1
-        f.txtFirstname.Text = "Nora"
-        f.txtLastName.Text = "Field"
-        SelectCombo(f.cmbDesignation, 0, "Admin")
-        f.CmbFrom.SelectedIndex = 1
-        f.CmbTo.SelectedIndex = f.CmbFrom.SelectedIndex
-        f.CmbWSDay.SelectedIndex = 1
-        Answering(Sub() f.cmdSave.PerformClick())
+        Try
+            f.cmbTitle.SelectedIndex = 1
+            f.txtFirstname.Text = "Nora"
+            f.txtLastName.Text = "Field"
+            SelectCombo(f.cmbDesignation, 1, "")
+            f.CmbFrom.SelectedIndex = 1
+            f.CmbTo.SelectedIndex = 1
+            f.CmbWSDay.SelectedIndex = 1
+            Answering(Sub() f.cmdSave.PerformClick())
 
-        Dim id = CInt(Scalar("Select empId from EMPLOYEES where emp_firstname = 'Nora'"))
-        Assert.EndsWith("," & id, CStr(Scalar("Select All_Doctors from Rights where rightsId = 1")))
-        f.Close()
+            Dim id = CInt(Scalar("Select empId from EMPLOYEES where emp_firstname = 'Nora'"))
+            Assert.EndsWith("," & id, CStr(Scalar("Select All_Doctors from Rights where rightsId = 1")))
+            Assert.Contains(DataRows(f.gridDoctorStuff), Function(r) CInt(r.Cells(0).Value) = id)
+        Finally
+            f.Close()
+        End Try
     End Sub
 End Class
