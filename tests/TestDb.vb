@@ -17,4 +17,39 @@ Public Module TestDb
         DordaNix.RMadule.DataPath = copy
         Return copy
     End Function
+
+    ''' <summary>
+    ''' Runs act while closing every message box it raises; returns how many there were.
+    ''' </summary>
+    Public Function Answered(ByVal act As Action) As Integer
+        Dim n As Integer = 0
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If f.GetType().Name = "MessageBoxForm" Then
+                                       n += 1
+                                       f.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return n
+    End Function
+
+    ''' <summary>
+    ''' Logs in as the shipped administrator through frmLogin, which shows Main.
+    ''' </summary>
+    Public Sub LogIn()
+        Dim login = DordaNix.My.MyProject.Forms.frmLogin
+        login.Show()
+        login.txtLoginName.Text = "admin"
+        login.txtPassword.Text = "admin"
+        Answered(Sub() login.cmdLogin.PerformClick())
+    End Sub
 End Module

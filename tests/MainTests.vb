@@ -1,0 +1,104 @@
+Imports System.IO
+Imports DordaNix.My
+
+''' <summary>
+''' Main's menu items, toolbar toggles and window arrangements, as Main joins them.
+''' </summary>
+Public Class MainTests
+
+    Private Shared Function LoggedInMain() As DordaNix.Main
+        TestDb.UseCopy()
+        TestDb.LogIn()
+        Dim main = MyProject.Forms.Main
+        TestDb.Answered(Sub() main.ToolStripMenuItem4.PerformClick())
+        Return main
+    End Function
+
+    <Fact>
+    Public Sub View_items_hide_and_show_the_toolbar_and_status_bar_and_keep_both_copies_in_step()
+        Dim main = LoggedInMain()
+        Try
+            main.ToolBarToolStripMenuItem.PerformClick()
+            Assert.False(main.ToolStrip.Visible)
+            Assert.False(main.ToolbarToolStripMenuItem1.Checked)
+            main.ToolbarToolStripMenuItem1.PerformClick()
+            Assert.True(main.ToolStrip.Visible)
+            Assert.True(main.ToolBarToolStripMenuItem.Checked)
+            main.StatusBarToolStripMenuItem1.PerformClick()
+            Assert.False(main.StatusStrip.Visible)
+            Assert.False(main.StatusBarToolStripMenuItem.Checked)
+            main.StatusBarToolStripMenuItem.PerformClick()
+            Assert.True(main.StatusStrip.Visible)
+        Finally
+            main.Hide()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Windows_menu_tiles_the_open_windows_and_Close_All_closes_them()
+        Dim main = LoggedInMain()
+        Try
+            TestDb.Answered(Sub() main.PatientFileToolStripMenuItem.PerformClick())
+            TestDb.Answered(Sub() main.ToolStripButton5.PerformClick())
+            Assert.Equal(2, main.MdiChildren.Length)
+            main.TileVerticalToolStripMenuItem.PerformClick()
+            Dim a = main.MdiChildren(0), b = main.MdiChildren(1)
+            Assert.Equal(a.Top, b.Top)
+            Assert.NotEqual(a.Left, b.Left)
+            main.TileHorizontalToolStripMenuItem.PerformClick()
+            Assert.Equal(a.Left, b.Left)
+            Assert.NotEqual(a.Top, b.Top)
+            main.ToolStripMenuItem4.PerformClick()
+            Assert.Empty(main.MdiChildren)
+        Finally
+            main.Hide()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Main_menu_copies_open_their_screens_inside_Main()
+        Dim main = LoggedInMain()
+        Dim items As New Dictionary(Of ToolStripMenuItem, String) From {
+            {main.PharmacyCategoryToolStripMenuItem, "frmPharmacyCat"}, {main.PurchaseToolStripMenuItem, "frmPurchases"},
+            {main.ProductsToolStripMenuItem, "frmProducts"}, {main.ReturnsToolStripMenuItem, "FrmReturns"},
+            {main.ProfitLossToolStripMenuItem, "FrmProfit"}, {main.EventsToolStripMenuItem, "FrmEvents"},
+            {main.BToolStripMenuItem, "frmBackup"}, {main.RestoreDataBaseToolStripMenuItem, "frmRestore"},
+            {main.GeniticToolStripMenuItem, "frmGenetic"}}
+        Try
+            For Each item In items
+                TestDb.Answered(Sub() item.Key.PerformClick())
+                Assert.Contains(main.MdiChildren, Function(f) f.Name = item.Value AndAlso f.Visible)
+            Next
+        Finally
+            TestDb.Answered(Sub() main.ToolStripMenuItem4.PerformClick())
+            main.Hide()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Options_opens_inside_Main_and_its_save_tells_Local_from_Server()
+        Dim main = LoggedInMain()
+        Try
+            TestDb.Answered(Sub() main.OptionToolStripMenuItem.PerformClick())
+            Dim options = MyProject.Forms.frmOption
+            Assert.True(options.Visible)
+            Assert.Same(main, options.MdiParent)
+            TestDb.Answered(Sub() options.cmdSave.PerformClick())
+            Assert.EndsWith("DataBase Location:Server", main.StatusStrip.Items("DatabaseLocation").Text)
+
+            ' The shipped database beside the program counts as Local.
+            Dim local = AppDomain.CurrentDomain.BaseDirectory & "Database/PelnoTro08.mdb"
+            If Not File.Exists(local) Then
+                Directory.CreateDirectory(Path.GetDirectoryName(local))
+                File.Copy(DordaNix.RMadule.appPath, local)
+            End If
+            DordaNix.RMadule.appPath = local
+            TestDb.Answered(Sub() main.OptionToolStripMenuItem.PerformClick())
+            TestDb.Answered(Sub() MyProject.Forms.frmOption.cmdSave.PerformClick())
+            Assert.EndsWith("DataBase Location:Local", main.StatusStrip.Items("DatabaseLocation").Text)
+        Finally
+            TestDb.Answered(Sub() main.ToolStripMenuItem4.PerformClick())
+            main.Hide()
+        End Try
+    End Sub
+End Class
