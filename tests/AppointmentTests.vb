@@ -8,28 +8,6 @@ Imports Mono.Data.Sqlite
 ''' </summary>
 Public Class AppointmentTests
 
-    ''' <summary>Runs act while closing every message box it raises; returns how many there were.</summary>
-    Private Shared Function Answered(ByVal act As Action) As Integer
-        Dim n As Integer = 0
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.GetType().Name = "MessageBoxForm" Then
-                                       n += 1
-                                       f.Close()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-        Return n
-    End Function
-
     Private Shared Function Sql(ByVal db As String, ByVal text As String, ParamArray values() As Object) As Object
         Using cn As New SqliteConnection("Data Source=" & db)
             cn.Open()
@@ -41,14 +19,6 @@ Public Class AppointmentTests
             End Using
         End Using
     End Function
-
-    Private Shared Sub LogIn()
-        Dim login = MyProject.Forms.frmLogin
-        login.Show()
-        login.txtLoginName.Text = "admin"
-        login.txtPassword.Text = "admin"
-        Answered(Sub() login.cmdLogin.PerformClick())
-    End Sub
 
     ''' <summary>
     ''' The admin works 09:00-12:00 in 30-minute slots with a break at 10:00, his week starts today and
@@ -71,8 +41,8 @@ Public Class AppointmentTests
     End Function
 
     Private Shared Function OpenDailyAppointments() As frmApp
-        LogIn()
-        Assert.Equal(0, Answered(Sub() MyProject.Forms.Main.DailyAppointmentsToolStripMenuItem.PerformClick()))
+        TestDb.LogIn()
+        Assert.Equal(0, TestDb.Answered(Sub() MyProject.Forms.Main.DailyAppointmentsToolStripMenuItem.PerformClick()))
         Return MyProject.Forms.frmApp
     End Function
 
@@ -91,7 +61,7 @@ Public Class AppointmentTests
                         GetType(Control).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {GetType(MouseEventArgs)}, Nothing) _
                             .Invoke(grid, {New MouseEventArgs(b, If(b = MouseButtons.None, 0, 1), p.X, p.Y, 0)})
                     End Sub
-        Return Answered(Sub()
+        Return TestDb.Answered(Sub()
                             raise("OnMouseMove", MouseButtons.None)
                             raise("OnMouseDown", MouseButtons.Left)
                             raise("OnMouseUp", MouseButtons.Left)
@@ -172,13 +142,13 @@ Public Class AppointmentTests
             pat, emp, Date.Today.ToString("yyyy-MM-dd 00:00:00"))
         ' Main's Load builds the pop-up: a fresh Main loads again.
         If MyProject.Forms.Main.IsHandleCreated Then MyProject.Forms.Main.Dispose()
-        LogIn()
+        TestDb.LogIn()
         Dim main = MyProject.Forms.Main
         Try
             Assert.Contains(" Follow Up Calls ", main.PN.TitleText)
             Assert.EndsWith(" click here to show Reminders", main.PN.TitleText)
             Dim popup = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.GetType().DeclaringType Is GetType(PopupNotifier) AndAlso f.Visible)
-            Answered(Sub() GetType(Control).GetMethod("OnMouseUp", BindingFlags.Instance Or BindingFlags.NonPublic) _
+            TestDb.Answered(Sub() GetType(Control).GetMethod("OnMouseUp", BindingFlags.Instance Or BindingFlags.NonPublic) _
                          .Invoke(popup, {New MouseEventArgs(MouseButtons.Left, 1, popup.Width \ 2, popup.Height \ 2, 0)}))
             Assert.True(MyProject.Forms.FrmReminder.Visible)
             Assert.Same(main, MyProject.Forms.FrmReminder.MdiParent)

@@ -24,24 +24,6 @@ Public Class DatabaseTests
         Return "'" & d.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "'"
     End Function
 
-    ''' <summary>Logs in as the shipped administrator, which shows the main window; message boxes are closed.</summary>
-    Private Shared Sub LogIn()
-        Dim login = MyProject.Forms.frmLogin
-        login.Show()
-        login.txtLoginName.Text = "admin"
-        login.txtPassword.Text = "admin"
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
-                                   box.Close()
-                               Next
-                           End Sub
-        t.Start()
-        login.cmdLogin.PerformClick()
-        t.Stop()
-        t.Dispose()
-    End Sub
-
     Private Shared Function Rows(ByVal grid As DataGridView) As DataRow()
         Return DirectCast(grid.DataSource, DataTable).Rows.Cast(Of DataRow)().ToArray()
     End Function
@@ -71,7 +53,7 @@ Public Class DatabaseTests
         FirstLoad = True
         ' The reminders open inside the main window, which the login shows.
         If MyProject.Forms.Main.IsHandleCreated Then MyProject.Forms.Main.Dispose()
-        LogIn()
+        TestDb.LogIn()
         Dim f As New FrmReminder()
         ' Mono's DataGridView throws when a grid sized to AllCells is bound to rows; that fault is not
         ' the database's, so these grids size plainly here.

@@ -6,25 +6,6 @@ Imports DordaNix.My
 ''' </summary>
 Public Class MissingFormsTests
 
-    ''' <summary>
-    ''' Runs act, answering Yes (or OK) to every message box it raises.
-    ''' </summary>
-    Private Shared Sub AnsweringYes(ByVal act As Action)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.Yes
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-    End Sub
-
     Private Shared Function Scalar(ByVal sql As String) As Object
         DordaNix.MainModule.State()
         DordaNix.MainModule.cmd.CommandText = sql
@@ -38,7 +19,7 @@ Public Class MissingFormsTests
         Dim backup = MyProject.Forms.frmBackup
         backup.Show()
         backup.TextBox1.Text = bk
-        AnsweringYes(Sub() backup.cmdBackup.PerformClick())
+        TestDb.Answered(Sub() backup.cmdBackup.PerformClick())
         Assert.True(File.Exists(bk))
         Assert.False(backup.Visible)
 
@@ -48,7 +29,7 @@ Public Class MissingFormsTests
         Dim restore = MyProject.Forms.frmRestore
         restore.Show()
         restore.TextBox1.Text = bk
-        AnsweringYes(Sub() restore.cmdRestore.PerformClick())
+        TestDb.Answered(Sub() restore.cmdRestore.PerformClick())
         Assert.Equal("General", Scalar("select disease_name from DISEASES where diseaseId=1"))
         Assert.False(restore.Visible)
     End Sub
@@ -61,7 +42,7 @@ Public Class MissingFormsTests
         Dim fields = MyProject.Forms.frmReferrall
         fields.Show()
         fields.txtDisease.Text = "Retail"
-        AnsweringYes(Sub() fields.cmdSave.PerformClick())
+        TestDb.Answered(Sub() fields.cmdSave.PerformClick())
         Dim id = CInt(Scalar("select diseaseId from DISEASES where disease_name='Retail'"))
         Scalar("insert into patient_diseases(patientid,diseaseid) values(77," & id & ")")
 
@@ -69,7 +50,7 @@ Public Class MissingFormsTests
         fields.grdDisease.CurrentCell = row.Cells(1)
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
             .Invoke(fields.grdDisease, New Object() {New DataGridViewCellEventArgs(1, row.Index)})
-        AnsweringYes(Sub() fields.cmdDelete.PerformClick())
+        TestDb.Answered(Sub() fields.cmdDelete.PerformClick())
 
         Assert.Equal(0, CInt(Scalar("select count(*) from DISEASES where disease_name='Retail'")))
         Assert.Equal(0, CInt(Scalar("select count(*) from patient_diseases where diseaseid=" & id)))

@@ -6,30 +6,6 @@ Imports DordaNix.My
 ''' </summary>
 Public Class StartTests
 
-    ''' <summary>
-    ''' Runs act while closing every message box it raises; returns how many there were.
-    ''' </summary>
-    Private Shared Function Answered(ByVal act As Action) As Integer
-        Dim n As Integer = 0
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.GetType().Name = "MessageBoxForm" Then
-                                       n += 1
-                                       f.Close()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-        Return n
-    End Function
-
     <Fact>
     Public Sub Login_as_admin_sets_the_user_and_opens_Main()
         TestDb.UseCopy()
@@ -37,7 +13,7 @@ Public Class StartTests
         login.Show()
         login.txtLoginName.Text = "admin"
         login.txtPassword.Text = "admin"
-        Answered(Sub() login.cmdLogin.PerformClick())
+        TestDb.Answered(Sub() login.cmdLogin.PerformClick())
         Try
             Assert.NotEqual(0, DordaNix.RMadule.EmpId)
             Assert.True(DordaNix.MRights.emp_accesrigts)
@@ -61,10 +37,10 @@ Public Class StartTests
         login.Show()
         login.txtLoginName.Text = "admin"
         login.txtPassword.Text = "wrong"
-        Assert.Equal(1, Answered(Sub() login.cmdLogin.PerformClick()))
+        Assert.Equal(1, TestDb.Answered(Sub() login.cmdLogin.PerformClick()))
         login.txtLoginName.Text = ""
         login.txtPassword.Text = "admin"
-        Assert.Equal(1, Answered(Sub() login.cmdLogin.PerformClick()))
+        Assert.Equal(1, TestDb.Answered(Sub() login.cmdLogin.PerformClick()))
         Assert.Equal(0, DordaNix.RMadule.EmpId)
         Assert.True(login.Visible)
         login.Hide()
@@ -84,7 +60,7 @@ Public Class StartTests
         Dim data = MyProject.Forms.frmDataSelect
         data.Show()
         data.rbLocal.Checked = True
-        Assert.Equal(0, Answered(Sub() data.cmdOK.PerformClick()))
+        Assert.Equal(0, TestDb.Answered(Sub() data.cmdOK.PerformClick()))
         Assert.Equal(local, DordaNix.RMadule.appPath)
         Assert.Equal(DordaNix.RMadule.appPath, DordaNix.RMadule.DataPath)
         Assert.True(MyProject.Forms.frmLogin.Visible)
@@ -101,11 +77,11 @@ Public Class StartTests
         data.Show()
         data.rbServer.Checked = True
         data.txtServerPath.Text = notDb
-        Assert.Equal(1, Answered(Sub() data.cmdOK.PerformClick()))
+        Assert.Equal(1, TestDb.Answered(Sub() data.cmdOK.PerformClick()))
         Assert.Equal(copy, DordaNix.RMadule.appPath)
         Assert.True(data.Visible)
         data.txtServerPath.Text = copy
-        Assert.Equal(0, Answered(Sub() data.cmdOK.PerformClick()))
+        Assert.Equal(0, TestDb.Answered(Sub() data.cmdOK.PerformClick()))
         Assert.Equal(copy, DordaNix.RMadule.appPath)
         Assert.False(data.Visible)
         MyProject.Forms.frmLogin.Hide()
@@ -118,7 +94,7 @@ Public Class StartTests
         Assert.Equal(DordaNix.MoSch.Version_Type.Trial, DordaNix.MoSch.MyVersion)
         Assert.True(act.GroupBox3.Visible)
         act.TxtNewSerial.Text = "ABCD-1234-EFGH-5678"
-        Assert.Equal(1, Answered(Sub() act.Button1.PerformClick()))
+        Assert.Equal(1, TestDb.Answered(Sub() act.Button1.PerformClick()))
         Assert.Equal(DordaNix.MoSch.Version_Type.Trial, DordaNix.MoSch.MyVersion)
         Assert.True(DordaNix.MoSch.ISTrial)
         Assert.True(act.Visible)

@@ -19,16 +19,16 @@ Public Module TestDb
     End Function
 
     ''' <summary>
-    ''' Runs act while closing every message box it raises; returns how many there were.
+    ''' Runs act, answering Yes (or OK) to every message box it raises; returns how many there were.
     ''' </summary>
     Public Function Answered(ByVal act As Action) As Integer
-        Dim n As Integer = 0
+        Dim seen As New List(Of Form)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.GetType().Name = "MessageBoxForm" Then
-                                       n += 1
-                                       f.Close()
+                                   If f.GetType().Name = "MessageBoxForm" AndAlso Not seen.Contains(f) Then
+                                       seen.Add(f)
+                                       f.DialogResult = DialogResult.Yes
                                    End If
                                Next
                            End Sub
@@ -39,7 +39,7 @@ Public Module TestDb
             t.Stop()
             t.Dispose()
         End Try
-        Return n
+        Return seen.Count
     End Function
 
     ''' <summary>
