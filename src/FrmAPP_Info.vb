@@ -27,6 +27,16 @@ Partial Public Class FrmAPP_Info
     Public LOADING As Boolean 'even on mistaken load
     Public patientId As Integer
     ''' <summary>
+    ''' The form is made Main's child here, before its window exists, as well as in Load: under
+    ''' Mono a form that becomes an MDI child once its window exists is still painted after it
+    ''' closes, and the program then hangs.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+        MdiParent = Main
+    End Sub
+
+    ''' <summary>
     ''' The form is kept on top after it loses focus.
     ''' </summary>
     Private Sub FrmAPP_Info_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate

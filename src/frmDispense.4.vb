@@ -376,6 +376,7 @@ Partial Public Class frmDispense
         EditPro.Clear()
         PBefor.Clear()
         PAfter.Clear()
+        PTempId.Clear()
         cmd.CommandText = "Select * from Temp_Dispense"
         Dr = cmd.ExecuteReader
         While Dr.Read

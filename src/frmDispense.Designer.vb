@@ -152,6 +152,7 @@ Partial Class frmDispense
         '
         'DispenseGrid
         '
+        Me.DispenseGrid.AllowUserToAddRows = False
         Me.DispenseGrid.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DispenseGrid.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DispenseGrid.Location = New System.Drawing.Point(4, 431)

@@ -45,6 +45,18 @@ Partial Public Class frmDispense
     Private nodesCode() As String
     Private fload5 As Integer = 0
 
+    ''' <summary>
+    ''' InitializeComponent creates the controls; the lists that follow an order's lines while it
+    ''' is edited (EditPro, PBefor, PAfter, PTempId) start empty.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+        EditPro = New ArrayList
+        PBefor = New ArrayList
+        PAfter = New ArrayList
+        PTempId = New ArrayList
+    End Sub
+
     Private Sub frmInvoice_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Normalizeall()
     End Sub

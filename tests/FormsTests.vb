@@ -111,7 +111,7 @@ Public Class FormsTests
             ' Two searches in a row: the second must not keep the first one's condition.
             For Each name In {"Ali", "Bo"}
                 f.txtSePatient.Text = name
-                f.cmdSearch.PerformClick()
+                Answering(Sub() f.cmdSearch.PerformClick())
                 Assert.StartsWith(name, CStr(Assert.Single(DataRows(f.gridPatient)).Cells(10).Value))
             Next
         Finally
@@ -153,6 +153,7 @@ Public Class FormsTests
             f.cmbTitle.SelectedIndex = 1
             f.txtFirstname.Text = "Nora"
             f.txtLastName.Text = "Field"
+            f.TXTEmail.Text = "nora@example.com"
             SelectCombo(f.cmbDesignation, 1, "")
             f.CmbFrom.SelectedIndex = 1
             f.CmbTo.SelectedIndex = 1
