@@ -222,6 +222,8 @@ Partial Public Class frmApp
                 frmAPP_Info.TxtNotes.Text = Notes
                 Dr.Close()
                 frmAPP_Info.TXTFORM = FromTemp1
+                frmAPP_Info.StrFrom = FromTemp1
+                frmAPP_Info.Dt = frmAPP_Info.DtPicker.Value
                 frmAPP_Info.CmbFrom.Text = FromTemp1
                 frmAPP_Info.CmbTo.Text = ToTemp
                 frmAPP_Info.TXTTO = ToTemp

@@ -107,6 +107,13 @@ Public Class AppointmentTests
             Assert.Equal("Ann Lee", info.txtPatient.Text)
             Assert.Equal("11:00", info.TXTFORM)
             Assert.Equal("12:00", info.TXTTO)
+
+            ' A follow-up is refused before the booked day and in the booked slot itself.
+            info.DtPicker.Value = Date.Today.AddDays(-1)
+            Assert.Equal(1, TestDb.Answered(Sub() info.CmdFollow.PerformClick()))
+            info.CmbFrom.Text = "11:00"
+            Assert.Equal(1, TestDb.Answered(Sub() info.CmdFollow.PerformClick()))
+            Assert.Equal(1, CInt(Sql(db, "select count(*) from appointments")))
         Finally
             MyProject.Forms.frmApp.Close()
         End Try
