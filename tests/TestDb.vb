@@ -8,6 +8,12 @@ Imports System.IO
 ''' so that each test starts from the rows the program ships with.
 ''' </summary>
 Public Module TestDb
+    Sub New()
+        ' Mono ends the program (Application.Exit) on an exception raised while it dispatches a window
+        ' message, such as a paint that arrives for a window a test has closed; here it is printed instead.
+        AddHandler Application.ThreadException, Sub(s, e) Console.WriteLine("Message loop: " & e.Exception.ToString())
+    End Sub
+
     Public Function UseCopy() As String
         Dim shipped = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database", "PelnoTro08.mdb")
         Dim copy = Path.Combine(Path.GetTempPath(), "dordanix-test-" & Guid.NewGuid().ToString("N") & ".mdb")
