@@ -660,7 +660,10 @@ Partial Public Class Main
                                          End Select
                                      End Sub
                 Hold()
-                AddHandler Grid.AutoSizeColumnsModeChanged, Sub() Hold()
+                ' Mono's setter raises no AutoSizeColumnsModeChanged, but it invalidates the grid; a new
+                ' binding first removes the old columns.
+                AddHandler Grid.Invalidated, Sub() If Grid.AutoSizeColumnsMode <> DataGridViewAutoSizeColumnsMode.None Then Hold()
+                AddHandler Grid.ColumnRemoved, Sub() If Grid.AutoSizeColumnsMode <> DataGridViewAutoSizeColumnsMode.None Then Hold()
                 AddHandler Grid.DataBindingComplete, Sub() If Mode <> DataGridViewAutoSizeColumnsMode.None Then Grid.AutoResizeColumns(Mode)
             End If
             SizeGridsAfterBinding(Ctl)

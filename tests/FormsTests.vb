@@ -167,4 +167,37 @@ Public Class FormsTests
             f.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Invoices_SearchThenPrintWithAndWithoutALogo()
+        LogIn()
+        Scalar("insert into PATIENT_DETAILS(patientId,patient_firstname,patient_lastname,patient_doctor,Pet_Owner_SP) values(901,'Ann','Lee'," & EmpId & ",0)")
+        Scalar("insert into invoices(inv_id,inv_number,inv_patientid,inv_doctorid,inv_date,inv_discount,Inv_Inv,inv_insid) values(901,'INV-901',901," & EmpId & ",'" & Date.Today.ToString("yyyy-MM-dd") & " 00:00:00',0,0,0)")
+        Scalar("insert into inv_amounts(inv_id,inv_amount) values(901,100)")
+        Dim logo = IO.Path.Combine(IO.Path.GetTempPath(), "dordanix-test-logo.jpg")
+        IO.File.WriteAllBytes(logo, New Byte() {1, 2, 3})
+        MyProject.Forms.Main.InvoicesToolStripMenuItem1.PerformClick()
+        Dim f = MyProject.Forms.frmInvoice
+        Try
+            ' Load already bound the grid and sized its columns to their cells; the search binds it again.
+            f.CmdSearch.PerformClick()
+            Assert.Equal("INV-901", CStr(Assert.Single(DataRows(f.gridViewInv)).Cells(0).Value))
+            ClickCell(f.gridViewInv, 0, 0)
+
+            Scalar("update setup set setup_logo='" & logo & "'")
+            f.cmdPrintInvo.PerformClick()
+            Dim shown = MyProject.Forms.frmphotoreport.CrystalReportViewer1.Controls(0).Text
+            Assert.Contains("Report: CRT_INVOICE_BRITISH (", shown)
+            Assert.Contains("{invoices.inv_number}='INV-901'", shown)
+            Assert.Contains("(3 bytes)", shown)
+            MyProject.Forms.frmphotoreport.Close()
+
+            Scalar("update setup set setup_logo='0'")
+            f.cmdPrintInvo.PerformClick()
+            Assert.IsType(Of CRT_INVOICE_BRITISH_logo)(MyProject.Forms.frmReport.rptViewer.ReportSource)
+            MyProject.Forms.frmReport.Close()
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class

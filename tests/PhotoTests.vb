@@ -1,0 +1,82 @@
+Imports System.Drawing
+Imports System.IO
+Imports System.Reflection
+Imports DordaNix.My
+Imports Mono.Data.Sqlite
+
+''' <summary>
+''' Photo Records (frmnewPatPhoto) with the database in a folder of its own, as a Server database is:
+''' the photos go to the images folder beside that Database folder.
+''' </summary>
+Public Class PhotoTests
+
+    Private Shared Function Sql(ByVal db As String, ByVal text As String, ParamArray values() As Object) As Object
+        Using cn As New SqliteConnection("Data Source=" & db)
+            cn.Open()
+            Using c As New SqliteCommand(text, cn)
+                For Each v In values
+                    c.Parameters.Add(New SqliteParameter With {.Value = v})
+                Next
+                Return c.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    Private Shared Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(1)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, row)})
+    End Sub
+
+    <Fact>
+    Public Sub Saved_photos_land_beside_the_server_database_and_are_found_again()
+        Dim root = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Dim db = Path.Combine(root, "Database", "PelnoTro08.mdb")
+        Directory.CreateDirectory(Path.GetDirectoryName(db))
+        File.Copy(TestDb.UseCopy(), db)
+        DordaNix.MainModule.cn.Close()
+        DordaNix.RMadule.appPath = db
+        DordaNix.RMadule.DataPath = db
+        Dim emp As Integer = CInt(Sql(db, "select empId from Rights where rightsId=1"))
+        Dim pat As Integer = CInt(Sql(db, "insert into PATIENT_DETAILS (Pet_Owner_SP, patient_firstname, patient_lastname, patient_doctor, patient_status) " &
+            "values (0, 'Nora', 'Vance', ?, 1); select last_insert_rowid()", emp))
+        Dim picked = {"a.png", "b.png"}.Select(Function(n) Path.Combine(root, n)).ToArray()
+        For Each p In picked
+            Using b As New Bitmap(2, 2)
+                b.Save(p, Imaging.ImageFormat.Png)
+            End Using
+        Next
+        TestDb.LogIn()
+        Dim main = MyProject.Forms.Main
+        Try
+            main.PhotoRecordsXrayToolStripMenuItem.PerformClick()
+            Dim f = MyProject.Forms.frmnewPatPhoto
+            ' What Import does with the files picked in its dialog.
+            GetType(frmnewPatPhoto).GetField("allPathPhot", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, String.Join(",", picked))
+            f.Display(picked)
+            Assert.Equal(2, f.lvImgs.Items.Count)
+            f.TextBox1.Text = "Van"
+            ClickCell(f.DataGridView1, 0)
+            SelectCombo(f.cmbdoctor, emp, "")
+            Assert.Equal(1, TestDb.Answered(Sub() f.cmdSave.PerformClick()))
+
+            Dim folder = Path.Combine(root, "images", "CGPhoto", "'" & emp & "'", "Nora Vance")
+            Assert.Equal(picked.Select(Function(p) Path.GetFileName(p)), Directory.GetFiles(folder).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n))
+            Assert.Equal(root & "/images/CGphoto/" & emp & "/Nora Vance", Sql(db, "select photopath from Rxphotos where patientId=? and doctorid=?", pat, emp))
+
+            ' The customer chosen again in the search lists the record, and Slide Show shows its photos.
+            f.txtsepat.Text = "Van"
+            ClickCell(f.gridsepat, 0)
+            f.Button2.PerformClick()
+            Assert.Equal(pat, CInt(Assert.Single(f.gridPatPhoto.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow)).Cells(0).Value))
+            ClickCell(f.gridPatPhoto, 0)
+            Assert.Equal(0, TestDb.Answered(Sub() f.cmdSlide.PerformClick()))
+            Assert.Equal(Directory.GetFiles(folder).OrderBy(Function(p) p), MyProject.Forms.frmSlide.Photos.OrderBy(Function(p) p))
+            Assert.StartsWith("1 / 2", MyProject.Forms.frmSlide.lblPhoto.Text)
+        Finally
+            main.ToolStripMenuItem4.PerformClick() ' Close All: the photo screen and the slide show
+            main.Hide()
+            TestDb.UseCopy()
+            Directory.Delete(root, True)
+        End Try
+    End Sub
+End Class
