@@ -664,7 +664,13 @@ Partial Public Class Main
                 ' binding first removes the old columns.
                 AddHandler Grid.Invalidated, Sub() If Grid.AutoSizeColumnsMode <> DataGridViewAutoSizeColumnsMode.None Then Hold()
                 AddHandler Grid.ColumnRemoved, Sub() If Grid.AutoSizeColumnsMode <> DataGridViewAutoSizeColumnsMode.None Then Hold()
-                AddHandler Grid.DataBindingComplete, Sub() If Mode <> DataGridViewAutoSizeColumnsMode.None Then Grid.AutoResizeColumns(Mode)
+                ' Sizing is left out where Mono cannot measure a cell (a tree node's Font that is Nothing).
+                AddHandler Grid.DataBindingComplete, Sub()
+                                                         Try
+                                                             If Mode <> DataGridViewAutoSizeColumnsMode.None Then Grid.AutoResizeColumns(Mode)
+                                                         Catch ex As NullReferenceException
+                                                         End Try
+                                                     End Sub
             End If
             SizeGridsAfterBinding(Ctl)
         Next

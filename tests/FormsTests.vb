@@ -200,4 +200,18 @@ Public Class FormsTests
             f.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AccessRights_ListsTheLogins()
+        LogIn()
+        MyProject.Forms.Main.AccessRightsToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmAccessRights
+        Try
+            Dim admin = Assert.Single(DataRows(f.gridEmployee))
+            Assert.Equal("admin", CStr(admin.Cells(2).Value))
+            Assert.Equal("Login Name", CStr(f.gridEmployee.Columns(2).HeaderCell.Value))
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class
