@@ -79,7 +79,7 @@ Public Class FrmEvents
         State()
         ' OleDb binds ? placeholders by position, not by name. The parameters must be added in
         ' placeholder order: name first, then notes.
-        Sql = "insert into events(ev_name,ev_alarm_date ,ev_alarm_time,ev_alarm_option,ev_notes,empid)values(?,'" & DtPicker.Value.ToShortDateString & "','" & Format(DtPTime.Value, LocalFormat) & "'," & alarm_option & ",?," & EmpId & ")"
+        Sql = "insert into events(ev_name,ev_alarm_date ,ev_alarm_time,ev_alarm_option,ev_notes,empid)values(?,'" & DtPicker.Value.ToShortDateString & "','" & DtPTime.Value.ToShortTimeString & "'," & alarm_option & ",?," & EmpId & ")"
         cmd.CommandText = Sql
         cmd.Parameters.Clear()
         cmd.Parameters.AddWithValue("@ev_name", TxtName.Text)

@@ -95,6 +95,8 @@ Public Class PatientPrescription
         If cmbPatient.SelectedIndex = 1 Then
             Frm_Enum = FormName.Prescription
             closeallButNotThis(Me, Frm_Enum, True)
+            ' The window opens outside Main's MDI area, so its grids are held as a child window's are (Mono).
+            Main.SizeGridsAfterBinding(frmPatFile)
             frmPatFile.Show()
         End If
     End Sub
@@ -103,6 +105,8 @@ Public Class PatientPrescription
         If cmbDoctor.SelectedIndex = 1 Then
             Frm_Enum = FormName.Prescription
             closeallButNotThis(Me, Frm_Enum, True)
+            ' The window opens outside Main's MDI area, so its grids are held as a child window's are (Mono).
+            Main.SizeGridsAfterBinding(frmDoctorStuff)
             frmDoctorStuff.Show()
         End If
     End Sub
@@ -444,7 +448,7 @@ Public Class PatientPrescription
         cmbPatient.Enabled = True
         cmbDoctor.SelectedIndex = 0
         cmbDoctor.Enabled = True
-        dtpDate.Text = Today.ToShortDateString
+        dtpDate.Value = Today
         CL_DateFormat(dtpDate)
         ApplyFormat(dtpDate)
         dtpDate.Enabled = True

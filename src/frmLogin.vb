@@ -83,6 +83,11 @@ Public Class frmLogin
         User_Reminder = Dr("emp_Reminder")
         User_Events = Dr("emp_events")
         Dr.Close()
+        ' The name Invoices shows under "Made By".
+        cmd.CommandText = "Select emp_firstname+' '+emp_lastname from EMPLOYEES where empId=?"
+        cmd.Parameters.AddWithValue("@empId", EmpId)
+        Employer = cmd.ExecuteScalar().ToString()
+        cmd.Parameters.Clear()
 
         GetRights()
         Doctors_Ava.AvailableDoc()

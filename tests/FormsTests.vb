@@ -183,6 +183,11 @@ Public Class FormsTests
             f.CmdSearch.PerformClick()
             Assert.Equal("INV-901", CStr(Assert.Single(DataRows(f.gridViewInv)).Cells(0).Value))
             ClickCell(f.gridViewInv, 0, 0)
+            Assert.Equal("System Administrator", f.cmbMadeBy.Text)
+            ' The customer's payments: its invoices' ids go in a list ending in a comma.
+            Scalar("insert into inv_payments(inv_id,inv_pay_pat) values(901,25)")
+            f.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.Label5, New Object() {EventArgs.Empty})
+            Assert.Equal(25.0, CDbl(Assert.Single(DataRows(f.GrdPay)).Cells("inv_pay_pat").Value))
 
             Scalar("update setup set setup_logo='" & logo & "'")
             f.cmdPrintInvo.PerformClick()
@@ -211,6 +216,23 @@ Public Class FormsTests
             Assert.Equal("admin", CStr(admin.Cells(2).Value))
             Assert.Equal("Login Name", CStr(f.gridEmployee.Columns(2).HeaderCell.Value))
         Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Products_AddNewSupplierOpensTheSupplierScreen()
+        LogIn()
+        Scalar("insert into Suppliers(sup_name,sup_country) values('Acme',1)")
+        MyProject.Forms.Main.ProductsToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmProducts
+        Try
+            ' The supplier screen opens outside Main's MDI area.
+            f.cmbSupplier.SelectedIndex = 1
+            Assert.True(MyProject.Forms.frmSupplier.Visible)
+            Assert.Single(DataRows(MyProject.Forms.frmSupplier.grdSupplier))
+        Finally
+            MyProject.Forms.frmSupplier.Close()
             f.Close()
         End Try
     End Sub

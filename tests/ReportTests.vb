@@ -38,6 +38,9 @@ Public Class ReportTests
     <Fact>
     Public Sub ProfitAndLossPrintOpensItsReportWithTheDatesAndEmployee()
         TestDb.UseCopy()
+        MainModule.State()
+        MainModule.cmd.CommandText = "INSERT INTO Purchase (Total, Tax, Discount, Date_Created, Doc_Id) VALUES (100, 10, 5, '2024-03-10 00:00:00', 1)"
+        MainModule.cmd.ExecuteNonQuery()
         MyProject.Forms.FrmProfit.Show()
         MyProject.Forms.FrmProfit.dtpFrom.Value = New Date(2024, 3, 1)
         MyProject.Forms.FrmProfit.DtpTo.Value = New Date(2024, 3, 31)
@@ -49,6 +52,9 @@ Public Class ReportTests
         Assert.Contains("Parameter DateFrom = " & CStr(New Date(2024, 3, 1)), shown)
         Assert.Contains("Parameter DateTo = " & CStr(New Date(2024, 3, 31)), shown)
         Assert.Contains("Parameter Doctor = All", shown)
+        ' For all employees the program's first view text has three ")" too many; its fallback builds the view.
+        MainModule.cmd.CommandText = "SELECT [Pharmacy Purchases] FROM Profit_Actual_Purchases"
+        Assert.Equal(104.5, CDbl(MainModule.cmd.ExecuteScalar()), 6)
         MyProject.Forms.frmReport.Close()
         MyProject.Forms.FrmProfit.Close()
     End Sub

@@ -149,14 +149,18 @@ Namespace Global.System.Data.OleDb
             Return Nest(flat, pos)
         End Function
 
-        Private Shared Function Nest(ByVal flat As List(Of Tok), ByRef pos As Integer) As List(Of Tok)
+        ''' <summary>
+        ''' Groups the tokens between brackets. A ")" without its "(" stays a plain token, so SQLite
+        ''' refuses the text as Jet does instead of running the part before it.
+        ''' </summary>
+        Private Shared Function Nest(ByVal flat As List(Of Tok), ByRef pos As Integer, Optional ByVal nested As Boolean = False) As List(Of Tok)
             Dim list As New List(Of Tok)
             While pos < flat.Count
                 Dim t As Tok = flat(pos)
                 pos += 1
                 If t.Type = TokType.Op AndAlso t.Text = "(" Then
-                    list.Add(Group(Nest(flat, pos)))
-                ElseIf t.Type = TokType.Op AndAlso t.Text = ")" Then
+                    list.Add(Group(Nest(flat, pos, True)))
+                ElseIf t.Type = TokType.Op AndAlso t.Text = ")" AndAlso nested Then
                     Return list
                 Else
                     list.Add(t)
@@ -311,6 +315,11 @@ Namespace Global.System.Data.OleDb
                         t.Text = f
                     ElseIf IsWord(t, "DELETE") AndAlso IsOp(At(list, n), "*") Then
                         list.RemoveAt(n)
+                    ElseIf IsWord(t, "IN") AndAlso At(list, n) IsNot Nothing AndAlso list(n).Type = TokType.Group Then
+                        ' The program's value lists end in a comma: IN (1,2,)
+                        Dim items As List(Of Tok) = list(n).Children
+                        Dim last As Integer = PrevIndex(items, items.Count)
+                        If last > 0 AndAlso IsOp(items(last), ",") Then items.RemoveAt(last)
                     End If
                 End If
             Next
