@@ -79,7 +79,7 @@ Partial Public Class frmInvoice
                     frmReport.Show()
                 Case "Print Qoutation"
                     Gs_SelectionFormula = "{invoices.inv_number}='" + FormulaString(Me.txtinvoice.Text) + "' and {invoices.inv_inv}=1"
-                    Gd_Report = ReportsType.INVOICE_BRITISH_logo
+                    Gd_Report = ReportsType.Qoutation_BRITISH_logo
                     frmReport.Show()
             End Select
         Else

@@ -201,6 +201,14 @@ Public Class FormsTests
             f.cmdPrintInvo.PerformClick()
             Assert.IsType(Of CRT_INVOICE_BRITISH_logo)(MyProject.Forms.frmReport.rptViewer.ReportSource)
             MyProject.Forms.frmReport.Close()
+
+            ' A quotation prints on the quotation report.
+            Scalar("update invoices set Inv_Inv=1 where inv_id=901")
+            f.CmdSearch.PerformClick()
+            ClickCell(f.gridViewInv, 0, 0)
+            f.cmdPrintInvo.PerformClick()
+            Assert.IsType(Of CRT_Qoutation_BRITISH_logo)(MyProject.Forms.frmReport.rptViewer.ReportSource)
+            MyProject.Forms.frmReport.Close()
         Finally
             f.Close()
         End Try
