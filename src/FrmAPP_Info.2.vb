@@ -108,8 +108,6 @@ Partial Public Class FrmAPP_Info
         Frm_Enum = FormName.Appointment
         ' Frm_Enum is set first because it is passed to closeallButNotThis.
         closeallButNotThis(Me, Frm_Enum, True)
-        ' The window opens outside Main's MDI area, so its grids are held as a child window's are (Mono).
-        Main.SizeGridsAfterBinding(frmPatFile)
         frmPatFile.Show()
         frmPatFile.txtFirstname.Text = TXTFirst.Text
         frmPatFile.txtLastName.Text = TXTLast.Text

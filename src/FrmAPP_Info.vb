@@ -115,8 +115,6 @@ Partial Public Class FrmAPP_Info
             If cmbDoctor.SelectedIndex = 1 Then
                 Frm_Enum = FormName.Appointment
                 closeallButNotThis(Me, Frm_Enum, True)
-                ' The window opens outside Main's MDI area, so its grids are held as a child window's are (Mono).
-                Main.SizeGridsAfterBinding(frmDoctorStuff)
                 frmDoctorStuff.Show()
             Else
 

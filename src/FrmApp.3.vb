@@ -259,8 +259,6 @@ Partial Public Class frmApp
         If cmbDoctor.SelectedIndex = CInt(1) Then
             Frm_Enum = FormName.Appointment
             closeallButNotThis(Me, Frm_Enum, True)
-            ' The window opens outside Main's MDI area, so its grids are held as a child window's are (Mono).
-            Main.SizeGridsAfterBinding(frmDoctorStuff)
             frmDoctorStuff.Show()
         End If
         DocID = GetItemData(cmbDoctor, -1)

@@ -572,8 +572,6 @@ Public Class FrmReminder
 
     Private Sub CmdReorder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdReorder.Click
         ' Show runs the purchase form's Load first, so the selections below are applied after it.
-        ' The window opens outside Main's MDI area, so its grids are held as a child window's are (Mono).
-        Main.SizeGridsAfterBinding(frmPurchases)
         frmPurchases.Show()
         SelectCombo(frmPurchases.cmbSupplier, RSupplier_Id, "")
         SelectCombo(frmPurchases.cmbProduct, RProduct_Id, "")

@@ -95,8 +95,6 @@ Public Class PatientPrescription
         If cmbPatient.SelectedIndex = 1 Then
             Frm_Enum = FormName.Prescription
             closeallButNotThis(Me, Frm_Enum, True)
-            ' The window opens outside Main's MDI area, so its grids are held as a child window's are (Mono).
-            Main.SizeGridsAfterBinding(frmPatFile)
             frmPatFile.Show()
         End If
     End Sub
@@ -105,8 +103,6 @@ Public Class PatientPrescription
         If cmbDoctor.SelectedIndex = 1 Then
             Frm_Enum = FormName.Prescription
             closeallButNotThis(Me, Frm_Enum, True)
-            ' The window opens outside Main's MDI area, so its grids are held as a child window's are (Mono).
-            Main.SizeGridsAfterBinding(frmDoctorStuff)
             frmDoctorStuff.Show()
         End If
     End Sub

@@ -44,6 +44,8 @@ Partial Public Class frmDoctorStuff
     End Sub
 
     Private Sub frmDoctorStuff_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Opened from another screen it stands outside Main's MDI area: its grids are held as a child window's are (Mono).
+        If MdiParent Is Nothing Then Main.SizeGridsAfterBinding(Me)
         Call FormValidate(Me)
         ' Through Value: Mono's DateTimePicker reads Text only in the picker's own format (HH:mm).
         dtpStartTime.Value = Date.Parse("# 08:00:00 AM #")

@@ -9,6 +9,8 @@ Partial Public Class frmPatFile
 
 
     Private Sub frmPatFile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Opened from another screen it stands outside Main's MDI area: its grids are held as a child window's are (Mono).
+        If MdiParent Is Nothing Then Main.SizeGridsAfterBinding(Me)
         cmdClear.BackColor = colors.cmd_clear
         cmdSave.BackColor = colors.cmd_save
         cmdEdit.BackColor = colors.cmd_edit

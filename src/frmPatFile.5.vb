@@ -326,8 +326,6 @@ Partial Public Class frmPatFile
         If cmbDoctor.SelectedIndex = 1 Then
             Frm_Enum = FormName.PatientFile
             closeallButNotThis(Me, Frm_Enum, True)
-            ' The window opens outside Main's MDI area, so its grids are held as a child window's are (Mono).
-            Main.SizeGridsAfterBinding(frmDoctorStuff)
             frmDoctorStuff.Show()
         End If
     End Sub

@@ -115,8 +115,6 @@ Partial Public Class frmPatFile
             Frm_Enum = FormName.PatientFile
             closeallButNotThis(Me, Frm_Enum, True)
 
-            ' The window opens outside Main's MDI area, so its grids are held as a child window's are (Mono).
-            Main.SizeGridsAfterBinding(frmReferral)
             frmReferral.Show()
         End If
     End Sub

@@ -364,8 +364,6 @@ Partial Public Class frmProducts
         If cmbSupplier.SelectedIndex = 1 Then
             Frm_Enum = FormName.Product
             closeallButNotThis(Me, Frm_Enum, True)
-            ' The window opens outside Main's MDI area, so its grids are held as a child window's are (Mono).
-            Main.SizeGridsAfterBinding(frmSupplier)
             frmSupplier.Show()
         End If
     End Sub

@@ -12,6 +12,8 @@ Partial Public Class frmPurchases
 #End Region
 
     Private Sub frmPurchases_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Opened from another screen it stands outside Main's MDI area: its grids are held as a child window's are (Mono).
+        If MdiParent Is Nothing Then Main.SizeGridsAfterBinding(Me)
         'After form load
         'coloring the form
         'Loading the Comboxes

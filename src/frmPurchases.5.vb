@@ -288,8 +288,6 @@ Clear(Me)
         If cmbSupplier.SelectedIndex = 1 Then
             Frm_Enum = FormName.Purchase
             closeallButNotThis(Me, Frm_Enum, True)
-            ' The window opens outside Main's MDI area, so its grids are held as a child window's are (Mono).
-            Main.SizeGridsAfterBinding(frmSupplier)
             frmSupplier.Show()
         End If
     End Sub
@@ -299,8 +297,6 @@ Clear(Me)
         If cmbDoctor.SelectedIndex = 1 Then
             Frm_Enum = FormName.Purchase
             closeallButNotThis(Me, Frm_Enum, True)
-            ' The window opens outside Main's MDI area, so its grids are held as a child window's are (Mono).
-            Main.SizeGridsAfterBinding(frmDoctorStuff)
             frmDoctorStuff.Show()
         End If
     End Sub

@@ -188,6 +188,8 @@ Public Class frmReferral
     End Sub
 
     Private Sub frmDiseases_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Opened from another screen it stands outside Main's MDI area: its grids are held as a child window's are (Mono).
+        If MdiParent Is Nothing Then Main.SizeGridsAfterBinding(Me)
         Call FormValidate(Me)
         cmdClear.BackColor = colors.cmd_clear
         cmdSave.BackColor = colors.cmd_save

@@ -111,6 +111,8 @@ Public Class frmSupplier
     Dim clickSR As Boolean = False
     Dim hideG As Byte
     Private Sub frmDiseases_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Opened from another screen it stands outside Main's MDI area: its grids are held as a child window's are (Mono).
+        If MdiParent Is Nothing Then Main.SizeGridsAfterBinding(Me)
         FormValidate(Me)
         cmdClear.BackColor = cmd_clear
         cmdSave.BackColor = cmd_save

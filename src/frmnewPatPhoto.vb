@@ -834,8 +834,6 @@ Public Class frmnewPatPhoto
 
             Frm_Enum = FormName.newpatphoto
             closeallButNotThis(Me, Frm_Enum, True)
-            ' The window opens outside Main's MDI area, so its grids are held as a child window's are (Mono).
-            Main.SizeGridsAfterBinding(My.Forms.frmDoctorStuff)
             My.Forms.frmDoctorStuff.Show()
         End If
     End Sub
