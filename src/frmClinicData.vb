@@ -131,11 +131,10 @@ Public Class frmClinicData
             Else
                 RDTaxAll.Checked = True
             End If
-            ' The saved currency is the position in this list, which is sorted by name, not a
-            ' currency_id. After currencies are added or deleted, the stored position can fall
-            ' outside the list. SelectedIndex then throws, and the box is left unselected.
+            ' The saved currency is a currency_id, selected back by id. A NULL value throws, and
+            ' the box keeps its first item.
             Try
-                cmbCurrency.SelectedIndex = Dr("setup_currency")
+                SelectCombo(cmbCurrency, Dr("setup_currency"), "")
             Catch ex As Exception
             End Try
 
@@ -340,7 +339,7 @@ Public Class frmClinicData
             ",setup_state=?,setup_fax=?,setup_city=?,setup_country=?" & _
             ",setup_address=?,setup_zip=?,setup_patient_file_no='" & _
             iNumberpat & "',setup_patient_file_prefix=?,setup_invoice_file_no='" & iNumberInvo & "',setup_invoice_file_prefix=?,setup_charge_file_no = '" & iNumberCharge & "',setup_charge_file_prefix = ?" & _
-            ",setup_Dateformat='" & cmbDateformat.SelectedIndex & "',setup_currency='" & cmbCurrency.SelectedIndex & "',setup_financial='" & cmbFinanceMonth.SelectedIndex & _
+            ",setup_Dateformat='" & cmbDateformat.SelectedIndex & "',setup_currency='" & GetItemData(cmbCurrency) & "',setup_financial='" & cmbFinanceMonth.SelectedIndex & _
             "',setup_Dispense_file_no = '" & iNumberdisp & "',setup_Dispense_file_prefix = ?,setup_Purchase_file_no = '" & iNumberpurc & "',setup_Purchase_file_prefix = ?" & _
             ",Setup_Tax1=" & vtax1 & ",Setup_Tax2=" & vtax2 & ",Setup_Alias1=?,Setup_Alias2=?,Setup_Tax_Type=" & bType & " where setupId=" & clinicID
         ' The add order below must match the ? order in the SQL above. The charge prefix comes
@@ -593,7 +592,7 @@ Public Class frmClinicData
             Call State()
 
             ' This deletes the currency whose id GetItemData returns for the combo, then reloads
-            ' the list. cmbCurrency.SelectedIndex is not saved until Save is pressed.
+            ' the list. The chosen currency is not saved until Save is pressed.
             sql = "Delete * from currencies where currency_id = " & GetItemData(cmbCurrency, -1)
             cmd.CommandText = sql
             cmd.ExecuteNonQuery()
@@ -613,7 +612,7 @@ Public Class frmClinicData
 
     ''' <summary>
     ''' The currency list is reloaded after the insert, so the new entry takes its place in name
-    ''' order. That can shift the position held by any saved setup_currency value.
+    ''' order.
     ''' </summary>
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Dim validate As Boolean = True

@@ -42,6 +42,9 @@ Partial Public Class frmDoctorStuff
                 ' ApplyTo is stored with a comma after every id, so "3,7," splits into "3", "7"
                 ' and "", and the empty last piece is skipped.
                 xNew = Split(.Rows(Row).Cells(4).Value, ",")
+                For i = 0 To clbDoctors.Items.Count - 1
+                    clbDoctors.SetItemChecked(i, False)
+                Next
                 For i = 0 To UBound(xNew)
                     If xNew(i) = "" Then Continue For
                     Call CheckItem(clbDoctors, True, xNew(i), "")

@@ -182,8 +182,9 @@ Public Class frmPharmacyCat
                             cmd.CommandText = Sql
                             Dr = cmd.ExecuteReader
                             If Dr.HasRows Then
-                                Dr.Read()
-                                intProductId.Add(CInt(Dr.Item("Product_Id")))
+                                Do While Dr.Read
+                                    intProductId.Add(CInt(Dr.Item("Product_Id")))
+                                Loop
                             End If
                             TestCon = TestCon + 1
                             Dr.Close()

@@ -800,10 +800,51 @@ Public Class frmReferral
             Sql = "Delete From PATIENT_NATIONALITY Where locationId =" & GetItemData(cmbCountry, -1)
             cmd.CommandText = Sql
             cmd.ExecuteNonQuery()
+            Call LoadCombo(cmbCountry, "PATIENT_NATIONALITY", "select locationId as code,location as name from PATIENT_NATIONALITY order by location", "-- Select --", 0)
+            Call LoadCombo(cmbSeCountry, "Country", "select locationId as code,location as name from Country order by location", "-- Select --", 0)
             Call clearMe()
             Call gridView()
         Else
             Exit Sub
+        End If
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If Trim(TextBox1.Text) = "" Then
+            Err.SetError(TextBox1, "Cannot leave this Field blank")
+        Else
+            Err.Clear()
+            State()
+            Sql = "Select Max(locationId) From PATIENT_NATIONALITY"
+            cmd.CommandText = Sql
+            Dim Maximum As Integer = cmd.ExecuteScalar + 1
+            State()
+            Sql = "Select Max(locationId) From Country"
+            cmd.CommandText = Sql
+            Dim Maximum2 As Integer = cmd.ExecuteScalar + 1
+
+            State()
+            Sql = "Insert Into PATIENT_NATIONALITY(locationId,location)Values(?,?)"
+            cmd.CommandText = Sql
+            cmd.Parameters.Clear()
+            cmd.Parameters.AddWithValue("?", Maximum)
+            cmd.Parameters.AddWithValue("?", Trim(TextBox1.Text))
+            cmd.ExecuteNonQuery()
+            cmd.Parameters.Clear()
+            State()
+            Sql = "Insert Into Country(locationId,location)Values(?,?)"
+            cmd.CommandText = Sql
+            cmd.Parameters.AddWithValue("?", Maximum2)
+            cmd.Parameters.AddWithValue("?", Trim(TextBox1.Text))
+            cmd.ExecuteNonQuery()
+            cmd.Parameters.Clear()
+
+            MsgBox("Data was saved successfully")
+            ' Both combos are reloaded so the new country appears in them, selected in the entry combo.
+            Call LoadCombo(cmbCountry, "PATIENT_NATIONALITY", "select locationId as code,location as name from PATIENT_NATIONALITY order by location", "-- Select --", Maximum)
+            Call LoadCombo(cmbSeCountry, "Country", "select locationId as code,location as name from Country order by location", "-- Select --", 0)
+            TextBox1.Text = ""
+            Panal1.Visible = False
         End If
     End Sub
 

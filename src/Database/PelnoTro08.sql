@@ -969,7 +969,7 @@ INSERT INTO setup (setupId, setup_clinic, setup_phone, setup_fax, setup_country,
     Setup_Tax1, Setup_Tax2, Setup_Alias1, Setup_Alias2, Setup_Tax_Type)
 VALUES (1, 'My Company', '', '', '', '', '', '', '', '', 'Images/galderix-logo.jpg',
     1, '', 1, '', 1, '', 1, '', 1, '', 1, '',
-    2, 0, 0, 0, NULL,
+    2, 3, 0, 0, NULL,
     0, 0, 'Tax 1', 'Tax 2', 0);
 
 INSERT INTO currencies (currency_id, currency_name, currency_symbol) VALUES (1, 'US Dollar', '$');
