@@ -1,0 +1,144 @@
+Imports System.Reflection
+Imports DordaNix.My
+Imports Mono.Data.Sqlite
+
+''' <summary>
+''' Screens of Main's Masters menu (Company Data, Employees &amp; Staff holidays, Product Category,
+''' Sales Leads), each run through its own controls on a fresh copy of the shipped database,
+''' logged in as the shipped admin; the database is read back afterwards.
+''' </summary>
+Public Class MastersTests
+
+    Private Shared Function Sql(ByVal db As String, ByVal text As String, ParamArray values() As Object) As Object
+        Using cn As New SqliteConnection("Data Source=" & db)
+            cn.Open()
+            Using c As New SqliteCommand(text, cn)
+                For Each v In values
+                    c.Parameters.Add(New SqliteParameter With {.Value = v})
+                Next
+                Return c.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>Runs the action, answering OK to every message box it shows.</summary>
+    Private Shared Sub AnsweredOK(ByVal action As Action)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.OK
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>A mouse click on a control that has no PerformClick (a picture box).</summary>
+    Private Shared Sub Click(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    Private Shared Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(1)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(1, row)})
+    End Sub
+
+    <Fact>
+    Public Sub CompanyData_KeepsTheCurrencyAfterACurrencyIsAdded()
+        Dim db = TestDb.UseCopy()
+        TestDb.LogIn()
+        MyProject.Forms.Main.ClinicDataToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmClinicData
+        f.txtPhone.Text = "555-1234"
+        f.txtCountry.Text = "Ireland"
+        f.txtCity.Text = "Dublin"
+        SelectCombo(f.cmbCurrency, 2, "")
+        AnsweredOK(Sub() f.cmdSave.PerformClick())
+        f.TabControl1.SelectedTab = f.TabPage4
+        Click(f.PicAddNew)
+        f.nCurr.Text = "Australian Dollar"
+        f.nSym.Text = "A$"
+        AnsweredOK(Sub() f.cmdAdd.PerformClick())
+        f.Close()
+
+        MyProject.Forms.Main.ClinicDataToolStripMenuItem.PerformClick()
+        Try
+            Assert.Equal("Euro(€)", MyProject.Forms.frmClinicData.cmbCurrency.Text)
+            Assert.Equal(2L, CLng(Sql(db, "select setup_currency from setup")))
+        Finally
+            MyProject.Forms.frmClinicData.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EmployeesHolidays_EditAfterAnotherRowKeepsOnlyItsOwnEmployees()
+        Dim db = TestDb.UseCopy()
+        Sql(db, "insert into EMPLOYEES(empId,emp_title,emp_firstname,emp_lastname,emp_designation,emp_dayoff) values(2,1,'Mary','Byrne',1,'')")
+        Sql(db, "update Rights set All_Doctors = '1,2' where rightsId = 1")
+        Sql(db, "insert into Holidays(ID,Holidays,DateFrom,DateTo,ApplyTo,Options) values(1,'Admin leave','2026-12-15 00:00:00','2026-12-15 00:00:00','1,',1)")
+        Sql(db, "insert into Holidays(ID,Holidays,DateFrom,DateTo,ApplyTo,Options) values(2,'Mary leave','2026-12-24 00:00:00','2026-12-24 00:00:00','2,',1)")
+        TestDb.LogIn()
+        MyProject.Forms.Main.DoctorsStuffToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmDoctorStuff
+        Try
+            f.TabControl1.SelectedTab = f.TabPage2
+            ' Newest first: row 0 is Mary's holiday, row 1 Admin's.
+            ClickCell(f.GrdHolidays, 1)
+            ClickCell(f.GrdHolidays, 0)
+            Assert.Equal("Mary leave", f.txtname.Text)
+            AnsweredOK(Sub() f.cmdholedit.PerformClick())
+
+            Assert.Equal("2,", CStr(Sql(db, "select ApplyTo from Holidays where ID = 2")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProductCategory_DeleteRemovesAllItsProducts()
+        Dim db = TestDb.UseCopy()
+        Sql(db, "insert into Pharmacy_CATEGORY(CatId,Exp_Code,Exp_Name,Exp_ParentId,Exp_status) values(1,'0|0','Painkillers',0,1)")
+        Sql(db, "insert into Products(Cat_Id,Item_Name) values(1,'Naproxen 500')")
+        Sql(db, "insert into Products(Cat_Id,Item_Name) values(1,'Naproxen 250')")
+        TestDb.LogIn()
+        MyProject.Forms.Main.PharmacyCategoryToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmPharmacyCat
+        Try
+            f.tvExpenses.SelectedNode = f.tvExpenses.Nodes(0)
+            GetType(TreeView).GetMethod("OnNodeMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance) _
+                .Invoke(f.tvExpenses, New Object() {New TreeNodeMouseClickEventArgs(f.tvExpenses.Nodes(0), MouseButtons.Left, 1, 0, 0)})
+            AnsweredOK(Sub() f.cmdDelete.PerformClick())
+
+            Assert.Equal(0L, CLng(Sql(db, "select count(*) from Pharmacy_CATEGORY")))
+            Assert.Equal(0L, CLng(Sql(db, "select count(*) from Products")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SalesLeads_CountryAddButtonAddsTheCountryToBothLists()
+        Dim db = TestDb.UseCopy()
+        TestDb.LogIn()
+        MyProject.Forms.Main.ReferralToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmReferral
+        Try
+            Click(f.PicAddNewEthnic)
+            f.TextBox1.Text = "Atlantis"
+            AnsweredOK(Sub() f.Button2.PerformClick())
+
+            Assert.Equal(1L, CLng(Sql(db, "select count(*) from Country where location = 'Atlantis'")))
+            Assert.Equal(1L, CLng(Sql(db, "select count(*) from PATIENT_NATIONALITY where location = 'Atlantis'")))
+            Assert.Equal("Atlantis", f.cmbCountry.Text)
+            Assert.Contains("Atlantis", f.cmbSeCountry.Items.Cast(Of Object).Select(Function(i) i.ToString()))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+End Class
