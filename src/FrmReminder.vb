@@ -84,6 +84,7 @@ Public Class FrmReminder
                 If Pop = 1 Then CheckBox3.Checked = True Else CheckBox3.Checked = False
 
                 txtpopup.Text = Dr("Intervals")
+                txtdelay.Text = Dr("Delay")
             End If
             Dr.Close()
 
@@ -382,7 +383,7 @@ Public Class FrmReminder
 
         ' These lines apply the saved interval and delay to the main form's timer at once.
         Main.Timer1.Dispose()
-        Main.Timer1.Interval = CInt(txtpopup.Text)
+        Main.Timer1.Interval = CInt(60000 * txtpopup.Text)
         Main.Timer1.Start()
         Main.Delay = CInt(txtdelay.Text)
         MsgBox(msgSuccess, MsgBoxStyle.Information, Clinic)

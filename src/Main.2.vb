@@ -262,17 +262,7 @@ Partial Public Class Main
                 DateFormate = "MMM dd, yyyy"
         End Select
 
-        ' Only this exact path under the application folder is labelled Local; any other appPath
-        ' is labelled Server.
-        If appPath <> System.AppDomain.CurrentDomain.BaseDirectory & "Database/PelnoTro08.mdb" Then
-            StatusStrip.Items("DatabaseLocation").Text = "Date:" & ToolStripStatusLabel2.Text & Space(10) & "DataBase Location:Server"
-            StatusStrip.Items("DatabaseLocation").ToolTipText = "DataBase Path Is:" & appPath
-            ToolTip.SetToolTip(StatusStrip, "DataBase Path Is:" & appPath)
-        Else
-            StatusStrip.Items("DatabaseLocation").Text = "Date:" & ToolStripStatusLabel2.Text & Space(10) & "DataBase Location:Local"
-            StatusStrip.Items("DatabaseLocation").ToolTipText = "DataBase Path Is:" & appPath
-            ToolTip.SetToolTip(StatusStrip, "DataBase Path Is:" & appPath)
-        End If
+        ShowDatabaseLocation()
 
 
         Me.BackColor = Color.Lavender
@@ -293,6 +283,62 @@ Partial Public Class Main
         End If
     End Sub
 
+
+    ''' <summary>
+    ''' Names the database in the status bar; Main_Load and each login call it.
+    ''' </summary>
+    Friend Sub ShowDatabaseLocation()
+        ' Only this exact path under the application folder is labelled Local; any other appPath
+        ' is labelled Server.
+        If appPath <> System.AppDomain.CurrentDomain.BaseDirectory & "Database/PelnoTro08.mdb" Then
+            StatusStrip.Items("DatabaseLocation").Text = "Date:" & ToolStripStatusLabel2.Text & Space(10) & "DataBase Location:Server"
+            StatusStrip.Items("DatabaseLocation").ToolTipText = "DataBase Path Is:" & appPath
+            ToolTip.SetToolTip(StatusStrip, "DataBase Path Is:" & appPath)
+        Else
+            StatusStrip.Items("DatabaseLocation").Text = "Date:" & ToolStripStatusLabel2.Text & Space(10) & "DataBase Location:Local"
+            StatusStrip.Items("DatabaseLocation").ToolTipText = "DataBase Path Is:" & appPath
+            ToolTip.SetToolTip(StatusStrip, "DataBase Path Is:" & appPath)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Enables each item that opens a screen (both menu copies, toolbar buttons, quick links) from
+    ''' the login's User_* flag for that screen; frmLogin calls it after it sets the flags.
+    ''' </summary>
+    Friend Sub SetRights()
+        SetRight(User_ClinicData, ClinicDataToolStripMenuItem, ClinicDataToolStripMenuItem1)
+        SetRight(User_Treatment, TrearmentsToolStripMenuItem, TreatmentsToolStripMenuItem)
+        SetRight(User_Staff, DoctorsStuffToolStripMenuItem, DoctorStaffToolStripMenuItem)
+        SetRight(User_Insurance, InsurancesToolStripMenuItem, InsurancesToolStripMenuItem1)
+        SetRight(User_Groups, InsurancesPriceToolStripMenuItem, ProvidersToolStripMenuItem)
+        SetRight(User_Pro_Cat, PharmacyCategoryToolStripMenuItem, ProductCategoryToolStripMenuItem)
+        SetRight(User_Products, ProductsToolStripMenuItem, ProductsToolStripMenuItem1)
+        SetRight(User_ExpCategory, ExpencesCategoryToolStripMenuItem, ExpenseCategoryToolStripMenuItem)
+        SetRight(User_Diseases, DiseaseToolStripMenuItem, DiseasesToolStripMenuItem)
+        SetRight(User_Specialiest, SpecilityToolStripMenuItem, SpecialitiesToolStripMenuItem)
+        SetRight(User_Referral, ReferralToolStripMenuItem, ReferralsToolStripMenuItem)
+        SetRight(User_Supplier, SupplierToolStripMenuItem, SuppliersToolStripMenuItem)
+        SetRight(User_AccessRight, AccessRightsToolStripMenuItem, AccessRightsToolStripMenuItem1)
+        SetRight(User_PatFile, PatientFileToolStripMenuItem, PatientFileToolStripMenuItem1, ToolStripButton1, PicPat)
+        SetRight(User_Prescription, PatientPrescriptionToolStripMenuItem, PatientPrescriptionToolStripMenuItem1, ToolStripButton7, PicPres)
+        SetRight(User_PatPhoto, PatientsToolStripMenuItem1, PhotoRecordsXrayToolStripMenuItem, ToolStripButton8, PicPhoto)
+        SetRight(User_Appointment, DailyAppointmentsToolStripMenuItem, DailyAppointmentsToolStripMenuItem1, ToolStripButton2, PicApp)
+        SetRight(User_Follow, FollowUpCallsToolStripMenuItem, FollowUpCallsToolStripMenuItem1, ToolStripButton9, PicFollow)
+        SetRight(User_Invoices, InvoicesToolStripMenuItem1, InvoicesToolStripMenuItem2, ToolStripButton3, PicInvoice)
+        SetRight(User_Expenses, ExpensesToolStripMenuItem1, ExpensesToolStripMenuItem3, ToolStripButton4, PicExpenses)
+        SetRight(User_ProfitLoss, ProfitLossToolStripMenuItem, ProfitLossToolStripMenuItem1, ToolStripButton14, PicProfit)
+        SetRight(User_Purchase, PurchaseToolStripMenuItem, PurchaseToolStripMenuItem1, ToolStripButton11, PicPur)
+        SetRight(User_Returns, ReturnsToolStripMenuItem, ReturnsToolStripMenuItem1, ToolStripButton13, PicRet)
+        SetRight(User_Genitic, GeniticToolStripMenuItem, GeniticsToolStripMenuItem)
+        SetRight(User_Reminder, ReminderToolStripMenuItem, ReminderToolStripMenuItem1, ToolStripButton5, PicReminder)
+        SetRight(User_Events, EventsToolStripMenuItem, EventsToolStripMenuItem1, ToolStripButton10, PicEvent)
+    End Sub
+
+    Private Sub SetRight(ByVal Flag As Object, ByVal ParamArray Items() As Object)
+        For Each Item As Object In Items
+            Item.Enabled = (Flag <> 0)
+        Next
+    End Sub
 
     Private Sub LogOffToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LogOffToolStripMenuItem.Click, LogOffToolStripMenuItem1.Click
         ' Child windows are closed before the question, so they stay closed even if the answer is
@@ -337,7 +383,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub ClinicDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClinicDataToolStripMenuItem.Click
+    Private Sub ClinicDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClinicDataToolStripMenuItem.Click, ClinicDataToolStripMenuItem1.Click
         closeall()
         frmClinicData.MdiParent = CType(Me, Form)
         frmClinicData.Show()

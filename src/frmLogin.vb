@@ -19,10 +19,15 @@ Public Class frmLogin
     ''' <summary>
     ''' Looks the user up in Rights by login name and compares the password as Access Rights stores
     ''' it. On success it sets the user's globals (EmpId, the emp_* rights and All_Doctors through
-    ''' GetRights, the User_* flags, the staff at work today) and opens Main.
+    ''' GetRights, the User_* flags, the staff at work today), asks a login with Forget Password
+    ''' activated and no question yet for its question and answer, and opens Main.
     ''' </summary>
     Private Sub cmdLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLogin.Click
         Dim Pass As String
+        Dim RightId As Integer
+        Dim Question As Integer
+        Dim Answer As String
+        Dim Prompt As String
         If Trim(Me.txtLoginName.Text) = "" Then
             MsgBox("Please enter your Login Name", MsgBoxStyle.Critical, Clinic)
             Me.txtLoginName.Focus()
@@ -55,6 +60,7 @@ Public Class frmLogin
         End If
 
         EmpId = Dr("empId")
+        RightId = Dr("rightsId")
         User_ClinicData = Dr("emp_clinicdata")
         User_Treatment = Dr("emp_treatment")
         User_Staff = Dr("emp_staff")
@@ -83,10 +89,35 @@ Public Class frmLogin
         User_Reminder = Dr("emp_Reminder")
         User_Events = Dr("emp_events")
         Dr.Close()
+        Main.SetRights()
         ' The name Invoices shows under "Made By".
         cmd.CommandText = "Select emp_firstname+' '+emp_lastname from EMPLOYEES where empId=?"
         cmd.Parameters.AddWithValue("@empId", EmpId)
         Employer = cmd.ExecuteScalar().ToString()
+        cmd.Parameters.Clear()
+
+        ' A login whose Access Rights has "Activate Forget Password" set and no question yet
+        ' (Q_Active 0) chooses one of ForgetQuestions and its answer now, for Forgot Password.
+        cmd.CommandText = "Select count(*) from SRight where ActiveForget=1 and Q_Active=0 and Right_id=?"
+        cmd.Parameters.AddWithValue("@Right_id", RightId)
+        If cmd.ExecuteScalar() > 0 Then
+            Prompt = "Forgot Password question (1 to " & ForgetQuestions.Length & "):"
+            For Question = 0 To UBound(ForgetQuestions)
+                Prompt = Prompt & vbCrLf & (Question + 1) & ". " & ForgetQuestions(Question)
+            Next
+            If Integer.TryParse(InputBox(Prompt, Clinic), Question) AndAlso Question >= 1 And Question <= ForgetQuestions.Length Then
+                Question = Question - 1
+                Answer = Trim(InputBox(ForgetQuestions(Question), Clinic))
+                If Answer <> "" Then
+                    cmd.CommandText = "Update SRight set Q_Active=1, FQ=?, FA=? where Right_id=?"
+                    cmd.Parameters.Clear()
+                    cmd.Parameters.AddWithValue("@FQ", Question)
+                    cmd.Parameters.AddWithValue("@FA", Answer)
+                    cmd.Parameters.AddWithValue("@Right_id", RightId)
+                    cmd.ExecuteNonQuery()
+                End If
+            End If
+        End If
         cmd.Parameters.Clear()
 
         GetRights()
@@ -95,6 +126,7 @@ Public Class frmLogin
         insLogin = Me
         Main.tsslLoginName.Text = Trim(Me.txtLoginName.Text)
         Main.Show()
+        Main.ShowDatabaseLocation()
         Me.Hide()
     End Sub
 

@@ -1,5 +1,6 @@
 Imports System.IO
 Imports DordaNix.My
+Imports Mono.Data.Sqlite
 
 ''' <summary>
 ''' Main's menu items, toolbar toggles and window arrangements, as Main joins them.
@@ -13,6 +14,23 @@ Public Class MainTests
         TestDb.Answered(Sub() main.ToolStripMenuItem4.PerformClick())
         Return main
     End Function
+
+    Private Shared Sub Sql(ByVal db As String, ByVal text As String)
+        Using cn As New SqliteConnection("Data Source=" & db)
+            cn.Open()
+            Using c As New SqliteCommand(text, cn)
+                c.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Private Shared Sub LogInAs(ByVal user As String)
+        Dim login = MyProject.Forms.frmLogin
+        login.Show()
+        login.txtLoginName.Text = user
+        login.txtPassword.Text = "admin"
+        TestDb.Answered(Sub() login.cmdLogin.PerformClick())
+    End Sub
 
     <Fact>
     Public Sub View_items_hide_and_show_the_toolbar_and_status_bar_and_keep_both_copies_in_step()
@@ -96,6 +114,68 @@ Public Class MainTests
             TestDb.Answered(Sub() main.OptionToolStripMenuItem.PerformClick())
             TestDb.Answered(Sub() MyProject.Forms.frmOption.cmdSave.PerformClick())
             Assert.EndsWith("DataBase Location:Local", main.StatusStrip.Items("DatabaseLocation").Text)
+        Finally
+            TestDb.Answered(Sub() main.ToolStripMenuItem4.PerformClick())
+            main.Hide()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub A_login_opens_only_the_screens_its_rights_allow_and_the_next_login_its_own()
+        Dim db = TestDb.UseCopy()
+        ' A second login with the administrator's password and no per-screen right but Reminder.
+        Sql(db, "insert into Rights (empId, emp_login, emp_password, All_Doctors, emp_Reminder) select empId, 'clerk', emp_password, All_Doctors, 1 from Rights where rightsId=1")
+        Dim main = MyProject.Forms.Main
+        Try
+            LogInAs("clerk")
+            TestDb.Answered(Sub() main.ToolStripMenuItem4.PerformClick())
+            TestDb.Answered(Sub() main.DoctorStaffToolStripMenuItem.PerformClick())
+            TestDb.Answered(Sub() main.PatientFileToolStripMenuItem1.PerformClick())
+            Assert.Empty(main.MdiChildren)
+            Assert.False(main.DoctorsStuffToolStripMenuItem.Enabled)
+            Assert.False(main.ToolStripButton1.Enabled)
+            Assert.False(main.PicPat.Enabled)
+            Assert.True(main.ReminderToolStripMenuItem.Enabled)
+            main.Hide()
+
+            LogInAs("admin")
+            Assert.True(main.ToolStripButton1.Enabled)
+            Assert.True(main.PicPat.Enabled)
+            TestDb.Answered(Sub() main.DoctorStaffToolStripMenuItem.PerformClick())
+            Assert.Contains(main.MdiChildren, Function(f) f.Name = "frmDoctorStuff" AndAlso f.Visible)
+        Finally
+            TestDb.Answered(Sub() main.ToolStripMenuItem4.PerformClick())
+            main.Hide()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Status_bar_names_the_database_of_each_login()
+        ' The shipped database beside the program counts as Local.
+        Dim local = AppDomain.CurrentDomain.BaseDirectory & "Database/PelnoTro08.mdb"
+        If Not File.Exists(local) Then
+            Directory.CreateDirectory(Path.GetDirectoryName(local))
+            File.Copy(TestDb.UseCopy(), local)
+        End If
+        Dim server = TestDb.UseCopy()
+        Dim main = MyProject.Forms.Main
+        Try
+            LogInAs("admin")
+            Assert.EndsWith("DataBase Location:Server", main.StatusStrip.Items("DatabaseLocation").Text)
+            TestDb.Answered(Sub() main.LogOffToolStripMenuItem.PerformClick())
+            Dim data = MyProject.Forms.frmDataSelect
+            data.rbLocal.Checked = True
+            TestDb.Answered(Sub() data.cmdOK.PerformClick())
+            LogInAs("admin")
+            Assert.EndsWith("DataBase Location:Local", main.StatusStrip.Items("DatabaseLocation").Text)
+            TestDb.Answered(Sub() main.LogOffToolStripMenuItem.PerformClick())
+            data = MyProject.Forms.frmDataSelect
+            data.rbServer.Checked = True
+            data.txtServerPath.Text = server
+            TestDb.Answered(Sub() data.cmdOK.PerformClick())
+            LogInAs("admin")
+            Assert.Equal(server, DordaNix.RMadule.appPath)
+            Assert.EndsWith("DataBase Location:Server", main.StatusStrip.Items("DatabaseLocation").Text)
         Finally
             TestDb.Answered(Sub() main.ToolStripMenuItem4.PerformClick())
             main.Hide()

@@ -1,10 +1,56 @@
 Imports System.IO
+Imports System.Reflection
 Imports DordaNix.My
+Imports Mono.Data.Sqlite
 
 ''' <summary>
 ''' The start chain: activation (trial), the database choice, the login.
 ''' </summary>
 Public Class StartTests
+
+    Private Shared Function Sql(ByVal db As String, ByVal text As String) As Object
+        Using cn As New SqliteConnection("Data Source=" & db)
+            cn.Open()
+            Using c As New SqliteCommand(text, cn)
+                Return c.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Runs act, typing the answers in turn into each input box it asks and answering OK to each
+    ''' message box; returns the input boxes' prompts and the messages' texts in order.
+    ''' </summary>
+    Private Shared Function Typing(ByVal answers As String(), ByVal act As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim typed As Integer = 0
+        Dim seen As New List(Of Form)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If seen.Contains(f) OrElse Not f.Visible Then Continue For
+                                   If f.GetType().Name = "MessageBoxForm" Then
+                                       shown.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                   ElseIf f.GetType() Is GetType(Form) Then
+                                       shown.Add(f.Controls.OfType(Of Label)().First().Text)
+                                       f.Controls.OfType(Of TextBox)().First().Text = answers(typed)
+                                       typed += 1
+                                   Else
+                                       Continue For
+                                   End If
+                                   seen.Add(f)
+                                   f.DialogResult = DialogResult.OK
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return shown
+    End Function
 
     <Fact>
     Public Sub Login_as_admin_sets_the_user_and_opens_Main()
@@ -101,5 +147,34 @@ Public Class StartTests
         act.Button3.PerformClick()
         Assert.True(MyProject.Forms.frmDataSelect.Visible)
         MyProject.Forms.frmDataSelect.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub Forget_Password_question_is_set_at_login_and_then_shows_the_password_for_its_answer()
+        Dim db = TestDb.UseCopy()
+        Sql(db, "update SRight set ActiveForget=1 where Right_id=1")
+        Dim login = MyProject.Forms.frmLogin
+        Dim forgot As Action = Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(login.lnkForget, {New LinkLabelLinkClickedEventArgs(login.lnkForget.Links(0))})
+        login.Show()
+        login.txtLoginName.Text = "admin"
+        login.txtPassword.Text = "admin"
+        Try
+            Dim asked = Typing({"2", "Rex"}, Sub() login.cmdLogin.PerformClick())
+            Assert.Equal(2, asked.Count)
+            Assert.Contains("2. What is the name of your first pet?", asked(0))
+            Assert.Equal("What is the name of your first pet?", asked(1))
+            Assert.Equal("1|1|Rex", Sql(db, "select Q_Active || '|' || FQ || '|' || FA from SRight where Right_id=1"))
+            Assert.True(MyProject.Forms.Main.Visible)
+            MyProject.Forms.Main.Hide()
+
+            login.Show()
+            Assert.Equal({"What is the name of your first pet?", "Wrong Answer"}, Typing({"Fido"}, forgot))
+            Assert.Equal({"What is the name of your first pet?", "Your Password is : admin"}, Typing({"rex"}, forgot))
+            ' The question is asked once: the next login goes straight to Main.
+            Assert.Empty(Typing({}, Sub() login.cmdLogin.PerformClick()))
+            Assert.True(MyProject.Forms.Main.Visible)
+        Finally
+            MyProject.Forms.Main.Hide()
+        End Try
     End Sub
 End Class
