@@ -283,23 +283,25 @@ Public Class FrmReturns
         Else
             Select Case CmbType.SelectedIndex
                 Case 1
-                    Dim Total As Double
-                    Sql = "Select sum(total) from temp_Purchase"
-                    cmd.CommandText = Sql
-                    ' SUM over an empty table returns Null, so Temp_Purchase must hold at least
-                    ' one row for this assignment to a Double to succeed.
-                    Total = cmd.ExecuteScalar
-                    Sql = "Update Purchase set Total=" & Total & " where Purchase_Id=" & OrderId
-                    cmd.CommandText = Sql
-                    cmd.ExecuteNonQuery()
-
-                    ' The delete removes every line of the order; the insert below restores
-                    ' exactly the rows held in Temp_Purchase.
-                    Sql = "Delete From Purchase_Category where Purchase_Id=" & OrderId
+                    ' The delete removes the order's received lines, the ones copied into
+                    ' Temp_Purchase; the insert below restores exactly the rows held there.
+                    Sql = "Delete From Purchase_Category where Purchase_Id=" & OrderId & " and Status=2"
                     cmd.CommandText = Sql
                     cmd.ExecuteNonQuery()
 
                     Sql = "Insert Into Purchase_Category(Product_Id,Price,Quantity,Total,Retail,Expire,Manu,Purchase_Id,Product,Status,Recieved) select Product_Id,Price,Quantity,Total,Retail,Expire,Manu,Purchase_Id,Product,Status,Recieved From Temp_Purchase"
+                    cmd.CommandText = Sql
+                    cmd.ExecuteNonQuery()
+                    Dim Total As Double
+                    Sql = "Select sum(total) from Purchase_Category where Purchase_Id=?"
+                    cmd.CommandText = Sql
+                    cmd.Parameters.Clear()
+                    cmd.Parameters.AddWithValue("?", OrderId)
+                    ' SUM over an order with no lines returns Null, so the order must hold at
+                    ' least one line for this assignment to a Double to succeed.
+                    Total = cmd.ExecuteScalar
+                    cmd.Parameters.Clear()
+                    Sql = "Update Purchase set Total=" & Total & " where Purchase_Id=" & OrderId
                     cmd.CommandText = Sql
                     cmd.ExecuteNonQuery()
                     ' A reader left open by earlier code would make ExecuteReader fail on the

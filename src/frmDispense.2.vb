@@ -185,7 +185,7 @@ Partial Public Class frmDispense
         End If
     End Sub
     Private Sub LBLAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LBLAdd.Click
-        Dim sumtot As Integer
+        Dim sumtot As Double
         Dim blnError As Boolean = True 'Simulate no error.
         Dim i As Object
         blnError = TextValidation(Me)

@@ -72,8 +72,8 @@ Partial Public Class frmDispense
         If Dr.IsClosed = False Then Dr.Close()
         Sql = "Select sum(Total) as T from Temp_Dispense "
         cmd.CommandText = Sql
-        Dim i As Integer
-        ' SUM over an empty pending list returns NULL, which fails conversion to Integer and is
+        Dim i As Double
+        ' SUM over an empty pending list returns NULL, which fails conversion to Double and is
         ' shown as 0.
         Try
             i = cmd.ExecuteScalar

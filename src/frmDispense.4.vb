@@ -83,10 +83,14 @@ Partial Public Class frmDispense
         ",Patient_Id =" & patientid & _
         ",Emp_Id=" & GetItemData(cmbDoctor, -1) & _
         ",Tax=" & Str(Val(TxtTax.Text)) & _
+        ",Total=?" & _
         ",Date_Created='" & Format(dtpDate.Value, LocalFormat) & "' where Dispense_Id =" & Dispense_Id
 
         cmd.CommandText = Sql
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("?", Val(txtfees.Text))
         cmd.ExecuteNonQuery()
+        cmd.Parameters.Clear()
 
         ' The old lines must be deleted before Temp_Dispense is copied in, or the invoice would
         ' carry both the old and new lines.
@@ -127,10 +131,10 @@ Partial Public Class frmDispense
                 Dim PReturn As Object = Dr("Purchase_Return")
                 Dim DReturn As Object = Dr("Dispense_Return")
 
-                ' This is the stock balance from the existing row, using the Dispense_Qty stored
-                ' before the update below. For example, 10 + 5 + 1 - 4 - 2 gives 10. If there are
-                ' several rows, the last one wins.
-                Quantity = (opening + Purchase + DReturn - Dispense) - PReturn
+                ' This is the stock balance from the existing row, using the line's new quantity.
+                ' For example, 10 + 5 + 1 - 4 - 2 gives 10. If there are several rows, the last
+                ' one wins.
+                Quantity = (opening + Purchase + DReturn - ArrQuantity(J)) - PReturn
 
             End While
             Dr.Close()
@@ -390,9 +394,8 @@ Partial Public Class frmDispense
         If Not Dr.IsClosed Then Dr.Close()
         Sql = "Select sum(Total) as T from Temp_Dispense "
         cmd.CommandText = Sql
-        ' SUM over no rows returns null, which fails to convert and is caught as 0. A fractional
-        ' sum is rounded to an even whole number, so 12.5 becomes 12.
-        Dim FakeTotal As Integer
+        ' SUM over no rows returns null, which fails to convert and is caught as 0.
+        Dim FakeTotal As Double
 
         Try
             FakeTotal = cmd.ExecuteScalar

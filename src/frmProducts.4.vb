@@ -458,15 +458,12 @@ Partial Public Class frmProducts
             .Columns(6).HeaderCell.Value = "Item Size"
             .Columns(5).Visible = False
             .Columns(6).Visible = False
-            .Columns(7).HeaderCell.Value = "Item Price"
+            .Columns(6).HeaderCell.Value = "Item Price"
             .Columns(8).Visible = False
-            .Columns(9).Visible = False
             .Columns(4).Visible = False
             .Columns(5).Visible = False
             .Columns(6).Visible = False
             .Columns(7).Visible = False
-            .Columns(10).Visible = False
-            .Columns(10).HeaderCell.Value = "Date_Created"
         End With
     End Sub
 
@@ -484,7 +481,7 @@ Partial Public Class frmProducts
             clickS = True
             txtseProduct.Text = cat.Rows(Index).Cells(2).Value.ToString
             catPath = ""
-            getAllSubcat(cat.Rows(Index).Cells(9).Value.ToString)
+            getAllSubcat(cat.Rows(Index).Cells(7).Value.ToString)
             count = 0
             count = catIds.Length - 1
             ' Reads catIds from last to first, so the category names come out in reverse index
@@ -504,10 +501,9 @@ Partial Public Class frmProducts
 
             ' Drops the trailing "/" left by the loop.
             secatN.Text = catPath.Substring(0, catPath.Length - 1)
-            SelectCombo(cmbseform, CInt(IIf(IsDBNull(cat.Rows(Index).Cells(8).Value.ToString), 0, cat.Rows(Index).Cells(8).Value.ToString)), "")
             ' Both ends of the date range are set to the picked product's creation date.
-            dtpFrom.Value = CType(cat.Rows(Index).Cells(10).Value.ToString, Date)
-            dtpTo.Value = CType(cat.Rows(Index).Cells(10).Value.ToString, Date)
+            dtpFrom.Value = CType(cat.Rows(Index).Cells(8).Value.ToString, Date)
+            dtpTo.Value = CType(cat.Rows(Index).Cells(8).Value.ToString, Date)
             gridResult.Visible = False
             pPoss.Visible = False
         Catch ex As Exception

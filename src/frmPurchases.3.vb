@@ -5,7 +5,7 @@ Partial Public Class frmPurchases
     ''' decides which: GRDT_CellClick sets it to "Apply".
     ''' </summary>
     Private Sub LBLAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LBLAdd.Click
-        Dim Net As Integer
+        Dim Net As Double
         Dim temp_units As Integer
         Dim temp_price As Double
         Dim temp_total As Double
@@ -181,8 +181,7 @@ Partial Public Class frmPurchases
         If Dr.IsClosed = False Then
             Dr.Close()
         End If
-        ' Net is an Integer, so the running total is rounded to a whole number. An empty list sums
-        ' to Null and falls to 0 in the Catch.
+        ' An empty list sums to Null and falls to 0 in the Catch.
         Sql = "Select sum(Total) as T from Temp_Purchase "
         cmd.CommandText = Sql
         Try
@@ -342,7 +341,7 @@ Partial Public Class frmPurchases
         PnlAmount.Visible = True
     End Sub
     Private Sub LBLRemove_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LBLRemove.Click
-        Dim Net As Integer
+        Dim Net As Double
         Dim applyAmount As Object
         Dim price_UPDATE As Double
         Dim total_update As Double

@@ -83,13 +83,12 @@ Clear(Me)
             ' Closes any reader left open by earlier calls before the next query runs on the
             ' shared command.
             If Not Dr.IsClosed Then Dr.Close()
-            Dim Total As Integer
+            Dim Total As Double
             Sql = "Select sum(Total) as T from Temp_Purchase "
             cmd.CommandText = Sql
             Try
                 ' Over an empty Temp_Purchase the sum is DBNull, the conversion throws and the
-                ' catch shows 0. Total is an Integer, so a fractional sum is rounded; for example,
-                ' 12.5 becomes 12.
+                ' catch shows 0.
                 Total = cmd.ExecuteScalar
             Catch ex As Exception
                 Total = 0
@@ -361,13 +360,13 @@ Clear(Me)
         tax = Temp_Total * tax / 100
         Disc = (Temp_Total + tax) * Disc / 100
         Total = Temp_Total + tax - Disc
-        Balance = Total - paid
+        Balance = Math.Round(Total - paid, 2)
         TxtNet.Text = Total
         TxtBalance.Text = Balance
         ' The cases are tried in order, so equality wins first. With a net of 0 and nothing paid,
         ' the status is "Paid", not "UnPaid".
-        Select Case paid
-            Case Total
+        Select Case Math.Round(paid, 2)
+            Case Math.Round(Total, 2)
                 Status_holder = "Paid"
             Case Is < Total
                 If paid = 0 Then Status_holder = "UnPaid" Else Status_holder = "Partially Paid"

@@ -520,6 +520,12 @@ Public Class frmSupplier
                 frmPurchases.seCmbSupplier.Items.Clear()
                 LoadComboAdd(frmPurchases.cmbSupplier, "Suppliers", "select SupId as code,Sup_name as name from Suppliers", "-Select-", "-Add New-")
                 LoadCombo(frmPurchases.seCmbSupplier, "Suppliers", "select SupId as code,Sup_name as name from Suppliers", "-Select-")
+            ElseIf Frm_Enum = FormName.Product Then
+                frmProducts.WindowState = FormWindowState.Normal
+                frmProducts.cmbSupplier.Items.Clear()
+                frmProducts.seCmbSupplier.Items.Clear()
+                LoadComboAdd(frmProducts.cmbSupplier, "Suppliers", "select SupId as code,Sup_name as name from Suppliers", "-Select-", "-Add New-")
+                LoadCombo(frmProducts.seCmbSupplier, "Suppliers", "select SupId as code,Sup_name as name from Suppliers", "-Select-")
 
             End If
             frmOpen = False

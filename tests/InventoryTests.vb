@@ -1,0 +1,112 @@
+Imports System.Reflection
+Imports DordaNix.My
+
+''' <summary>
+''' Inventory screens opened from Main's menu after logging in as the shipped admin: a purchase
+''' order with cents in its total, a purchase return of part of a received line, and Products'
+''' quick find.
+''' </summary>
+Public Class InventoryTests
+
+    Private Shared Function Scalar(ByVal sql As String) As Object
+        State()
+        cmd.Parameters.Clear()
+        cmd.CommandText = sql
+        Return cmd.ExecuteScalar
+    End Function
+
+    ''' <summary>Clicks a cell of a grid as the mouse does: it becomes current, then CellClick is raised.</summary>
+    Private Shared Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal col As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(col)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(col, row)})
+    End Sub
+
+    ''' <summary>Clicks a label (the screens' Add, Apply and Remove links are labels).</summary>
+    Private Shared Sub ClickLabel(ByVal l As Label)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, New Object() {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function AddProduct(ByVal name As String, ByVal price As Double) As Integer
+        Scalar("insert into Products(Cat_Id,Item_Name,Item_Price,Retail_Price,Quantity,Sup_Id,Date_Created) values(1,'" & name & "'," & price & ",20,0,1,'2025-03-01 00:00:00')")
+        Return CInt(Scalar("Select max(Product_Id) from Products"))
+    End Function
+
+    <Fact>
+    Public Sub PurchaseOrder_SavesTheTotalWithCents()
+        TestDb.UseCopy()
+        TestDb.LogIn()
+        Scalar("insert into Suppliers(Sup_name,Sup_country) values('Acme',1)")
+        Dim aspirin = AddProduct("Aspirin", 12.25)
+        Dim bandage = AddProduct("Bandage", 13)
+        MyProject.Forms.Main.PurchaseToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmPurchases
+        Try
+            SelectCombo(f.cmbSupplier, 1, "")
+            SelectCombo(f.cmbDoctor, EmpId, "")
+            SelectCombo(f.cmbProduct, aspirin, "")
+            f.TxtAmount.Text = "2"
+            ClickLabel(f.LBLAdd)
+            SelectCombo(f.cmbProduct, bandage, "")
+            f.TxtAmount.Text = "3"
+            ClickLabel(f.LBLAdd)
+            f.TxtPaid.Text = "63.5"
+            Assert.Equal("Paid", f.TxtStatus.Text)
+            Assert.Equal("0", f.TxtBalance.Text)
+            TestDb.Answered(Sub() f.cmdSave.PerformClick())
+
+            Assert.Equal(63.5, CDbl(Scalar("Select Total from Purchase")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseReturn_KeepsTheLineNotReceived()
+        TestDb.UseCopy()
+        TestDb.LogIn()
+        Dim aspirin = AddProduct("Aspirin", 12.25)
+        Dim bandage = AddProduct("Bandage", 13)
+        Scalar("insert into Purchase(Purchase_Number,Total,MadeBy,Date_Created,Sup_Id,Discount,Tax,Net,Paid,Doc_Id) values('00001',63.5,1,'2025-03-01 00:00:00',1,0,0,63.5,63.5,1)")
+        Dim order = CInt(Scalar("Select max(Purchase_Id) from Purchase"))
+        ' Aspirin was received (Status 2), Bandage is still on order (Status 1).
+        Scalar("insert into Purchase_Category(Product_Id,Product,Price,Quantity,Total,Purchase_Id,Retail,Status) values(" & aspirin & ",'Aspirin',12.25,2,24.5," & order & ",20,2)")
+        Scalar("insert into Purchase_Category(Product_Id,Product,Price,Quantity,Total,Purchase_Id,Retail,Status) values(" & bandage & ",'Bandage',13,3,39," & order & ",20,1)")
+        Scalar("insert into Stock(Product_Id,Opening_Stock,Purchase_Qty,Dispense_Qty,Purchase_Return,Dispense_Return,Closing_Stock,Purchase_Id,Dispense_Id,Status) values(" & aspirin & ",0,2,0,0,0,2," & order & ",0,2)")
+        MyProject.Forms.Main.ReturnsToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.FrmReturns
+        Try
+            SelectCombo(f.CmbNo, order, "")
+            ClickCell(f.GRDT, 0, 2)
+            f.txtreturn.Text = "1"
+            ClickLabel(f.LBLApply)
+            TestDb.Answered(Sub() f.cmdEdit.PerformClick())
+
+            Assert.Equal(3, CInt(Scalar("Select Quantity from Purchase_Category where Product_Id = " & bandage)))
+            Assert.Equal(1, CInt(Scalar("Select Quantity from Purchase_Category where Product_Id = " & aspirin)))
+            Assert.Equal(51.25, CDbl(Scalar("Select Total from Purchase where Purchase_Id = " & order)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProductsQuickFind_PickFillsTheSearch()
+        TestDb.UseCopy()
+        TestDb.LogIn()
+        Scalar("insert into Pharmacy_CATEGORY(Exp_Code,Exp_Name,Exp_ParentId,Exp_status) values('0|0','Drugs',0,1)")
+        AddProduct("Aspirin", 12.25)
+        MyProject.Forms.Main.ProductsToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmProducts
+        Try
+            f.txtseProduct.Text = "Asp"
+            ClickCell(f.gridResult, 0, 2)
+
+            Assert.Equal("Aspirin", f.txtseProduct.Text)
+            Assert.Equal("Drugs", f.secatN.Text)
+            Assert.Equal(#3/1/2025#, f.dtpFrom.Value.Date)
+            Assert.False(f.gridResult.Visible)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+End Class
