@@ -166,8 +166,8 @@ Public Class PatientPrescription
     End Sub
     '********************************************************
     Public Sub gridView()
-        ' wCond is not reset here, so callers set it to "" first. Otherwise the previous filter is
-        ' kept and the date range is appended a second time.
+        ' wCond is reset here, so each call builds its filter afresh.
+        wCond = ""
         If wCond <> "" Then
             wCond = wCond & " and rx.rx_visited_date >= #" & Dtfrom.Value.ToShortDateString & "# and rx.rx_visited_date <= #" & Dtto.Value.ToShortDateString & "# "
         Else

@@ -69,11 +69,9 @@ Partial Public Class frmPatFile
                 ' Only the two default photos are stored relative to the application folder. Every
                 ' other stored path is used as it stands.
                 If imageCell = "Images\PatPhoto\man.jpg" Or imageCell = "Images\PatPhoto\female photo.jpg" Then
-                    imageCell = AppDomain.CurrentDomain.BaseDirectory & "\" & imageCell
+                    imageCell = AppDomain.CurrentDomain.BaseDirectory & imageCell.Replace("\", "/")
                 End If
-                pbPatient.ImageLocation = 0
                 pbPatient.ImageLocation = ""
-                pbPatient.ImageLocation = imageCell
                 ' A stored "0" means no photo, so the picture box is cleared instead of trying to
                 ' load a file named "0".
                 If imageCell = "0" Then pbPatient.ImageLocation = ""
@@ -388,7 +386,7 @@ Partial Public Class frmPatFile
             cmd.ExecuteNonQuery()
             ' The two default photos are shared by many customers, so they are never deleted with
             ' a record.
-            If File.Exists(imageCell) = True AndAlso Not imageCell.EndsWith("Images\PatPhoto\man.jpg") AndAlso Not imageCell.EndsWith("Images\PatPhoto\female photo.jpg") Then
+            If File.Exists(imageCell) = True AndAlso Not imageCell.EndsWith("Images/PatPhoto/man.jpg") AndAlso Not imageCell.EndsWith("Images/PatPhoto/female photo.jpg") Then
                 File.Delete(imageCell)
             End If
             MsgBox("Data Was Deleted Successfuly", MsgBoxStyle.OkOnly, msgTitle)

@@ -443,7 +443,7 @@ Partial Public Class frmPatFile
 
             ' Patient ids are collected first and the reader is closed before any update. The
             ' shared connection cannot run the updates while the reader is open.
-            Sql = "Select patientId From PATIENT_DETAILS Where patient_nationality=" & GetItemData(cmbCountry)
+            Sql = "Select patientId From PATIENT_DETAILS Where patient_country=" & GetItemData(cmbCountry)
             cmd.CommandText = Sql
             Dr = cmd.ExecuteReader
             If Dr.HasRows Then
@@ -455,10 +455,10 @@ Partial Public Class frmPatFile
 
             Dim val As Integer = 0
             For Each val In garray
-                ' Every patient pointing at this country is reset to nationality 0 before the
+                ' Every patient pointing at this country is reset to country 0 before the
                 ' country row is deleted. This keeps any patient from referring to a locationId
                 ' that no longer exists.
-                Sql = "update patient_Details set patient_nationality=0 where patientId =" & val
+                Sql = "update patient_Details set patient_country=0 where patientId =" & val
                 cmd.CommandText = Sql
                 cmd.ExecuteNonQuery()
             Next
@@ -470,7 +470,7 @@ Partial Public Class frmPatFile
 
             MsgBox("Data Was Deleted Successfuly", , msgTitle)
             ' After a delete the form is cleared and the grid reloaded, because the shown patient
-            ' may have just had its nationality reset.
+            ' may have just had its country reset.
             clearME()
             gridView()
 
@@ -486,6 +486,11 @@ Partial Public Class frmPatFile
         LoadCombo(cmbCountry, "PATIENT_NATIONALITY", _
                     "select locationId as code,location as name from PATIENT_NATIONALITY " & _
                     "order by location", "-Select-", 0)
+    End Sub
+
+    Private Sub PictureBox6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+        Panel2.Visible = True
+        TextBox1.Text = ""
     End Sub
 
     ''' <summary>
@@ -545,7 +550,7 @@ Partial Public Class frmPatFile
             Dim garray As ArrayList
             garray = New ArrayList
 
-            Sql = "Select patientId From PATIENT_DETAILS Where patient_nationality=" & GetItemData(CmbCoCountry)
+            Sql = "Select patientId From PATIENT_DETAILS Where patient_country=" & GetItemData(CmbCoCountry)
             cmd.CommandText = Sql
             Dr = cmd.ExecuteReader
             If Dr.HasRows Then
@@ -557,7 +562,7 @@ Partial Public Class frmPatFile
 
             Dim val As Integer = 0
             For Each val In garray
-                Sql = "update patient_Details set patient_nationality=0 where patientId =" & val
+                Sql = "update patient_Details set patient_country=0 where patientId =" & val
                 cmd.CommandText = Sql
                 cmd.ExecuteNonQuery()
             Next

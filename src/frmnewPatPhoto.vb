@@ -303,7 +303,10 @@ Public Class frmnewPatPhoto
 
             Else
                 MsgBox("can not delete this folder,must empty the folder", , msgTitle)
-                System.Diagnostics.Process.Start(pathpat & "images/CGPhoto/'" & GetItemData(Me.cmbdoctor) & "'/" & TextBox1.Text)
+                Try
+                    System.Diagnostics.Process.Start(pathpat & "images/CGPhoto/'" & GetItemData(Me.cmbdoctor) & "'/" & TextBox1.Text)
+                Catch ex As Exception
+                End Try
 
             End If
 
@@ -380,9 +383,9 @@ Public Class frmnewPatPhoto
             Try
 
                 ' The substring keeps the leading backslash, e.g. "C:\pics\a.jpg" gives "\a.jpg",
-                ' which is appended straight to the folder. Copy does not overwrite, so a file
-                ' already present by that name throws and is skipped.
-                System.IO.File.Copy(newfiles, pathpat & "images/CGPhoto/'" & doctorid & "'/" & TextBox1.Text & newfiles.Substring(newfiles.LastIndexOfAny("\/".ToCharArray)))
+                ' which is appended straight to the folder. A file already present by that name is
+                ' overwritten.
+                System.IO.File.Copy(newfiles, pathpat & "images/CGPhoto/'" & doctorid & "'/" & TextBox1.Text & newfiles.Substring(newfiles.LastIndexOfAny("\/".ToCharArray)), True)
                 newfiles = pathpat & "images/CGPhoto/'" & doctorid & "'/" & TextBox1.Text & newfiles.Substring(newfiles.LastIndexOfAny("\/".ToCharArray))
                 If strPath = "" Then
                     strPath = newfiles
@@ -447,7 +450,7 @@ Public Class frmnewPatPhoto
             str = newfiles.Split("\/".ToCharArray)
             Try
 
-                System.IO.File.Copy(newfiles, Me.pathpat & "images/CGPhoto/'" & GetItemData(Me.cmbdoctor) & "'/" & TextBox1.Text & newfiles.Substring(newfiles.LastIndexOfAny("\/".ToCharArray)))
+                System.IO.File.Copy(newfiles, Me.pathpat & "images/CGPhoto/'" & GetItemData(Me.cmbdoctor) & "'/" & TextBox1.Text & newfiles.Substring(newfiles.LastIndexOfAny("\/".ToCharArray)), True)
                 newfiles = Me.pathpat & "images/CGPhoto/'" & GetItemData(Me.cmbdoctor) & "'/" & TextBox1.Text & newfiles.Substring(newfiles.LastIndexOfAny("\/".ToCharArray))
                 If strPath = "" Then
                     strPath = newfiles
@@ -696,6 +699,7 @@ Public Class frmnewPatPhoto
                     Dim obj As ListViewItem
                     For Each obj In lvImgs.SelectedItems
                         lvImgs.Items.Remove(obj)
+                        allPathPhot = Replace("," & allPathPhot & ",", "," & imagecoll(Split(obj.Text, vbCrLf)(0)) & ",", ",").Trim(","c)
                     Next
                 End If
             Else
