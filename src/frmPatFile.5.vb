@@ -69,7 +69,7 @@ Partial Public Class frmPatFile
                 ' Only the two default photos are stored relative to the application folder. Every
                 ' other stored path is used as it stands.
                 If imageCell = "Images\PatPhoto\man.jpg" Or imageCell = "Images\PatPhoto\female photo.jpg" Then
-                    imageCell = AppDomain.CurrentDomain.BaseDirectory & imageCell.Replace("\", "/")
+                    imageCell = AppDomain.CurrentDomain.BaseDirectory & "/" & imageCell.Replace("\", "/")
                 End If
                 pbPatient.ImageLocation = ""
                 ' A stored "0" means no photo, so the picture box is cleared instead of trying to
