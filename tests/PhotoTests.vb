@@ -79,4 +79,44 @@ Public Class PhotoTests
             Directory.Delete(root, True)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub A_photo_imported_again_replaces_the_one_in_the_record_folder()
+        Dim root = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Dim db = Path.Combine(root, "Database", "PelnoTro08.mdb")
+        Directory.CreateDirectory(Path.GetDirectoryName(db))
+        File.Copy(TestDb.UseCopy(), db)
+        DordaNix.MainModule.cn.Close()
+        DordaNix.RMadule.appPath = db
+        DordaNix.RMadule.DataPath = db
+        Dim emp As Integer = CInt(Sql(db, "select empId from Rights where rightsId=1"))
+        Dim pat As Integer = CInt(Sql(db, "insert into PATIENT_DETAILS (Pet_Owner_SP, patient_firstname, patient_lastname, patient_doctor, patient_status) " &
+            "values (0, 'Nora', 'Vance', ?, 1); select last_insert_rowid()", emp))
+        Sql(db, "insert into Rxphotos (patientId, Photo_dt, Notes, photopath, doctorid) values (?, '2026-12-01 00:00:00', '', '', ?)", pat, emp)
+        ' The record's folder holds a photo a.png; a new a.png is picked from elsewhere.
+        Dim folder = Path.Combine(root, "images", "CGPhoto", "'" & emp & "'", "Nora Vance")
+        Directory.CreateDirectory(folder)
+        File.WriteAllText(Path.Combine(folder, "a.png"), "old")
+        Dim picked = Path.Combine(root, "a.png")
+        Using b As New Bitmap(3, 3)
+            b.Save(picked, Imaging.ImageFormat.Png)
+        End Using
+        TestDb.LogIn()
+        Dim main = MyProject.Forms.Main
+        Try
+            main.PhotoRecordsXrayToolStripMenuItem.PerformClick()
+            Dim f = MyProject.Forms.frmnewPatPhoto
+            ClickCell(f.gridPatPhoto, 0)
+            ' What Import does with the file picked in its dialog.
+            GetType(frmnewPatPhoto).GetField("allPathPhot", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, picked)
+            f.Display({picked})
+            Assert.Equal(1, TestDb.Answered(Sub() f.cmdedit2.PerformClick()))
+            Assert.Equal(File.ReadAllBytes(picked), File.ReadAllBytes(Path.Combine(folder, "a.png")))
+        Finally
+            main.ToolStripMenuItem4.PerformClick() ' Close All
+            main.Hide()
+            TestDb.UseCopy()
+            Directory.Delete(root, True)
+        End Try
+    End Sub
 End Class
