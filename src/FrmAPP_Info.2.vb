@@ -86,6 +86,8 @@ Partial Public Class FrmAPP_Info
             cmd.Parameters.AddWithValue("?", Trim(TXTMob.Text))
             cmd.ExecuteNonQuery()
             cmd.Parameters.Clear()
+            cmd.CommandText = "Select Max(patientId) from patient_details"
+            patientId = cmd.ExecuteScalar
         Else
             cmd.CommandText = "Update patient_details set patient_title='" & GetItemData(cmbTitle, -1) & "',patient_firstname=?,patient_lastname=?,patient_mi=?,patient_mobile=?,patient_doctor='" & GetItemData(cmbDoctor, -1) & "',Patient_Status=0 where patientId=" & curPatId
             cmd.Parameters.Clear()
@@ -220,9 +222,9 @@ Partial Public Class FrmAPP_Info
         ' The previous reader is closed before the command runs another query on it.
         If Dr.IsClosed = False Then Dr.Close()
         If CmbStatus.Text = "Booked" Then
-            ' This only runs for Booked. It refuses when the same customer has a status 2 row on
-            ' the chosen day starting at or after the new start time.
-            Sql = "Select * from appointments where app_patientId = " & patientId & " and app_status = 2 and app_date_modified =#" & DtPicker.Value.ToShortDateString & "# and app_time_from >= #" & CDate(CmbFrom.Text) & "#"
+            ' This only runs for Booked. It refuses when the same customer has a Waiting (status 1)
+            ' row on the chosen day starting at or after the new start time.
+            Sql = "Select * from appointments where app_patientId = " & patientId & " and app_status = 1 and app_date_modified =#" & DtPicker.Value.ToShortDateString & "# and app_time_from >= #" & CDate(CmbFrom.Text) & "#"
             cmd.CommandText = Sql
             Dr = cmd.ExecuteReader
             If Dr.HasRows = True Then
@@ -335,7 +337,7 @@ Partial Public Class FrmAPP_Info
         Strsql = "insert into appointments(app_patientId,app_doctor,app_status,app_date_created,app_date_modified,app_time_from,app_time_to,Notes) "
         ' CmbStatus.SelectedIndex is stored as app_status, so reordering the status list changes
         ' the codes written. Rows with status 3 are left out of both overlap checks above. The
-        ' Booked check looks only at status 2.
+        ' Booked check looks only at status 1 (Waiting).
         Me.Strsql = Strsql & "values(" & PatId & "," & DocID & "," & CmbStatus.SelectedIndex & ",'" & Format(Date.Today, LocalFormat) & "','" & Format(DtPicker.Value, LocalFormat) & "',?,?,?)"
         cmd.CommandText = Strsql
         cmd.Parameters.Clear()

@@ -185,9 +185,9 @@ Partial Public Class FrmAPP_Info
 
                             Select Case options
                                 Case 1
-                                    ' This checks the full date against the range, both ends
-                                    ' included.
-                                    If DtPicker.Value >= dtFrom And DtPicker.Value <= dtTo Then
+                                    ' This checks the date, without its time of day, against the
+                                    ' range, both ends included.
+                                    If DtPicker.Value.Date >= dtFrom.Date And DtPicker.Value.Date <= dtTo.Date Then
                                         MsgBox("This Employee Is In Holiday", MsgBoxStyle.Information, Clinic)
                                         cmbDoctor.SelectedIndex = 0
                                     End If
@@ -350,10 +350,9 @@ Partial Public Class FrmAPP_Info
             hoursTo = Format(time2, "HH:mm")
             time1 = time2
             Dim time_compare As Date = hours
-            ' A slot is skipped when its start falls inside the break, counting both ends; with a
-            ' 13:00 to 14:00 break and 30-minute slots, the 13:00, 13:30 and 14:00 starts are all
-            ' left out.
-            If time_compare >= Break_from And time_compare <= Break_to Then
+            ' A slot is skipped when its start falls inside the break, as on the grid; with a
+            ' 13:00 to 14:00 break and 30-minute slots, the 13:00 and 13:30 starts are left out.
+            If time_compare >= Break_from And time_compare < Break_to Then
                 Continue For
             Else
                 ' From and To items are added in pairs, so the same index in both lists is one

@@ -359,6 +359,34 @@ Partial Public Class frmApp
                 End If
             End With
         Next
+        ' A day column inside one of ARHolidays' From, To pairs, or the picked day when DocHolidays
+        ' found it a holiday, is painted as a day off is, with the "Holiday" text.
+        For colop = 1 To grd_Apps.Cols - 1
+            Dim IsHoliday As Boolean = (Holidays <> 8 And colop = CLN)
+            For Index = 0 To ARHolidays.Count - 2 Step 2
+                If Dates(colop - 1).Date >= CDate(ARHolidays(Index)).Date And Dates(colop - 1).Date <= CDate(ARHolidays(Index + 1)).Date Then IsHoliday = True
+            Next
+            If IsHoliday Then
+                With grd_Apps
+                    For i = CInt(0) To (.Rows - 1)
+                        If i = 0 Then
+                            .Row = 0
+                            .Col = colop
+                            .CellBackColor = BreakColor
+                        Else
+                            .TextMatrix(i, colop) = "Holiday"
+                            .MergeCol(colop) = True
+                            .MergeCells = 3
+                            .FixedAlignment(1) = 1
+                            .Col = colop
+                            .Row = i
+                            .CellBackColor = BreakColor
+                            .CellAlignment = 3
+                        End If
+                    Next
+                End With
+            End If
+        Next
     End Sub
     Private Sub cmd_today_Click()
         On Error GoTo L0

@@ -102,14 +102,13 @@ Partial Public Class frmApp
 
                             ' When the picked date falls inside a range, Holidays takes the picked
                             ' date's weekday number.
-                            If DtPicker.Value >= DateFrom And DtPicker.Value <= DateTo Then
+                            If DtPicker.Value.Date >= DateFrom.Date And DtPicker.Value.Date <= DateTo.Date Then
                                 Holidays = DtPicker.Value.DayOfWeek
-                            Else
-                                ' ARHolidays only ever receives From, To pairs in that order, so
-                                ' it can be read two entries at a time.
-                                ARHolidays.Add(DateFrom)
-                                ARHolidays.Add(DateTo)
                             End If
+                            ' ARHolidays only ever receives From, To pairs in that order, so
+                            ' it can be read two entries at a time.
+                            ARHolidays.Add(DateFrom)
+                            ARHolidays.Add(DateTo)
 
                         Case 2
 

@@ -9,7 +9,7 @@ Partial Public Class frmApp
         Dim AppSql As Object
         ReportState()
 
-        Dim PatientID As Integer = patientId
+        Dim PatientID As Integer = Me.patientId
         Dim Doctor As Integer = GetItemData(cmbdoc, -1)
 
         ' A zero id means no filter on that field, which gives four queries: neither, patient
@@ -509,11 +509,11 @@ Partial Public Class frmApp
         End Try
     End Sub
 
-    Private Sub cmbpn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbpn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbpn.SelectedIndexChanged
         PASESR()
     End Sub
 
-    Private Sub cmbrec_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbrec_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbrec.SelectedIndexChanged
         PASESR()
     End Sub
 

@@ -139,6 +139,72 @@ Public Class AppointmentTests
     End Sub
 
     <Fact>
+    Public Sub A_one_day_holiday_shows_on_the_grid_and_its_slot_is_refused()
+        Dim db = TestDb.UseCopy()
+        Dim color As Integer
+        BookedDay(db, color)
+        Dim emp As Integer = CInt(Sql(db, "select empId from Rights where rightsId=1"))
+        Sql(db, "insert into Holidays (Holidays, DateFrom, DateTo, ApplyTo, Options) values ('Feast', ?, ?, ?, 1)",
+            Date.Today.ToString("yyyy-MM-dd 00:00:00"), Date.Today.ToString("yyyy-MM-dd 00:00:00"), emp & ",")
+        Dim grid = OpenDailyAppointments().grd_Apps
+        Try
+            Assert.Equal("Holiday", grid.TextMatrix(2, 1))
+            Assert.Equal("", grid.TextMatrix(2, 3))
+            Assert.NotEqual(0, ClickCell(grid, 2, 1))
+            Assert.Equal(0, MyProject.Forms.FrmAPP_Info.cmbDoctor.SelectedIndex)
+        Finally
+            MyProject.Forms.frmApp.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub A_quick_new_customer_is_saved_once_and_booked()
+        Dim db = TestDb.UseCopy()
+        Dim color As Integer
+        BookedDay(db, color)
+        Dim grid = OpenDailyAppointments().grd_Apps
+        Try
+            Assert.Equal(0, ClickCell(grid, 2, 1))
+            Dim info = MyProject.Forms.FrmAPP_Info
+            info.cmbTitle.SelectedIndex = 1
+            info.TXTFirst.Text = "Nora"
+            info.TXTMed.Text = "J"
+            info.TXTLast.Text = "Quick"
+            info.TXTMob.Text = "0777"
+            Assert.Equal(0, TestDb.Answered(Sub() info.Button4.PerformClick()))
+            info.CmbStatus.SelectedIndex = 2
+            Assert.Equal(1, TestDb.Answered(Sub() info.cmdSave.PerformClick()))
+            Assert.Equal(1L, Sql(db, "select count(*) from PATIENT_DETAILS where patient_lastname='Quick'"))
+            Assert.Equal(Sql(db, "select patientId from PATIENT_DETAILS where patient_lastname='Quick'"),
+                         Sql(db, "select app_patientId from appointments where app_time_from='1899-12-30 09:30:00'"))
+        Finally
+            MyProject.Forms.frmApp.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub The_slot_right_after_the_break_books()
+        Dim db = TestDb.UseCopy()
+        Dim color As Integer
+        BookedDay(db, color)
+        Dim grid = OpenDailyAppointments().grd_Apps
+        Try
+            Assert.Equal("10:30", grid.TextMatrix(4, 0))
+            Assert.Equal(0, ClickCell(grid, 4, 1))
+            Dim info = MyProject.Forms.FrmAPP_Info
+            info.txtPatient.Text = "Lee"
+            info.gridResult.CurrentCell = info.gridResult.Rows(0).Cells(1)
+            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic) _
+                .Invoke(info.gridResult, {New DataGridViewCellEventArgs(1, 0)})
+            info.CmbStatus.SelectedIndex = 2
+            Assert.Equal(1, TestDb.Answered(Sub() info.cmdSave.PerformClick()))
+            Assert.Equal(1L, Sql(db, "select count(*) from appointments where app_time_from='1899-12-30 10:30:00' and app_time_to='1899-12-30 11:00:00'"))
+        Finally
+            MyProject.Forms.frmApp.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Start_pops_up_pending_reminders_and_a_click_opens_Reminders()
         Dim db = TestDb.UseCopy()
         Dim emp As Integer = CInt(Sql(db, "select empId from Rights where rightsId=1"))
