@@ -150,7 +150,7 @@ Public Class AppointmentTests
         Try
             Assert.Equal("Holiday", grid.TextMatrix(2, 1))
             Assert.Equal("", grid.TextMatrix(2, 3))
-            Assert.NotEqual(0, ClickCell(grid, 2, 1))
+            Assert.Equal(1, ClickCell(grid, 2, 1))
             Assert.Equal(0, MyProject.Forms.FrmAPP_Info.cmbDoctor.SelectedIndex)
         Finally
             MyProject.Forms.frmApp.Close()
