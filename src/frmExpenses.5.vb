@@ -79,11 +79,11 @@ Partial Public Class frmExpenses
             ' from scratch. Later edits adjust it by the difference only.
             If checkedCellEdit(rowno) = 0 Then
 
-                ' Sums are rounded to one decimal before being compared with txtTotal, so
+                ' Sums are rounded to cents before being compared with txtTotal, so
                 ' floating-point drift does not block a full split. For example, 33.33 + 33.33 +
-                ' 33.34 against 100 rounds to 100.0 and counts as complete. A sum a few hundredths
-                ' short can round onto the total as well.
-                If Math.Round(allValues(allValues.Length - 1) + currT, 1) < txtTotal.Text Then
+                ' 33.34 against 100 rounds to 100.00 and counts as complete, and 40 + 28.75
+                ' against 68.75 is complete too.
+                If Math.Round(allValues(allValues.Length - 1) + currT, 2) < txtTotal.Text Then
                     allValues(rowno) = currT
                     For l = 0 To allValues.Length - 2
                         Tot += allValues(l)
@@ -99,7 +99,7 @@ Partial Public Class frmExpenses
                         Label15.Text = "  " & Math.Round(((txtTotal.Text - Tot) / txtTotal.Text), 2) * 100
                     End If
                     AccountOfCheck = False
-                ElseIf Math.Round(allValues(allValues.Length - 1) + currT, 1) = txtTotal.Text Then
+                ElseIf Math.Round(allValues(allValues.Length - 1) + currT, 2) = txtTotal.Text Then
                     allValues(rowno) = currT
                     For l = 0 To allValues.Length - 2
                         Tot += allValues(l)
@@ -132,7 +132,7 @@ Partial Public Class frmExpenses
                 Else
                     ' AccountOfCheck stays True only when the existing allocations already match
                     ' the total, so a rejected entry does not undo a completed split.
-                    If Math.Round(allValues(allValues.Length - 1), 1) = txtTotal.Text Then
+                    If Math.Round(allValues(allValues.Length - 1), 2) = txtTotal.Text Then
                         AccountOfCheck = True
                     Else
                         AccountOfCheck = False
@@ -153,7 +153,7 @@ Partial Public Class frmExpenses
             Else
                 If currT > allValues(rowno) Then
                     Dim diff As Double = currT - allValues(rowno)
-                    If Math.Round(allValues(allValues.Length - 1) + diff, 1) < txtTotal.Text Then
+                    If Math.Round(allValues(allValues.Length - 1) + diff, 2) < txtTotal.Text Then
                         allValues(rowno) = currT
                         allValues(allValues.Length - 1) = (allValues(allValues.Length - 1) + diff)
                         Label15.Text = "  " & txtTotal.Text - allValues(allValues.Length() - 1)
@@ -166,7 +166,7 @@ Partial Public Class frmExpenses
                         End If
 
                         AccountOfCheck = False
-                    ElseIf Math.Round(allValues(allValues.Length - 1) + diff, 1) = txtTotal.Text Then
+                    ElseIf Math.Round(allValues(allValues.Length - 1) + diff, 2) = txtTotal.Text Then
                         allValues(rowno) = currT
                         allValues(allValues.Length - 1) = (allValues(allValues.Length - 1) + diff)
                         If expStatus = 0 Then
@@ -190,7 +190,7 @@ Partial Public Class frmExpenses
                         AccountOfCheck = True
                         EditG = True
                         CountClick = 0
-                    ElseIf Math.Round(allValues(allValues.Length - 1) + diff, 1) > txtTotal.Text Then
+                    ElseIf Math.Round(allValues(allValues.Length - 1) + diff, 2) > txtTotal.Text Then
                         If expStatus = 0 Then
                             ' A rejected increase restores the row's previous value. In percent
                             ' mode the stored amount is turned back into a percentage, so 200 of
@@ -201,7 +201,7 @@ Partial Public Class frmExpenses
                         End If
 
                         MsgBox("The Payment Expenses is more than The required Expenses", MsgBoxStyle.Information, Clinic)
-                        If Math.Round(allValues(allValues.Length - 1), 1) = txtTotal.Text Then
+                        If Math.Round(allValues(allValues.Length - 1), 2) = txtTotal.Text Then
                             AccountOfCheck = True
                         Else
                             AccountOfCheck = False
@@ -212,7 +212,7 @@ Partial Public Class frmExpenses
                     ' becomes incomplete again in the first branch below.
                     Dim diff As Double
                     diff = allValues(rowno) - currT
-                    If Math.Round(allValues(allValues.Length - 1) - diff, 1) < txtTotal.Text Then
+                    If Math.Round(allValues(allValues.Length - 1) - diff, 2) < txtTotal.Text Then
                         allValues(rowno) = currT
                         allValues(allValues.Length - 1) = (allValues(allValues.Length - 1) - diff)
                         If expStatus = 0 Then
@@ -224,7 +224,7 @@ Partial Public Class frmExpenses
                         End If
 
                         AccountOfCheck = False
-                    ElseIf Math.Round(allValues(allValues.Length - 1) - diff, 1) = txtTotal.Text Then
+                    ElseIf Math.Round(allValues(allValues.Length - 1) - diff, 2) = txtTotal.Text Then
                         allValues(rowno) = currT
                         allValues(allValues.Length - 1) = (allValues(allValues.Length - 1) - diff)
 
@@ -249,8 +249,8 @@ Partial Public Class frmExpenses
                         AccountOfCheck = True
                         EditG = True
                         CountClick = 0
-                    ElseIf Math.Round(allValues(allValues.Length - 1) - diff, 1) > txtTotal.Text Then
-                        If Math.Round(allValues(allValues.Length - 1), 1) = txtTotal.Text Then
+                    ElseIf Math.Round(allValues(allValues.Length - 1) - diff, 2) > txtTotal.Text Then
+                        If Math.Round(allValues(allValues.Length - 1), 2) = txtTotal.Text Then
                             AccountOfCheck = True
                         Else
                             AccountOfCheck = False
@@ -268,7 +268,7 @@ Partial Public Class frmExpenses
                     ' The full-split check still runs and can write the split again.
                     Dim diff As Double
                     diff = currT - allValues(rowno)
-                    If Math.Round(allValues(allValues.Length - 1) + diff, 1) < txtTotal.Text Then
+                    If Math.Round(allValues(allValues.Length - 1) + diff, 2) < txtTotal.Text Then
                         allValues(rowno) = currT
                         allValues(allValues.Length - 1) = (allValues(allValues.Length - 1) + diff)
                         Label15.Text = "  " & txtTotal.Text - allValues(allValues.Length() - 1)
@@ -281,7 +281,7 @@ Partial Public Class frmExpenses
                         End If
 
                         AccountOfCheck = False
-                    ElseIf Math.Round(allValues(allValues.Length - 1) + diff, 1) = txtTotal.Text Then
+                    ElseIf Math.Round(allValues(allValues.Length - 1) + diff, 2) = txtTotal.Text Then
                         allValues(rowno) = currT
                         allValues(allValues.Length - 1) = (allValues(allValues.Length - 1) + diff)
                         If expStatus = 0 Then
@@ -304,7 +304,7 @@ Partial Public Class frmExpenses
                         AccountOfCheck = True
                         EditG = True
                         CountClick = 0
-                    ElseIf Math.Round(allValues(allValues.Length - 1) + diff, 1) > txtTotal.Text Then
+                    ElseIf Math.Round(allValues(allValues.Length - 1) + diff, 2) > txtTotal.Text Then
                         If expStatus = 0 Then
                             gridEmpExpenses.CurrentCell.Value = Math.Round(allValues(rowno), 1)
                         Else
@@ -312,7 +312,7 @@ Partial Public Class frmExpenses
                         End If
 
                         MsgBox("The Payment Expenses is more than The required Expenses", MsgBoxStyle.Information, Clinic)
-                        If Math.Round(allValues(allValues.Length - 1), 1) = txtTotal.Text Then
+                        If Math.Round(allValues(allValues.Length - 1), 2) = txtTotal.Text Then
                             AccountOfCheck = True
                         Else
                             AccountOfCheck = False

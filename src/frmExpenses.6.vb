@@ -77,7 +77,7 @@ Partial Public Class frmExpenses
         End If
         If cmbSupplier.SelectedIndex = 1 Then
             Frm_Enum = FormName.Expenses
-            closeall()
+            closeallButNotThis(Me, Frm_Enum, True)
             frmSupplier.MdiParent = Main
             frmSupplier.Show()
         End If

@@ -156,6 +156,11 @@ Partial Public Class frmExpenses
                         allPaid(i) = 0
                     End Try
                 Next
+                ' allPaid was filled above in expenses_details order; the grid's rows give each
+                ' paid part its slot Emp_ExpID - 1, as allValues gets below.
+                For Each row As DataRow In ds.Tables("Emp_Expenses").Rows
+                    allPaid(CInt(row("Emp_ExpID")) - 1) = IIf(IsDBNull(row("Partial_Paid")), 0, row("Partial_Paid"))
+                Next
                 Sql = "SELECT Emp_ExpID,Emp_Id,Partial_Expenses FROM Emp_Expenses "
                 cmd.CommandText = Sql
                 Dr = cmd.ExecuteReader

@@ -127,7 +127,7 @@ Partial Public Class frmExpenses
     ''' Their values are only seen if they are assigned before the form reads them.
     ''' </summary>
     Public fromOut As Boolean = False 'to know if form has been opened from outgoing or not
-    Private StYear As Integer = 2000
+    Private StYear As Integer = Date.Today.Year - 19
     Private SeYear As Integer
     Private SeMonth As Integer
     Private SeMonthTo As Integer

@@ -261,7 +261,7 @@ Partial Public Class frmInvoice
         Dim NoneSelected As String
         If Sepatientid <> Nothing Then
             If Selection_Formula = "" Then
-                Selection_Formula = " where inv_patientid=" & Sepatientid & ""
+                NoneSelected = NoneSelected + " and {invoices.inv_patientid}=" & Sepatientid
             Else
                 Selection_Formula = Selection_Formula & " AND " & "inv_patientid=" & Sepatientid
             End If

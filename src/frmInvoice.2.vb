@@ -143,9 +143,15 @@ Partial Public Class frmInvoice
                 ' filled from the same Sql, so their order matches.
                 ATPrice.Clear()
                 ATPrice.Add(0)
+                APrice.Clear()
+                APrice.Add(0)
+                ATreatId.Clear()
+                ATreatId.Add(0)
                 While Dr.Read
 
                     ATPrice.Add(Dr.Item("treat_price"))
+                    APrice.Add(Dr.Item("treat_price"))
+                    ATreatId.Add(Dr.Item("code"))
                     c = c + 1
                 End While
             End If

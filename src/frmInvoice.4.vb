@@ -38,20 +38,18 @@ Partial Public Class frmInvoice
         If GrpBalance.Visible = True Then
 UpdateInvoice:
             Dim Mode As Byte = 0
-            ' Cases are tried in order and the first match wins. Balance 0 gives 1. Balance 40
-            ' with paid 60 gives 2. Balance 60 with paid 60 gives 3. A negative balance with a
-            ' positive paid amount matches the second case, so it gives 2, not 4. Balance 80 with
-            ' paid 60 matches nothing, so Mode stays 0.
+            ' Cases are tried in order and the first match wins, as CalInvoices sets the status:
+            ' balance 0 gives 1, a negative balance 4, a balance equal to the net fees 3, any other 2.
             Select Case Val(txtBalance.Text)
                 Case 0
                     Mode = 1
-                Case Is < Val(txtPaid.Text)
-                    'This means that no refund needed!
-                    Mode = 2
-                Case Val(txtPaid.Text)
-                    Mode = 3
                 Case Is < 0
                     Mode = 4
+                Case Val(Replace(txtNetFees.Text, ",", ""))
+                    Mode = 3
+                Case Else
+                    'This means that no refund needed!
+                    Mode = 2
             End Select
             Sql = "Update Invoices" _
                 & " set" & _

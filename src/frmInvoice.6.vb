@@ -56,6 +56,7 @@ Partial Public Class frmInvoice
         End If
 
 
+        Out = False
         If patientid = 0 Then
             Err.SetError(TextBox1, "Cannot leave this Field blank")
             Out = True
@@ -98,17 +99,17 @@ Partial Public Class frmInvoice
             End If
             Type = 0
 
-            ' The checks run in order. A negative balance already matches Type 2 when paid is zero
-            ' or more, so Type 4 is reached only when paid is at or below a negative balance.
-            ' Balance 50 with paid 20 matches nothing and leaves Type 0.
+            ' The checks run in order, as CalInvoices sets the status: a zero balance is Paid (1), a
+            ' negative one Advance Paid (4), one equal to the net fees Unpaid (3), any other
+            ' Partially Paid (2).
             If Val(txtBalance.Text) = 0 Then
                 Type = 1
-            ElseIf Val(txtBalance.Text) < Val(txtPaid.Text) Then
-                Type = 2
-            ElseIf Val(txtBalance.Text) = Val(txtPaid.Text) Then
-                Type = 3
             ElseIf Val(txtBalance.Text) < 0 Then
                 Type = 4
+            ElseIf Val(Replace(txtBalance.Text, ",", "")) = Val(Replace(txtNetFees.Text, ",", "")) Then
+                Type = 3
+            Else
+                Type = 2
             End If
 
             ' Text values are escaped by doubling quotes. The four ? marks are OLE DB positional

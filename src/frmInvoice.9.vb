@@ -16,7 +16,7 @@ Partial Public Class frmInvoice
         If txtFees.Text = "" Then
             txtFees.Text = "0"
         End If
-        For j As Integer = 0 To CmbTreat.Items.Count - 2
+        For j As Integer = 0 To CmbTreat.Items.Count - 1
             If j = 0 Then
                 Continue For
             End If

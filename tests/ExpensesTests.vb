@@ -60,8 +60,8 @@ Public Class ExpensesTests
         Return f
     End Function
 
-    Private Shared Sub EditCell(ByVal grid As DataGridView, ByVal col As Integer, ByVal value As String)
-        grid.CurrentCell = grid.Rows(0).Cells(col)
+    Private Shared Sub EditCell(ByVal grid As DataGridView, ByVal col As Integer, ByVal value As String, Optional ByVal row As Integer = 0)
+        grid.CurrentCell = grid.Rows(row).Cells(col)
         grid.BeginEdit(True)
         grid.EditingControl.Text = value
         grid.EndEdit()
@@ -96,6 +96,32 @@ Public Class ExpensesTests
             Assert.Equal(60.0, CDbl(Scalar("select Expenses_Paid_Amount from expenses_details")))
             ' The list below the search shows the new expense.
             Assert.Equal(1, f.expGridView.Rows.Count)
+        Finally
+            Closer.Stop()
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExpenseWithCentsSplitAmongTwoEmployeesIsSaved()
+        Dim f = OpenWithExpense()
+        Try
+            ' A second employee, and a total of 68.75 of which 60 is paid.
+            Scalar("insert into EMPLOYEES(emp_firstname,emp_lastname) values('Nora','Diaz')")
+            f.txtUnits.Text = "1"
+            f.txtPrice.Text = "68.75"
+            f.cmdAccount.PerformClick()
+            EditCell(f.gridEmpExpenses, 3, "40", 0)
+            EditCell(f.gridEmpExpenses, 3, "28.75", 1)
+            EditCell(f.gridEmpExpenses, 5, "40", 0)
+            EditCell(f.gridEmpExpenses, 5, "20", 1)
+            f.cmdSave.PerformClick()
+            Application.DoEvents()
+
+            Assert.DoesNotContain("The Payment Expenses is more than The required Expenses", Shown)
+            Assert.Contains("Data Saved Successfuly ", Shown)
+            Assert.Equal(68.75, CDbl(Scalar("select sum(expenses_amount) from expenses_details")))
+            Assert.Equal(28.75, CDbl(Scalar("select expenses_amount from expenses_details where Expenses_Paid_Amount = 20")))
         Finally
             Closer.Stop()
             f.Close()

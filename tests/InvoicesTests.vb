@@ -1,0 +1,78 @@
+Imports System.Reflection
+Imports DordaNix.My
+
+''' <summary>
+''' Invoices (frmInvoice), opened from Main's Invoices menu after logging in as the shipped admin,
+''' with three made-up charges of the General department and one customer.
+''' </summary>
+Public Class InvoicesTests
+
+    Private Shared Function Scalar(ByVal sql As String) As Object
+        DordaNix.MainModule.State()
+        DordaNix.MainModule.cmd.Parameters.Clear()
+        DordaNix.MainModule.cmd.CommandText = sql
+        Return DordaNix.MainModule.cmd.ExecuteScalar()
+    End Function
+
+    ''' <summary>Raises a control's Click as the mouse does (the Add labels have no PerformClick).</summary>
+    Private Shared Sub ClickOn(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function OpenInvoices() As frmInvoice
+        TestDb.UseCopy()
+        TestDb.LogIn()
+        DordaNix.MoSch.Access_Invoices = True
+        Scalar("insert into PATIENT_DETAILS(patient_firstname,patient_lastname,patient_doctor,Pet_Owner_SP) values('Ann','Lee',1,0)")
+        Scalar("insert into Treatments(treatId,treat_name,treat_price,Charge_Id) values(1,'Consult',50,0)")
+        Scalar("insert into Treatments(treatId,treat_name,treat_price,Charge_Id) values(2,'Filling',30,0)")
+        Scalar("insert into Treatments(treatId,treat_name,treat_price,Charge_Id) values(3,'Xray',20,0)")
+        Scalar("insert into Treate_Spec(Treate_Id,Spec_Id) select treatId,1 from Treatments")
+        MyProject.Forms.Main.InvoicesToolStripMenuItem1.PerformClick()
+        Application.DoEvents()
+        Return MyProject.Forms.frmInvoice
+    End Function
+
+    <Fact>
+    Public Sub AddAllAddsEveryChargeWithItsPrice()
+        Dim f = OpenInvoices()
+        Try
+            Assert.Equal(4, f.CmbTreat.Items.Count)
+            ClickOn(f.AddAll)
+
+            Assert.Equal(3, f.GRDT.Rows.Count)
+            Assert.Equal("50|30|20", String.Join("|", {1, 2, 3}.Select(Function(id) CDbl(Scalar("select inv_price from TeMP_Treate where inv_treatid=" & id)))))
+            Assert.Equal(100.0, Val(f.txtFees.Text))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PartlyPaidInvoiceSavesOnTheFirstClickAfterAFixAndIsFoundAsPartiallyPaid()
+        Dim f = OpenInvoices()
+        Try
+            f.TextBox1.Text = "Lee"
+            f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells(1)
+            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.DataGridView1, New Object() {New DataGridViewCellEventArgs(1, 0)})
+            f.CmbTreat.SelectedIndex = 1
+            ClickOn(f.LBLAdd)
+            f.txtPaid.Text = "30"
+            Assert.Equal("Partially Paid", f.txtStatus.Text)
+
+            ' Saved once without a payment mode, then once after the mode is picked.
+            TestDb.Answered(Sub() f.cmdSave.PerformClick())
+            Assert.Equal(0L, CLng(Scalar("select count(*) from invoices")))
+            f.cmbPayMode.SelectedIndex = 1
+            Assert.Equal(1, TestDb.Answered(Sub() f.cmdSave.PerformClick()))
+
+            Assert.Equal(2L, CLng(Scalar("select inv_status from invoices")))
+            f.cmbSeStatus.SelectedIndex = f.cmbSeStatus.FindStringExact("Partially Paid")
+            f.CmdSearch.PerformClick()
+            Assert.Equal("00001", CStr(f.gridViewInv.Rows(0).Cells(0).Value))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+End Class
