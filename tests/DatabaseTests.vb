@@ -100,7 +100,7 @@ Public Class DatabaseTests
         Dim db As String = TestDb.UseCopy()
         Dim sql As New List(Of String) From {
             "insert into PATIENT_DETAILS(patient_regno, Pet_Owner_SP, patient_firstname) values ('00000', 1, 'ANNEX Ltd')",
-            "insert into PATIENT_DETAILS(patient_regno, Pet_Owner_SP, patient_firstname) values ('00001', 0, 'Annie')",
+            "insert into PATIENT_DETAILS(patient_regno, Pet_Owner_SP, patient_firstname, patient_lastname) values ('00001', 0, 'Annie', NULL)",
             "insert into PATIENT_DETAILS(patient_regno, Pet_Owner_SP, patient_firstname, patient_lastname) values ('00002', 0, 'Bob', 'Ann')"}
         For i As Integer = 10 To 21
             sql.Add("insert into PATIENT_DETAILS(patient_regno, Pet_Owner_SP, patient_firstname, patient_lastname) values ('000" & i & "', 0, 'anna', 'Smith" & i & "')")

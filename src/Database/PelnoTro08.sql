@@ -236,7 +236,7 @@ CREATE TABLE PATIENT_DETAILS (
     patient_city TEXT COLLATE NOCASE,               -- 9
     patient_firstname TEXT COLLATE NOCASE,          -- 10
     patient_mi TEXT COLLATE NOCASE DEFAULT '',      -- 11
-    patient_lastname TEXT COLLATE NOCASE,           -- 12
+    patient_lastname TEXT COLLATE NOCASE DEFAULT '', -- 12
     patient_nationality INTEGER DEFAULT 0,          -- 13
     patient_address1 TEXT COLLATE NOCASE,           -- 14
     patient_zip TEXT COLLATE NOCASE,                -- 15
