@@ -8,18 +8,6 @@ Imports Mono.Data.Sqlite
 ''' </summary>
 Public Class AppointmentTests
 
-    Private Shared Function Sql(ByVal db As String, ByVal text As String, ParamArray values() As Object) As Object
-        Using cn As New SqliteConnection("Data Source=" & db)
-            cn.Open()
-            Using c As New SqliteCommand(text, cn)
-                For Each v In values
-                    c.Parameters.Add(New SqliteParameter With {.Value = v})
-                Next
-                Return c.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
     ''' <summary>
     ''' The admin works 09:00-12:00 in 30-minute slots with a break at 10:00, his week starts today and
     ''' tomorrow is his day off; Ann Lee is booked today 11:00-12:00. Returns the appointment's id.

@@ -22,13 +22,6 @@ Public Class ExpensesTests
         Next
     End Sub
 
-    Private Shared Function Scalar(ByVal sql As String) As Object
-        DordaNix.MainModule.State()
-        DordaNix.MainModule.cmd.Parameters.Clear()
-        DordaNix.MainModule.cmd.CommandText = sql
-        Return DordaNix.MainModule.cmd.ExecuteScalar()
-    End Function
-
     ''' <summary>
     ''' Logs in, adds the supplier and category a user makes first on their own screens, and opens
     ''' Expenses from the menu with an expense of 4 x 25 of which 60 is paid.

@@ -19,13 +19,6 @@ Public Class FormsTests
         Answering(Sub() login.cmdLogin.PerformClick())
     End Sub
 
-    Private Shared Function Scalar(ByVal sql As String) As Object
-        State()
-        cmd.Parameters.Clear()
-        cmd.CommandText = sql
-        Return cmd.ExecuteScalar
-    End Function
-
     ''' <summary>
     ''' Runs the action while answering Yes/OK to every message box it shows; returns their texts.
     ''' </summary>
@@ -50,12 +43,6 @@ Public Class FormsTests
         End Try
         Return shown
     End Function
-
-    ''' <summary>Clicks a cell of a grid as the mouse does: it becomes current, then CellClick is raised.</summary>
-    Private Shared Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal col As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(col)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(col, row)})
-    End Sub
 
     Private Shared Function DataRows(ByVal grid As DataGridView) As List(Of DataGridViewRow)
         Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()

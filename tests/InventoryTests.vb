@@ -8,24 +8,6 @@ Imports DordaNix.My
 ''' </summary>
 Public Class InventoryTests
 
-    Private Shared Function Scalar(ByVal sql As String) As Object
-        State()
-        cmd.Parameters.Clear()
-        cmd.CommandText = sql
-        Return cmd.ExecuteScalar
-    End Function
-
-    ''' <summary>Clicks a cell of a grid as the mouse does: it becomes current, then CellClick is raised.</summary>
-    Private Shared Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal col As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(col)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(col, row)})
-    End Sub
-
-    ''' <summary>Clicks a label (the screens' Add, Apply and Remove links are labels).</summary>
-    Private Shared Sub ClickLabel(ByVal l As Label)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, New Object() {EventArgs.Empty})
-    End Sub
-
     Private Shared Function AddProduct(ByVal name As String, ByVal price As Double) As Integer
         Scalar("insert into Products(Cat_Id,Item_Name,Item_Price,Retail_Price,Quantity,Sup_Id,Date_Created) values(1,'" & name & "'," & price & ",20,0,1,'2025-03-01 00:00:00')")
         Return CInt(Scalar("Select max(Product_Id) from Products"))
@@ -45,10 +27,10 @@ Public Class InventoryTests
             SelectCombo(f.cmbDoctor, EmpId, "")
             SelectCombo(f.cmbProduct, aspirin, "")
             f.TxtAmount.Text = "2"
-            ClickLabel(f.LBLAdd)
+            Click(f.LBLAdd)
             SelectCombo(f.cmbProduct, bandage, "")
             f.TxtAmount.Text = "3"
-            ClickLabel(f.LBLAdd)
+            Click(f.LBLAdd)
             f.TxtPaid.Text = "63.5"
             Assert.Equal("Paid", f.TxtStatus.Text)
             Assert.Equal("0", f.TxtBalance.Text)
@@ -78,7 +60,7 @@ Public Class InventoryTests
             SelectCombo(f.CmbNo, order, "")
             ClickCell(f.GRDT, 0, 2)
             f.txtreturn.Text = "1"
-            ClickLabel(f.LBLApply)
+            Click(f.LBLApply)
             TestDb.Answered(Sub() f.cmdEdit.PerformClick())
 
             Assert.Equal(3, CInt(Scalar("Select Quantity from Purchase_Category where Product_Id = " & bandage)))

@@ -7,18 +7,6 @@ Imports DordaNix.My
 ''' </summary>
 Public Class InvoicesTests
 
-    Private Shared Function Scalar(ByVal sql As String) As Object
-        DordaNix.MainModule.State()
-        DordaNix.MainModule.cmd.Parameters.Clear()
-        DordaNix.MainModule.cmd.CommandText = sql
-        Return DordaNix.MainModule.cmd.ExecuteScalar()
-    End Function
-
-    ''' <summary>Raises a control's Click as the mouse does (the Add labels have no PerformClick).</summary>
-    Private Shared Sub ClickOn(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
-    End Sub
-
     Private Shared Function OpenInvoices() As frmInvoice
         TestDb.UseCopy()
         TestDb.LogIn()
@@ -38,7 +26,7 @@ Public Class InvoicesTests
         Dim f = OpenInvoices()
         Try
             Assert.Equal(4, f.CmbTreat.Items.Count)
-            ClickOn(f.AddAll)
+            Click(f.AddAll)
 
             Assert.Equal(3, f.GRDT.Rows.Count)
             Assert.Equal("50|30|20", String.Join("|", {1, 2, 3}.Select(Function(id) CDbl(Scalar("select inv_price from TeMP_Treate where inv_treatid=" & id)))))
@@ -56,7 +44,7 @@ Public Class InvoicesTests
             f.DataGridView1.CurrentCell = f.DataGridView1.Rows(0).Cells(1)
             GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.DataGridView1, New Object() {New DataGridViewCellEventArgs(1, 0)})
             f.CmbTreat.SelectedIndex = 1
-            ClickOn(f.LBLAdd)
+            Click(f.LBLAdd)
             f.txtPaid.Text = "30"
             Assert.Equal("Partially Paid", f.txtStatus.Text)
 

@@ -15,15 +15,6 @@ Public Class MainTests
         Return main
     End Function
 
-    Private Shared Sub Sql(ByVal db As String, ByVal text As String)
-        Using cn As New SqliteConnection("Data Source=" & db)
-            cn.Open()
-            Using c As New SqliteCommand(text, cn)
-                c.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
-
     Private Shared Sub LogInAs(ByVal user As String)
         Dim login = MyProject.Forms.frmLogin
         login.Show()

@@ -9,44 +9,6 @@ Imports Mono.Data.Sqlite
 ''' </summary>
 Public Class MastersTests
 
-    Private Shared Function Sql(ByVal db As String, ByVal text As String, ParamArray values() As Object) As Object
-        Using cn As New SqliteConnection("Data Source=" & db)
-            cn.Open()
-            Using c As New SqliteCommand(text, cn)
-                For Each v In values
-                    c.Parameters.Add(New SqliteParameter With {.Value = v})
-                Next
-                Return c.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
-    ''' <summary>Runs the action, answering OK to every message box it shows.</summary>
-    Private Shared Sub AnsweredOK(ByVal action As Action)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.OK
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-    End Sub
-
-    ''' <summary>A mouse click on a control that has no PerformClick (a picture box).</summary>
-    Private Shared Sub Click(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
-    End Sub
-
-    Private Shared Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(1)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(1, row)})
-    End Sub
 
     <Fact>
     Public Sub CompanyData_KeepsTheCurrencyAfterACurrencyIsAdded()
@@ -58,12 +20,12 @@ Public Class MastersTests
         f.txtCountry.Text = "Ireland"
         f.txtCity.Text = "Dublin"
         SelectCombo(f.cmbCurrency, 2, "")
-        AnsweredOK(Sub() f.cmdSave.PerformClick())
+        TestDb.Answered(Sub() f.cmdSave.PerformClick(), DialogResult.OK)
         f.TabControl1.SelectedTab = f.TabPage4
         Click(f.PicAddNew)
         f.nCurr.Text = "Australian Dollar"
         f.nSym.Text = "A$"
-        AnsweredOK(Sub() f.cmdAdd.PerformClick())
+        TestDb.Answered(Sub() f.cmdAdd.PerformClick(), DialogResult.OK)
         f.Close()
 
         MyProject.Forms.Main.ClinicDataToolStripMenuItem.PerformClick()
@@ -91,7 +53,7 @@ Public Class MastersTests
             ClickCell(f.GrdHolidays, 1)
             ClickCell(f.GrdHolidays, 0)
             Assert.Equal("Mary leave", f.txtname.Text)
-            AnsweredOK(Sub() f.cmdholedit.PerformClick())
+            TestDb.Answered(Sub() f.cmdholedit.PerformClick(), DialogResult.OK)
 
             Assert.Equal("2,", CStr(Sql(db, "select ApplyTo from Holidays where ID = 2")))
         Finally
@@ -112,7 +74,7 @@ Public Class MastersTests
             f.tvExpenses.SelectedNode = f.tvExpenses.Nodes(0)
             GetType(TreeView).GetMethod("OnNodeMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance) _
                 .Invoke(f.tvExpenses, New Object() {New TreeNodeMouseClickEventArgs(f.tvExpenses.Nodes(0), MouseButtons.Left, 1, 0, 0)})
-            AnsweredOK(Sub() f.cmdDelete.PerformClick())
+            TestDb.Answered(Sub() f.cmdDelete.PerformClick(), DialogResult.OK)
 
             Assert.Equal(0L, CLng(Sql(db, "select count(*) from Pharmacy_CATEGORY")))
             Assert.Equal(0L, CLng(Sql(db, "select count(*) from Products")))
@@ -130,7 +92,7 @@ Public Class MastersTests
         Try
             Click(f.PicAddNewEthnic)
             f.TextBox1.Text = "Atlantis"
-            AnsweredOK(Sub() f.Button2.PerformClick())
+            TestDb.Answered(Sub() f.Button2.PerformClick(), DialogResult.OK)
 
             Assert.Equal(1L, CLng(Sql(db, "select count(*) from Country where location = 'Atlantis'")))
             Assert.Equal(1L, CLng(Sql(db, "select count(*) from PATIENT_NATIONALITY where location = 'Atlantis'")))

@@ -6,12 +6,6 @@ Imports DordaNix.My
 ''' </summary>
 Public Class MissingFormsTests
 
-    Private Shared Function Scalar(ByVal sql As String) As Object
-        DordaNix.MainModule.State()
-        DordaNix.MainModule.cmd.CommandText = sql
-        Return DordaNix.MainModule.cmd.ExecuteScalar()
-    End Function
-
     <Fact>
     Public Sub Backup_then_restore_brings_the_old_data_back()
         TestDb.UseCopy()

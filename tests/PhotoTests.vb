@@ -10,23 +10,6 @@ Imports Mono.Data.Sqlite
 ''' </summary>
 Public Class PhotoTests
 
-    Private Shared Function Sql(ByVal db As String, ByVal text As String, ParamArray values() As Object) As Object
-        Using cn As New SqliteConnection("Data Source=" & db)
-            cn.Open()
-            Using c As New SqliteCommand(text, cn)
-                For Each v In values
-                    c.Parameters.Add(New SqliteParameter With {.Value = v})
-                Next
-                Return c.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
-    Private Shared Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(1)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(1, row)})
-    End Sub
-
     <Fact>
     Public Sub Saved_photos_land_beside_the_server_database_and_are_found_again()
         Dim root = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))

@@ -8,15 +8,6 @@ Imports Mono.Data.Sqlite
 ''' </summary>
 Public Class StartTests
 
-    Private Shared Function Sql(ByVal db As String, ByVal text As String) As Object
-        Using cn As New SqliteConnection("Data Source=" & db)
-            cn.Open()
-            Using c As New SqliteCommand(text, cn)
-                Return c.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
     ''' <summary>
     ''' Runs act, typing the answers in turn into each input box it asks and answering OK to each
     ''' message box; returns the input boxes' prompts and the messages' texts in order.
