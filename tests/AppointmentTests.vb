@@ -181,9 +181,7 @@ Public Class AppointmentTests
             Assert.Equal(0, ClickCell(grid, 4, 1))
             Dim info = MyProject.Forms.FrmAPP_Info
             info.txtPatient.Text = "Lee"
-            info.gridResult.CurrentCell = info.gridResult.Rows(0).Cells(1)
-            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic) _
-                .Invoke(info.gridResult, {New DataGridViewCellEventArgs(1, 0)})
+            TestDb.ClickCell(info.gridResult, 0)
             info.CmbStatus.SelectedIndex = 2
             Assert.Equal(1, TestDb.Answered(Sub() info.cmdSave.PerformClick()))
             Assert.Equal(1L, Sql(db, "select count(*) from appointments where app_time_from='1899-12-30 10:30:00' and app_time_to='1899-12-30 11:00:00'"))

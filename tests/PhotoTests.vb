@@ -10,18 +10,27 @@ Imports Mono.Data.Sqlite
 ''' </summary>
 Public Class PhotoTests
 
-    <Fact>
-    Public Sub Saved_photos_land_beside_the_server_database_and_are_found_again()
-        Dim root = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-        Dim db = Path.Combine(root, "Database", "PelnoTro08.mdb")
+    ''' <summary>
+    ''' Puts a copy of the shipped database in a folder of its own (root/Database), as a Server database
+    ''' is, points the program at it and adds the customer Nora Vance of the admin; returns her id.
+    ''' </summary>
+    Private Shared Function ServerCustomer(ByRef root As String, ByRef db As String, ByRef emp As Integer) As Integer
+        root = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        db = Path.Combine(root, "Database", "PelnoTro08.mdb")
         Directory.CreateDirectory(Path.GetDirectoryName(db))
         File.Copy(TestDb.UseCopy(), db)
         DordaNix.MainModule.cn.Close()
         DordaNix.RMadule.appPath = db
         DordaNix.RMadule.DataPath = db
-        Dim emp As Integer = CInt(Sql(db, "select empId from Rights where rightsId=1"))
-        Dim pat As Integer = CInt(Sql(db, "insert into PATIENT_DETAILS (Pet_Owner_SP, patient_firstname, patient_lastname, patient_doctor, patient_status) " &
+        emp = CInt(Sql(db, "select empId from Rights where rightsId=1"))
+        Return CInt(Sql(db, "insert into PATIENT_DETAILS (Pet_Owner_SP, patient_firstname, patient_lastname, patient_doctor, patient_status) " &
             "values (0, 'Nora', 'Vance', ?, 1); select last_insert_rowid()", emp))
+    End Function
+
+    <Fact>
+    Public Sub Saved_photos_land_beside_the_server_database_and_are_found_again()
+        Dim root As String = Nothing, db As String = Nothing, emp As Integer
+        Dim pat As Integer = ServerCustomer(root, db, emp)
         Dim picked = {"a.png", "b.png"}.Select(Function(n) Path.Combine(root, n)).ToArray()
         For Each p In picked
             Using b As New Bitmap(2, 2)
@@ -65,16 +74,8 @@ Public Class PhotoTests
 
     <Fact>
     Public Sub A_photo_imported_again_replaces_the_one_in_the_record_folder()
-        Dim root = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-        Dim db = Path.Combine(root, "Database", "PelnoTro08.mdb")
-        Directory.CreateDirectory(Path.GetDirectoryName(db))
-        File.Copy(TestDb.UseCopy(), db)
-        DordaNix.MainModule.cn.Close()
-        DordaNix.RMadule.appPath = db
-        DordaNix.RMadule.DataPath = db
-        Dim emp As Integer = CInt(Sql(db, "select empId from Rights where rightsId=1"))
-        Dim pat As Integer = CInt(Sql(db, "insert into PATIENT_DETAILS (Pet_Owner_SP, patient_firstname, patient_lastname, patient_doctor, patient_status) " &
-            "values (0, 'Nora', 'Vance', ?, 1); select last_insert_rowid()", emp))
+        Dim root As String = Nothing, db As String = Nothing, emp As Integer
+        Dim pat As Integer = ServerCustomer(root, db, emp)
         Sql(db, "insert into Rxphotos (patientId, Photo_dt, Notes, photopath, doctorid) values (?, '2026-12-01 00:00:00', '', '', ?)", pat, emp)
         ' The record's folder holds a photo a.png; a new a.png is picked from elsewhere.
         Dim folder = Path.Combine(root, "images", "CGPhoto", "'" & emp & "'", "Nora Vance")
