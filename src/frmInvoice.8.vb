@@ -15,7 +15,7 @@ Partial Public Class frmInvoice
             CmbTreat.Focus()
         Else
             State()
-            Dim TAmount As Integer
+            Dim TAmount As Double
             Dim TID As Integer
             Dim Isnew As Boolean
             Dim IsExist As Boolean

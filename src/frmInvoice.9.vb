@@ -20,7 +20,7 @@ Partial Public Class frmInvoice
             If j = 0 Then
                 Continue For
             End If
-            Dim Amount As Integer = 0
+            Dim Amount As Double = 0
             Dim q As Integer = 0
             Dim id As Integer = 0
             Dim n As Boolean

@@ -64,9 +64,8 @@ Partial Public Class frmPurchases
         ' Temp_Stat keeps the status held before this click, such as the one GRDT_CellClick loaded
         ' from the selected row. Status is then overwritten from the radio buttons.
         State()
-        ' EditPro is rebuilt on every click. It ends up holding at most the product whose loaded
-        ' non-zero status differs from the new one.
-        EditPro.Clear()
+        ' EditPro collects, over the order's editing, each product whose loaded non-zero status
+        ' differs from the new one. It is cleared when an order is picked and in Clearme.
         Temp_Stat = Status
         If RBOrder.Checked Then Status = 1
         If RBRecieved.Checked Then Status = 2

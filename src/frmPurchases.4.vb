@@ -37,6 +37,7 @@ Partial Public Class frmPurchases
     Private Sub Clearme()
 
         fload5 = 0
+        EditPro.Clear()
         RBRecieved.Enabled = False
         cmbProduct.SelectedIndex = 0
         cmbSupplier.SelectedIndex = 0

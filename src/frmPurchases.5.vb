@@ -55,6 +55,7 @@ Partial Public Class frmPurchases
     Private Sub PurchaseGrid_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles PurchaseGrid.CellClick
 
 Clear(Me)
+        EditPro.Clear()
         Try
 
             With PurchaseGrid 'gets the purchase_id of a selected field

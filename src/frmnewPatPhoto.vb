@@ -470,8 +470,7 @@ Public Class frmnewPatPhoto
         MsgBox(msgEdited, MsgBoxStyle.OkOnly, msgTitle)
 
         ClearME()
-        ' imagecoll is cleared only here, so its file-name keys otherwise carry over between
-        ' imports.
+        ' imagecoll is cleared here and where an import starts afresh.
         imagecoll.Clear()
         gridview()
         ClearList()
@@ -594,6 +593,7 @@ Public Class frmnewPatPhoto
         lvImgs.Items.Clear()
         tmpArrPhoto = ""
         allPathPhot = ""
+        imagecoll.Clear()
         Dim op As New OpenFileDialog
         op.Filter = "Image Files (*.jpg;*.gif;*.bmp)|*.jpg;*.gif;*.bmp|All Files (*.*)|*.*"
         op.Multiselect = True

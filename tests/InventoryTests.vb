@@ -3,8 +3,8 @@ Imports DordaNix.My
 
 ''' <summary>
 ''' Inventory screens opened from Main's menu after logging in as the shipped admin: a purchase
-''' order with cents in its total, a purchase return of part of a received line, and Products'
-''' quick find.
+''' order with cents in its total, two lines of an order received in one Edit, a purchase return
+''' of part of a received line, and Products' quick find.
 ''' </summary>
 Public Class InventoryTests
 
@@ -37,6 +37,42 @@ Public Class InventoryTests
             TestDb.Answered(Sub() f.cmdSave.PerformClick())
 
             Assert.Equal(63.5, CDbl(Scalar("Select Total from Purchase")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseOrder_TwoLinesReceivedInOneEditRaiseBothStocks()
+        TestDb.UseCopy()
+        TestDb.LogIn()
+        Scalar("insert into Suppliers(Sup_name,Sup_country) values('Acme',1)")
+        Dim cable = AddProduct("Cable Kit", 2)
+        Dim panel = AddProduct("Patch Panel", 3)
+        MyProject.Forms.Main.PurchaseToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmPurchases
+        Try
+            SelectCombo(f.cmbSupplier, 1, "")
+            SelectCombo(f.cmbDoctor, EmpId, "")
+            For Each line In {cable, panel}
+                SelectCombo(f.cmbProduct, line, "")
+                f.TxtAmount.Text = "5"
+                Click(f.LBLAdd)
+            Next
+            TestDb.Answered(Sub() f.cmdSave.PerformClick())
+
+            ClickCell(f.PurchaseGrid, 0)
+            For row = 0 To 1
+                ClickCell(f.GRDT, row)
+                f.RBRecieved.Checked = True
+                f.DtpRecieved.Value = Today
+                f.dtpExpire.Value = Today.AddYears(1)
+                Click(f.LBLAdd)
+            Next
+            TestDb.Answered(Sub() f.cmdEdit.PerformClick())
+
+            Assert.Equal(5, CInt(Scalar("Select Quantity from Products where Product_Id = " & cable)))
+            Assert.Equal(5, CInt(Scalar("Select Quantity from Products where Product_Id = " & panel)))
         Finally
             f.Close()
         End Try

@@ -14,7 +14,7 @@ Public Class InvoicesTests
         Scalar("insert into PATIENT_DETAILS(patient_firstname,patient_lastname,patient_doctor,Pet_Owner_SP) values('Ann','Lee',1,0)")
         Scalar("insert into Treatments(treatId,treat_name,treat_price,Charge_Id) values(1,'Consult',50,0)")
         Scalar("insert into Treatments(treatId,treat_name,treat_price,Charge_Id) values(2,'Filling',30,0)")
-        Scalar("insert into Treatments(treatId,treat_name,treat_price,Charge_Id) values(3,'Xray',20,0)")
+        Scalar("insert into Treatments(treatId,treat_name,treat_price,Charge_Id) values(3,'Xray',20.25,0)")
         Scalar("insert into Treate_Spec(Treate_Id,Spec_Id) select treatId,1 from Treatments")
         MyProject.Forms.Main.InvoicesToolStripMenuItem1.PerformClick()
         Application.DoEvents()
@@ -29,8 +29,25 @@ Public Class InvoicesTests
             Click(f.AddAll)
 
             Assert.Equal(3, f.GRDT.Rows.Count)
-            Assert.Equal("50|30|20", String.Join("|", {1, 2, 3}.Select(Function(id) CDbl(Scalar("select inv_price from TeMP_Treate where inv_treatid=" & id)))))
-            Assert.Equal(100.0, Val(f.txtFees.Text))
+            Assert.Equal("50|30|20.25", String.Join("|", {1, 2, 3}.Select(Function(id) CDbl(Scalar("select inv_price from TeMP_Treate where inv_treatid=" & id)))))
+            Assert.Equal(100.25, Val(f.txtFees.Text))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChargeAddedAgainKeepsItsCents()
+        Dim f = OpenInvoices()
+        Try
+            f.CmbTreat.SelectedIndex = 3
+            Click(f.LBLAdd)
+            f.CmbTreat.SelectedIndex = 3
+            Click(f.LBLAdd)
+            Click(f.AddAll)
+
+            Assert.Equal(60.75, CDbl(Scalar("select Amount from TeMP_Treate where inv_treatid=3")))
+            Assert.Equal(140.75, Val(f.txtFees.Text))
         Finally
             f.Close()
         End Try
