@@ -13,18 +13,28 @@ Public Class InventoryTests
         Return CInt(Scalar("Select max(Product_Id) from Products"))
     End Function
 
-    <Fact>
-    Public Sub PurchaseOrder_SavesTheTotalWithCents()
+    ''' <summary>
+    ''' Opens Purchase Orders for a new order of the supplier Acme by the admin, with the products
+    ''' Aspirin (12.25) and Bandage (13) on offer.
+    ''' </summary>
+    Private Shared Function NewOrder(ByRef aspirin As Integer, ByRef bandage As Integer) As frmPurchases
         TestDb.UseCopy()
         TestDb.LogIn()
         Scalar("insert into Suppliers(Sup_name,Sup_country) values('Acme',1)")
-        Dim aspirin = AddProduct("Aspirin", 12.25)
-        Dim bandage = AddProduct("Bandage", 13)
+        aspirin = AddProduct("Aspirin", 12.25)
+        bandage = AddProduct("Bandage", 13)
         MyProject.Forms.Main.PurchaseToolStripMenuItem.PerformClick()
         Dim f = MyProject.Forms.frmPurchases
+        SelectCombo(f.cmbSupplier, 1, "")
+        SelectCombo(f.cmbDoctor, EmpId, "")
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub PurchaseOrder_SavesTheTotalWithCents()
+        Dim aspirin, bandage As Integer
+        Dim f = NewOrder(aspirin, bandage)
         Try
-            SelectCombo(f.cmbSupplier, 1, "")
-            SelectCombo(f.cmbDoctor, EmpId, "")
             SelectCombo(f.cmbProduct, aspirin, "")
             f.TxtAmount.Text = "2"
             Click(f.LBLAdd)
@@ -44,17 +54,10 @@ Public Class InventoryTests
 
     <Fact>
     Public Sub PurchaseOrder_TwoLinesReceivedInOneEditRaiseBothStocks()
-        TestDb.UseCopy()
-        TestDb.LogIn()
-        Scalar("insert into Suppliers(Sup_name,Sup_country) values('Acme',1)")
-        Dim cable = AddProduct("Cable Kit", 2)
-        Dim panel = AddProduct("Patch Panel", 3)
-        MyProject.Forms.Main.PurchaseToolStripMenuItem.PerformClick()
-        Dim f = MyProject.Forms.frmPurchases
+        Dim aspirin, bandage As Integer
+        Dim f = NewOrder(aspirin, bandage)
         Try
-            SelectCombo(f.cmbSupplier, 1, "")
-            SelectCombo(f.cmbDoctor, EmpId, "")
-            For Each line In {cable, panel}
+            For Each line In {aspirin, bandage}
                 SelectCombo(f.cmbProduct, line, "")
                 f.TxtAmount.Text = "5"
                 Click(f.LBLAdd)
@@ -71,8 +74,8 @@ Public Class InventoryTests
             Next
             TestDb.Answered(Sub() f.cmdEdit.PerformClick())
 
-            Assert.Equal(5, CInt(Scalar("Select Quantity from Products where Product_Id = " & cable)))
-            Assert.Equal(5, CInt(Scalar("Select Quantity from Products where Product_Id = " & panel)))
+            Assert.Equal(5, CInt(Scalar("Select Quantity from Products where Product_Id = " & aspirin)))
+            Assert.Equal(5, CInt(Scalar("Select Quantity from Products where Product_Id = " & bandage)))
         Finally
             f.Close()
         End Try
