@@ -224,10 +224,14 @@ Partial Public Class FrmAPP_Info
 
             State()
             LoadTime()
+            ' The list stays empty when no employee is chosen: a holiday above reset the combo, or
+            ' "-Add New-" was picked.
+            If CmbFrom.Items.Count = 0 Then Exit Try
             ' Index 0 is the "-Select-" entry added by LoadTime.
             Me.CmbFrom.SelectedIndex = 0
             Me.CmbTo.SelectedIndex = 0
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Clinic)
         End Try
         Me.Cursor = Cursors.Default
     End Sub
@@ -297,14 +301,14 @@ Partial Public Class FrmAPP_Info
         ' This count sizes the arrays below, so its WHERE clause must stay the same as the next
         ' query's.
         Strsql = "SELECT  count(appointments.app_doctor) as Total FROM appointments where  app_status <> 3 And " & _
-                 "app_doctor= " & DocID & "  And app_date_modified = #" & DtPicker.Value.ToShortDateString & "#"
+                 "app_doctor= " & DocID & "  And app_date_modified = #" & DtPicker.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
         cmd.CommandText = Strsql
         Dim raspunsInt As Integer = cmd.ExecuteScalar
 
         If Not Dr.IsClosed Then Dr.Close()
         Strsql = "SELECT appointments.appId, appointments.app_doctor, appointments.app_time_from, " & _
                  "appointments.app_time_to FROM appointments where app_status <> 3 And app_doctor= " & DocID & _
-                 "  And app_date_modified = #" & DtPicker.Value.ToShortDateString & "#"
+                 "  And app_date_modified = #" & DtPicker.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
 
         cmd.CommandText = Strsql
         Dr = cmd.ExecuteReader
