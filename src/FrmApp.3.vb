@@ -186,10 +186,10 @@ Partial Public Class frmApp
 
 
             If Dr.IsClosed = False Then Dr.Close()
-            cmd.CommandText = "SELECT  count(appointments.app_doctor) as Total FROM appointments where  app_status <> 3 And app_doctor= " & DocID & "  And app_date_modified = #" & DtPicker.Value.ToShortDateString & "#"
+            cmd.CommandText = "SELECT  count(appointments.app_doctor) as Total FROM appointments where  app_status <> 3 And app_doctor= " & DocID & "  And app_date_modified = #" & DtPicker.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
             Doctor_app = cmd.ExecuteScalar
             If Dr.IsClosed = False Then Dr.Close()
-            cmd.CommandText = "SELECT appointments.appId, appointments.app_doctor, appointments.app_time_from, appointments.app_time_to FROM appointments where app_status <> 3 And app_doctor= " & DocID & "  And app_date_modified = #" & DtPicker.Value.ToShortDateString & "#"
+            cmd.CommandText = "SELECT appointments.appId, appointments.app_doctor, appointments.app_time_from, appointments.app_time_to FROM appointments where app_status <> 3 And app_doctor= " & DocID & "  And app_date_modified = #" & DtPicker.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
             Dr = cmd.ExecuteReader()
             ' The arrays are sized from the count query, and the reader loop writes two Index
             ' entries per row. Both queries must therefore keep the same WHERE clause. With zero
