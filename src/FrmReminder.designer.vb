@@ -901,7 +901,7 @@ Partial Class FrmReminder
         '
         'OpenDialog
         '
-        Me.OpenDialog.Filter = "Sound files (*.wav,*.mp3)|*.wav,*.mp3"
+        Me.OpenDialog.Filter = "Sound files (*.wav,*.mp3)|*.wav;*.mp3"
         '
         'Button10
         '
