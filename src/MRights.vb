@@ -32,6 +32,7 @@ Module MRights
         Sql = "Select * from Rights where empid = " & Empid
         cmd.CommandText = Sql
         Dr = cmd.ExecuteReader
+        Try
         If Dr.HasRows = False Then
         Else
             Dr.Read()
@@ -57,9 +58,10 @@ Module MRights
             emp_delete = Dr("emp_delete")
             emp_All = Dr("emp_All")
 
-            Dr.Close()
-
         End If
+        Finally
+            Dr.Close()
+        End Try
 
     End Sub
 
