@@ -17,7 +17,7 @@ Partial Public Class Main
             ' gets new text, because a reader still open on the same connection makes the next
             ' ExecuteReader fail.
             If Not Dr.IsClosed Then Dr.Close()
-            cmd.CommandText = "SELECT followup_call.follow_id,PATIENT_DETAILS.patient_firstname +' ' + PATIENT_DETAILS.patient_mi +' ' + PATIENT_DETAILS.patient_lastname as name, EMPLOYEES.emp_firstname+ ' ' + EMPLOYEES.emp_lastname as provider, followup_call.follow_date, followup_call.follow_time,PATIENT_DETAILS.patient_mobile,PATIENT_DETAILS.patient_phone,PATIENT_DETAILS.patient_email,followup_call.follow_notes FROM (followup_call  INNER JOIN PATIENT_DETAILS  ON PATIENT_DETAILS.patientId = followup_call.follow_patientid) INNER JOIN EMPLOYEES ON EMPLOYEES.empId = followup_call.follow_doctorid where follow_doctorid in (" & All_Doctors & ") and follow_date=# " & Date.Today & " #"
+            cmd.CommandText = "SELECT followup_call.follow_id,PATIENT_DETAILS.patient_firstname +' ' + PATIENT_DETAILS.patient_mi +' ' + PATIENT_DETAILS.patient_lastname as name, EMPLOYEES.emp_firstname+ ' ' + EMPLOYEES.emp_lastname as provider, followup_call.follow_date, followup_call.follow_time,PATIENT_DETAILS.patient_mobile,PATIENT_DETAILS.patient_phone,PATIENT_DETAILS.patient_email,followup_call.follow_notes FROM (followup_call  INNER JOIN PATIENT_DETAILS  ON PATIENT_DETAILS.patientId = followup_call.follow_patientid) INNER JOIN EMPLOYEES ON EMPLOYEES.empId = followup_call.follow_doctorid where follow_doctorid in (" & All_Doctors & ") and follow_date=# " & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #"
 
             Dr = cmd.ExecuteReader
             ' Read and HasRows (below) both just test for at least one row. The row Read moves
@@ -34,7 +34,7 @@ Partial Public Class Main
             End If
 
             If Not Dr.IsClosed Then Dr.Close()
-            cmd.CommandText = "select ev_name,ev_alarm_date,ev_alarm_time,ev_notes from events where ev_alarm_date= #" & Date.Today & "# and empId in (" & All_Doctors & ")"
+            cmd.CommandText = "select ev_name,ev_alarm_date,ev_alarm_time,ev_notes from events where ev_alarm_date= #" & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and empId in (" & All_Doctors & ")"
             Dr = cmd.ExecuteReader
             If Dr.Read Then
                 str += " Events " & vbNewLine
@@ -50,7 +50,7 @@ Partial Public Class Main
                 cmd.CommandText = "SELECT PATIENT_DETAILS.patientId, PATIENT_DETAILS.patient_firstname+' '+PATIENT_DETAILS.patient_mi+' '+PATIENT_DETAILS.patient_lastname AS PName, PATIENT_DETAILS.patient_dob, PATIENT_DETAILS.patient_email FROM PATIENT_DETAILS  where day(patient_dob)= " & D & " and month(patient_dob)=" & M & " and patient_doctor in (" & All_Doctors & ")  ORDER BY PATIENT_DETAILS.patient_firstname+' '+PATIENT_DETAILS.patient_mi+' '+PATIENT_DETAILS.patient_lastname"
                 Dr = cmd.ExecuteReader
                 If Dr.Read Then
-                    str += " Patients' Birth Date"
+                    str += " Patients' Birth Date" & vbNewLine
                 End If
                 ' Cleared after one run, so birthdays are checked once per time birth is set True.
                 ' Later Timer calls skip this block.
