@@ -256,8 +256,8 @@ Partial Public Class Main
     End Sub
     ''' <summary>
     ''' Scrapes the public address from a web page through the fixed file C:\MYIP.Txt, which is
-    ''' deleted after reading. Only the download is guarded, so failures while reading or slicing
-    ''' propagate.
+    ''' deleted after reading, also when the reading fails. A failed download or a page without
+    ''' the marker gives "Unable to get IP.".
     ''' </summary>
     Public Function getIPstring() As String
         Dim wc As New System.Net.WebClient()
@@ -270,20 +270,26 @@ Partial Public Class Main
         Dim fs As New System.IO.FileStream("C:\MYIP.Txt", _
         System.IO.FileMode.Open)
         Dim sReader As New System.IO.StreamReader(fs)
-        Dim sTemp As String
-        sTemp = sReader.ReadToEnd()
-        Dim Si As Integer = sTemp.IndexOf("<h2>My IP address is:")
-        ' 21 is the length of "<h2>My IP address is:", so the slice starts right after it. 15 is
-        ' the length of the longest dotted IPv4 form, 255.255.255.255. When the marker is absent,
-        ' IndexOf gives -1 and the slice starts at offset 20.
-        Dim ExactIP As String = (sTemp.Substring((Si + 21), 15))
-        ' Shorter addresses leave markup inside the 15 characters. These characters are stripped
-        ' from the end only.
-        retVal = ExactIP.TrimEnd("<"c, ">"c, "b"c, "r"c, "/"c, "h"c, "1"c, " "c)
-        sReader.Close()
-        fs.Close()
-        System.IO.File.Delete("C:\MYIP.Txt")
-        Return Trim(retVal)
+        Try
+            Dim sTemp As String
+            sTemp = sReader.ReadToEnd()
+            Dim Si As Integer = sTemp.IndexOf("<h2>My IP address is:")
+            ' 21 is the length of "<h2>My IP address is:", so the slice starts right after it. 15 is
+            ' the length of the longest dotted IPv4 form, 255.255.255.255. When the marker is absent,
+            ' no address can be read.
+            If Si < 0 Then Return "Unable to get IP."
+            Dim ExactIP As String = (sTemp.Substring((Si + 21), Math.Min(15, sTemp.Length - (Si + 21))))
+            ' Shorter addresses leave markup inside the 15 characters. Everything from the first
+            ' "<" on is cut off, and these characters are stripped from the end only.
+            Dim tagAt As Integer = ExactIP.IndexOf("<"c)
+            If tagAt >= 0 Then ExactIP = ExactIP.Substring(0, tagAt)
+            retVal = ExactIP.TrimEnd("<"c, ">"c, "b"c, "r"c, "/"c, "h"c, " "c)
+            Return Trim(retVal)
+        Finally
+            sReader.Close()
+            fs.Close()
+            System.IO.File.Delete("C:\MYIP.Txt")
+        End Try
     End Function
     ''' <summary>
     ''' Returns the ProcessorId of the first Win32_Processor instance, or an empty string when WMI
