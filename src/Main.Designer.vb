@@ -299,7 +299,7 @@ Partial Class Main
         Me.ToolStripMenuItem25.CheckOnClick = True
         Me.ToolStripMenuItem25.CheckState = System.Windows.Forms.CheckState.Checked
         Me.ToolStripMenuItem25.Name = "ToolStripMenuItem25"
-        Me.ToolStripMenuItem25.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.B), System.Windows.Forms.Keys)
+        Me.ToolStripMenuItem25.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
         Me.ToolStripMenuItem25.Size = New System.Drawing.Size(162, 22)
         Me.ToolStripMenuItem25.Text = "&Quik Links"
         '
@@ -337,7 +337,7 @@ Partial Class Main
         'TrearmentsToolStripMenuItem
         '
         Me.TrearmentsToolStripMenuItem.Name = "TrearmentsToolStripMenuItem"
-        Me.TrearmentsToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.T), System.Windows.Forms.Keys)
+        Me.TrearmentsToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.R), System.Windows.Forms.Keys)
         Me.TrearmentsToolStripMenuItem.Size = New System.Drawing.Size(203, 22)
         Me.TrearmentsToolStripMenuItem.Text = "Cha&rges"
         '
@@ -420,7 +420,7 @@ Partial Class Main
         'DiseaseToolStripMenuItem
         '
         Me.DiseaseToolStripMenuItem.Name = "DiseaseToolStripMenuItem"
-        Me.DiseaseToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.B), System.Windows.Forms.Keys)
+        Me.DiseaseToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
         Me.DiseaseToolStripMenuItem.Size = New System.Drawing.Size(203, 22)
         Me.DiseaseToolStripMenuItem.Text = "&Business Fields"
         '
@@ -502,7 +502,7 @@ Partial Class Main
         'FollowUpCallsToolStripMenuItem
         '
         Me.FollowUpCallsToolStripMenuItem.Name = "FollowUpCallsToolStripMenuItem"
-        Me.FollowUpCallsToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
+        Me.FollowUpCallsToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F11
         Me.FollowUpCallsToolStripMenuItem.Size = New System.Drawing.Size(185, 22)
         Me.FollowUpCallsToolStripMenuItem.Text = "&Follow up Calls"
         '
