@@ -288,6 +288,7 @@ Module MainModule
         Catch ex As Exception
             MsgBox("Connection To DataBase Faild", MsgBoxStyle.Critical, Clinic)
             Application.Exit()
+            System.Environment.Exit(1)
         End Try
 
     End Sub
@@ -516,6 +517,7 @@ Module MainModule
                     Gfn_GenerateFileNo = ""
             End Select
         End If
+        Dr.Close()
 
     End Function
 
@@ -580,12 +582,12 @@ Module MainModule
             EmailTo = "mailto:" & EmailTo
         End If
         If Subject <> "" Then
-            EmailTo = EmailTo & "?subject=" & Subject
+            EmailTo = EmailTo & "?subject=" & System.Uri.EscapeDataString(Subject)
         End If
         If Body <> "" Then
             ' The body is joined with ? when there is no subject, and with & otherwise.
             EmailTo = EmailTo & IIf(Subject = "", "?", "&")
-            EmailTo = EmailTo & "body=" & Body
+            EmailTo = EmailTo & "body=" & System.Uri.EscapeDataString(Body)
         End If
         Try
             ' Open the default mail client.
@@ -781,15 +783,14 @@ Module MainModule
 
 
                 For Each con In Contral.controls
-                    ' Here the order is reversed, so a GrpSearch nested in a group box follows
-                    ' emp_All instead.
+                    ' A GrpSearch nested in a group box also follows emp_Search, the later check.
                     If con.Name = "GrpSearch" Then
-                        If Not emp_Search Then
+                        If Not emp_All Then
                             con.enabled = False
                         Else
                             con.enabled = True
                         End If
-                        If Not emp_All Then
+                        If Not emp_Search Then
                             con.enabled = False
                         Else
                             con.enabled = True
