@@ -339,6 +339,7 @@ Module RMadule
                 getSerialRecordId = MainModule.Dr("maxno") + 1
             End If
         End If
+        MainModule.Dr.Close()
 
     End Function
     Public Sub CheckItem(ByVal lstBox As CheckedListBox, ByVal blnCheck As Boolean, ByVal intVal As Integer, Optional ByVal strValue As String = "")
@@ -429,8 +430,12 @@ Module Doctors_Ava
                     End If
                 End While
                 ' Drops the leading comma, so ",3,7" becomes "3,7". When no one is working the
-                ' string is empty and Substring throws, so that case ends in the Catch below.
-                allEmp = strAllDoctors.Substring(1, strAllDoctors.Length - 1)
+                ' string is empty and allEmp is set empty.
+                If strAllDoctors = "" Then
+                    allEmp = ""
+                Else
+                    allEmp = strAllDoctors.Substring(1, strAllDoctors.Length - 1)
+                End If
                 If allEmp = "" Then
                     MsgBox("All Staff is day off today, Application will exit now!", MsgBoxStyle.Information, Clinic)
                     Application.Exit()
@@ -438,8 +443,8 @@ Module Doctors_Ava
             End If
             MainModule.Dr.Close()
         Catch ex As Exception
-            ' Any failure, including an empty doctor list, exits the program only while allEmp is
-            ' still empty. A value left by an earlier call keeps it running.
+            ' Any failure exits the program only while allEmp is still empty. A value left by an
+            ' earlier call keeps it running.
             If allEmp = "" Then
                 MsgBox("All Staff is day off today, Application will exit now!", MsgBoxStyle.Information, Clinic)
                 Application.Exit()
