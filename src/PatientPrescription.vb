@@ -317,12 +317,12 @@ Public Class PatientPrescription
                 vis = .Rows(x).Cells(21).Value.ToString
                 photopath = .Rows(x).Cells(22).Value.ToString
             End With
-            Dim filelen As Double = 0
-            filelen = Microsoft.VisualBasic.FileSystem.FileLen(photopath)
             Gs_SelectionFormula = ""
             ' This is the formula for the single-record report that cmdPrint_Click prints when
             ' count is 1.
             Gs_SelectionFormula = "{PATIENT_DETAILS.patientId}=" & patientId & " And {Rx.rxid}=" & rxId
+            Dim filelen As Double = 0
+            filelen = Microsoft.VisualBasic.FileSystem.FileLen(photopath)
 
         Catch ex As Exception
 
@@ -502,6 +502,7 @@ Public Class PatientPrescription
         While Dr.Read
             photopathlo = Dr(0).ToString
         End While
+        If photopathlo <> "0" AndAlso photopathlo <> "" AndAlso logo(photopathlo) Is Nothing Then photopathlo = ""
 
         ' Index 0 is "-Select-". Without a doctor the list is not printed.
         If cmbSeDoctor.SelectedIndex <> 0 Then
@@ -759,7 +760,7 @@ Public Class PatientPrescription
         Dim N As Boolean = False
         If txtsepat.Text = "" Then
             ' An empty box re-filters the table already in ds instead of querying again.
-            ds.Tables("PATIENT_DETAILS").DefaultView.RowFilter = "patientId<>0"
+            If ds.Tables.Contains("PATIENT_DETAILS") Then ds.Tables("PATIENT_DETAILS").DefaultView.RowFilter = "patientId<>0"
         Else
             ' Numeric text searches mobile numbers by prefix. Any other text searches first or
             ' last name by prefix.
@@ -850,7 +851,7 @@ Public Class PatientPrescription
         tbl.TableName = "Images"
         tbl.Columns.Add("img", System.Type.GetType("System.Byte []"))
         ' Load Image through file stream
-        Dim fs As New System.IO.FileStream(photopath, IO.FileMode.Open, IO.FileAccess.Read)
+        Dim fs As New System.IO.FileStream(ImageFile, IO.FileMode.Open, IO.FileAccess.Read)
         Dim Br As New IO.BinaryReader(fs)
         ' Create new table's row
         Dim newRow As DataRow = tbl.NewRow
@@ -890,13 +891,14 @@ Public Class PatientPrescription
         Return ds
     End Function
     Public Sub AddImageRow(ByRef tbl As DataTable, ByVal patid As Integer, ByVal filename As String)
-        Dim fstr As New IO.FileStream(photopath, IO.FileMode.Open)
+        Dim fstr As New IO.FileStream(filename, IO.FileMode.Open)
         Dim br As New IO.BinaryReader(fstr)
         Dim nrow As DataRow = tbl.NewRow
         nrow(0) = patid
         nrow(1) = br.ReadBytes(br.BaseStream.Length)
         tbl.Rows.Add(nrow)
         br = Nothing
+        fstr.Close()
         fstr = Nothing
     End Sub
 
@@ -992,7 +994,7 @@ Public Class PatientPrescription
             If Condd = "" Then
                 Condd = "Products.Item_Name like '" & Replace(Trim(txtseproduct.Text), "'", "''") & "%'"
             Else
-                Condd = Condd & " and Products.Item_Name like'" & Replace(Trim(txtseproduct.Text), "'", "''") & "%'"
+                Condd = "(" & Condd & ") and Products.Item_Name like'" & Replace(Trim(txtseproduct.Text), "'", "''") & "%'"
             End If
 
         End If
@@ -1046,7 +1048,7 @@ Public Class PatientPrescription
                           .Rows(x).Cells(3).Value.ToString & " " & _
                           .Rows(x).Cells(5).Value.ToString & " x " & _
                           .Rows(x).Cells(6).Value.ToString
-                form = "(" & .Rows(x).Cells(2).Value.ToString & ")"
+                form = .Rows(x).Cells(2).Value.ToString
                 If Trim(form) <> "" Then form = "(" & form & ")"
 
                 dos = .Rows(x).Cells(7).Value.ToString
