@@ -17,7 +17,7 @@ Module PwdEncoder
             cs.FlushFinalBlock()
             Return Convert.ToBase64String(ms.ToArray())
         Catch ex As Exception
-            Return ex.Message
+            Throw
         End Try
     End Function
 
@@ -36,7 +36,7 @@ Module PwdEncoder
             Dim encoding As System.Text.Encoding = System.Text.Encoding.UTF8
             Return encoding.GetString(ms.ToArray)
         Catch ex As Exception
-            Return ex.Message
+            Throw
         End Try
     End Function
 
