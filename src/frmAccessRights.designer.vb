@@ -424,7 +424,7 @@ Partial Class frmAccessRights
         Me.gridEmployee.AllowUserToDeleteRows = False
         Me.gridEmployee.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.gridEmployee.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.gridEmployee.DataSource = Me.tvAccess.Nodes
+        Me.gridEmployee.DataSource = Nothing
         Me.gridEmployee.Location = New System.Drawing.Point(3, 2)
         Me.gridEmployee.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.gridEmployee.MultiSelect = False
