@@ -179,6 +179,20 @@ Public Class frmAccessRights
             User_Reminder = Dr("emp_Reminder")
             User_Follow = Dr("emp_follow")
             User_Events = Dr("emp_events")
+            User_ProfitLoss = Dr("emp_ProfitLoss")
+            User_Genitic = Dr("emp_Genitic")
+            User_Prescription = Dr("emp_pre")
+            Me.ChkSearch.Checked = Dr("emp_Search")
+            Me.ChkDelete.Checked = Dr("emp_delete")
+            Me.CheckBox3.Checked = Dr("emp_All")
+            Dim docs As Object = Split(CStr(Dr("All_Doctors")), ",")
+            Dim allDocs As Boolean = IIf(docs(0) = 0, True, False)
+            For j As Integer = 0 To Me.clbDoctors.Items.Count - 1
+                Me.clbDoctors.SetItemChecked(j, allDocs)
+            Next
+            For j As Integer = 0 To UBound(docs)
+                CheckItem(Me.clbDoctors, True, CInt(docs(j)), "")
+            Next
 
 
             If Dr.IsClosed = False Then Dr.Close()
@@ -272,7 +286,9 @@ Public Class frmAccessRights
             Dr.Read()
             Me.cmbDesognation.Text = Dr("desig_name")
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, msgTitle)
+            Call clearME()
+            Exit Sub
         End Try
         Me.cmbName.Enabled = False
         Me.cmbDesognation.Enabled = False
@@ -399,6 +415,13 @@ Public Class frmAccessRights
             Err.SetError(Me.clbDoctors, "Please Select one at least!")
             Exit Sub
         End If
+        ' These rights have no box of their own: a new login gets them only with their checked
+        ' group, not from the rights last loaded (an edit keeps the edited login's own).
+        User_Insurance = 0
+        User_Groups = 0
+        User_Genitic = 0
+        User_PatMedical = 0
+        User_Prescription = 0
         Call Access_Rightes_Val()
 
         If Trim(Me.txtDiscount.Text) = "" Then Me.txtDiscount.Text = 0
@@ -520,12 +543,22 @@ Public Class frmAccessRights
                 cmd.CommandText = Sql
                 cmd.ExecuteNonQuery()
                 _boolean = 0
+                _RightId = 0
                 MsgBox(msgSuccess, MsgBoxStyle.OkOnly, msgTitle)
                 Call clearME()
                 Me.gridView()
             Catch ex As Exception
                 cmd.Parameters.Clear()
-                MsgBox("The Access Right already exists!", MsgBoxStyle.Critical, Clinic)
+                If _RightId > 0 Then
+                    Try
+                        cmd.CommandText = "delete from Rights where rightsId=?"
+                        cmd.Parameters.AddWithValue("@rightsId", _RightId)
+                        cmd.ExecuteNonQuery()
+                    Catch
+                    End Try
+                    cmd.Parameters.Clear()
+                End If
+                MsgBox(ex.Message, MsgBoxStyle.Critical, Clinic)
                 Exit Sub
             End Try
             If Me.txtDiscount.Text = "" Then Me.txtDiscount.Text = 0
@@ -926,6 +959,19 @@ Public Class frmAccessRights
             Me.ChkDelete.Checked = True
         End If
         State()
+        If Dr.IsClosed = False Then Dr.Close()
+        cmd.CommandText = "Select * from Rights where emp_login=? and rightsId<>?"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@emp_login", Trim(Me.txtLoginName.Text))
+        cmd.Parameters.AddWithValue("@rightsId", rightsID)
+        Dr = cmd.ExecuteReader
+        cmd.Parameters.Clear()
+        If Dr.HasRows Then
+            MsgBox("The Login Name already exists!", MsgBoxStyle.Critical, Clinic)
+            Dr.Close()
+            Exit Sub
+        End If
+        Dr.Close()
         '---------------------------------------------------------------
         _Pass = PwdEncoder.EncryptPass(Me.txtPassword.Text, "&%#@?,:*")
         If Me.CheckBox1.Checked Then
@@ -991,11 +1037,12 @@ Public Class frmAccessRights
             cmd.ExecuteNonQuery()
         Else
             If Dr.IsClosed = False Then Dr.Close()
-            Sql = "Update SRight " & _
-                   " set ActiveForget=" & temp & _
-                   " where Right_id= " & rightsID
+            Sql = "insert into SRight (Right_id,Q_Active,FQ,FA,SQ,SA,ActiveForget)values(?,0,0,'',0,'',?)"
             cmd.CommandText = Sql
+            cmd.Parameters.AddWithValue("@Right_id", rightsID)
+            cmd.Parameters.AddWithValue("@ActiveForget", temp)
             cmd.ExecuteNonQuery()
+            cmd.Parameters.Clear()
         End If
 
         If Dr.IsClosed = False Then Dr.Close()
