@@ -195,16 +195,17 @@ Partial Public Class frmApp
                     StatusIcon = Dr("app_status")
                 End While
                 ' With no exact match, any appointment of this patient that day starting at or
-                ' before the slot is accepted. This covers slots inside a longer appointment. With
-                ' no ORDER BY, the last row returned wins.
+                ' before the slot and ending after it is accepted. This covers slots inside a
+                ' longer appointment. Rows come in start order, so the latest start wins.
                 If AppId = 0 Then
                     State()
                     If Not Dr.IsClosed Then Dr.Close()
-                    cmd.CommandText = "Select * from appointments where  app_doctor=? and app_patientId=? and app_date_modified=? and app_time_from<=CDate(?)"
+                    cmd.CommandText = "Select * from appointments where  app_doctor=? and app_patientId=? and app_date_modified=? and app_time_from<=CDate(?) and app_time_to>CDate(?) order by app_time_from"
                     cmd.Parameters.Clear()
                     cmd.Parameters.AddWithValue("?", DocID)
                     cmd.Parameters.AddWithValue("?", pat_id)
                     cmd.Parameters.AddWithValue("?", Dates(MoveCol - 1).Date)
+                    cmd.Parameters.AddWithValue("?", FromTemp1.Trim)
                     cmd.Parameters.AddWithValue("?", FromTemp1.Trim)
                     Dr = cmd.ExecuteReader
                     cmd.Parameters.Clear()
