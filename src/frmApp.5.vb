@@ -24,7 +24,7 @@ Partial Public Class frmApp
         'Unconditional For Variable Day  off to disable
         'someone enter holidays for all doctors
 
-        If Dr.IsClosed Then Dr.Close()
+        If Not Dr.IsClosed Then Dr.Close()
         Dim Emp As String = "select * from employees where empid=" & DocID
         cmd.CommandText = Emp
         Dr = cmd.ExecuteReader
@@ -77,14 +77,13 @@ Partial Public Class frmApp
 
         While Dr.Read
 
-            options = Dr("options")  'can be 1,2,3
-            DateFrom = Dr("DateFrom")
-            DateTo = Dr("DateTo")
-
-
             ' A holiday row with an unreadable value is skipped by this Catch, and the loop moves
             ' on to the next row.
             Try
+                options = Dr("options")  'can be 1,2,3
+                DateFrom = Dr("DateFrom")
+                DateTo = Dr("DateTo")
+
                 ' ApplyTo is a comma-separated list of doctor ids. Blank entries, such as one
                 ' after a trailing comma, are skipped, and only entries equal to DocID apply.
                 ApplyTo = Split(Dr("ApplyTo"), ",", -1, CompareMethod.Binary)
@@ -308,6 +307,7 @@ Partial Public Class frmApp
             End Try
 
         End While
+        Dr.Close()
 
     End Sub
    
