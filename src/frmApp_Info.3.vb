@@ -93,7 +93,7 @@ Partial Public Class FrmAPP_Info
         End If
         State()
         If Not Dr.IsClosed Then Dr.Close()
-        Strsql = "Select * from appointments where app_patientId=" & PatId & " and appid <> " & AppID & " and app_date_modified =#" & DtPicker.Value.ToShortDateString & "#"
+        Strsql = "Select * from appointments where app_patientId=" & PatId & " and appid <> " & AppID & " and app_date_modified =#" & DtPicker.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
         cmd.CommandText = Strsql
         Dr = cmd.ExecuteReader
         Dt1 = CmbFrom.Text
@@ -108,8 +108,7 @@ Partial Public Class FrmAPP_Info
                 dr2 = Format(Dr("app_time_to"), "t")
                 Dates(1) = dr1
                 Dates(2) = dr2
-                If ((Dates(0) >= Dates(1)) And (Dates(0) <= Dates(2))) And _
-                 ((Dates(3) >= Dates(1)) And (Dates(3) <= Dates(2))) Then
+                If (Dates(0) < Dates(2)) And (Dates(3) > Dates(1)) Then
                     If ISEDIT = True Then
                         If dr1 <> TXTFORM Then
                             MsgBox("This Customer Has An Appointment with Another Employee,please select another time", MsgBoxStyle.Critical, Clinic)
@@ -134,7 +133,7 @@ Partial Public Class FrmAPP_Info
         'Check if the selected employee have appointment at the same time
         State()
         If Not Dr.IsClosed Then Dr.Close()
-        Strsql = "Select * from appointments where app_doctor=" & GetItemData(cmbDoctor) & " and app_status <> 3 and app_date_modified = #" & DtPicker.Value.ToShortDateString & "# and appId <>" & AppID
+        Strsql = "Select * from appointments where app_doctor=" & GetItemData(cmbDoctor) & " and app_status <> 3 and app_date_modified = #" & DtPicker.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and appId <>" & AppID
         cmd.CommandText = Strsql
         Dr = cmd.ExecuteReader
         Dt1 = CmbFrom.Text
@@ -148,7 +147,12 @@ Partial Public Class FrmAPP_Info
                 Dates(1) = dr1
                 Dates(2) = dr2
                 If (Dates(0) = Dates(1)) And (Dates(2) = Dates(3)) Then
-                    GoTo ExitPoint
+                    If ISEDIT = True Then
+                        If dr1 <> TXTFORM Then
+                            MsgBox("This Employee Has An Appointment with Customer,please select another time", MsgBoxStyle.Critical, Clinic)
+                            Exit Sub
+                        End If
+                    End If
                 ElseIf ((Dates(0) >= Dates(1)) And (Dates(0) <= Dates(2))) And _
                 ((Dates(3) >= Dates(1)) And (Dates(3) <= Dates(2))) Then
                     If ISEDIT = True Then
@@ -281,7 +285,7 @@ ExitPoint:
 
         State()
         If Not Dr.IsClosed Then Dr.Close()
-        Strsql = "Select * from appointments where app_patientId=" & PatId & " and app_date_modified = #" & DtPicker.Value.ToShortDateString & "#"
+        Strsql = "Select * from appointments where app_patientId=" & PatId & " and app_date_modified = #" & DtPicker.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
         cmd.CommandText = Strsql
         Dr = cmd.ExecuteReader
         Dt1 = CmbFrom.Text
@@ -296,8 +300,7 @@ ExitPoint:
                 dr2 = Format(Dr("app_time_to"), "t")
                 Dates(1) = dr1
                 Dates(2) = dr2
-                If ((Dates(0) >= Dates(1)) And (Dates(0) <= Dates(2))) And _
-                 ((Dates(3) >= Dates(1)) And (Dates(3) <= Dates(2))) Then
+                If (Dates(0) < Dates(2)) And (Dates(3) > Dates(1)) Then
                     MsgBox("This Customer Has An Appointment with Another Employee,please select another time", MsgBoxStyle.Critical, Clinic)
                     Exit Sub
 
