@@ -18,7 +18,7 @@ Public Class frmAppgraph_onedoctor
             Sql = "create view App_OneDoc as" & _
             " SELECT emp.empid as D_name,s.Status,app.app_date_modified, Count(app.app_patientId) AS CountOfapp_patientId" & _
 " From (App_Status as s inner join appointments as app on s.StatusId=app.app_status)inner join EMPLOYEES as emp on app.app_doctor=emp.empId" & _
-" WHERE(app.app_date_modified) > #" & DTFrom.Value.ToShortDateString & " # and (app.app_date_modified) < #" & DtTo.Value.ToShortDateString & " # and emp.empid = " & GetItemData(cmbdoc) & _
+" WHERE(app.app_date_modified) > #" & DTFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and (app.app_date_modified) < #" & DtTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and emp.empid = " & GetItemData(cmbdoc) & _
 " group by emp.empid,s.Status,app.app_date_modified"
             cmd.CommandText = Sql
             cmd.ExecuteNonQuery()
@@ -28,10 +28,11 @@ Public Class frmAppgraph_onedoctor
             Gd_Report = ReportsType.GROneDocApp
             frmReport.Show()
         Catch ex As Exception
+            If Not Sql.StartsWith("drop view") Then MsgBox(ex.Message, MsgBoxStyle.Critical, Clinic) : Exit Sub
             Sql = "create view App_OneDoc as" & _
             " SELECT emp.empid as D_name,s.Status,app.app_date_modified, Count(app.app_patientId) AS CountOfapp_patientId" & _
 " From (App_Status as s inner join appointments as app on s.StatusId=app.app_status)inner join EMPLOYEES as emp on app.app_doctor=emp.empId" & _
-" WHERE(app.app_date_modified) > #" & DTFrom.Value.ToShortDateString & " # and (app.app_date_modified) < #" & DtTo.Value.ToShortDateString & " # and emp.empid = " & GetItemData(cmbdoc) & _
+" WHERE(app.app_date_modified) > #" & DTFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and (app.app_date_modified) < #" & DtTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and emp.empid = " & GetItemData(cmbdoc) & _
 " group by emp.empid,s.Status,app.app_date_modified"
             cmd.CommandText = Sql
             cmd.ExecuteNonQuery()
@@ -61,17 +62,18 @@ Public Class frmAppgraph_onedoctor
             Sql = "create view App_OneDoc as" & _
             " SELECT emp.empid as D_name,s.Status,app.app_date_modified, Count(app.app_patientId) AS CountOfapp_patientId" & _
 " From (App_Status as s inner join appointments as app on s.StatusId=app.app_status)inner join EMPLOYEES as emp on app.app_doctor=emp.empId" & _
-" WHERE(app.app_date_modified) > #" & DTFrom.Value.ToShortDateString & " # and (app.app_date_modified) < #" & DtTo.Value.ToShortDateString & " # group by emp.empid,s.Status,app.app_date_modified"
+" WHERE(app.app_date_modified) > #" & DTFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and (app.app_date_modified) < #" & DtTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # group by emp.empid,s.Status,app.app_date_modified"
             cmd.CommandText = Sql
             cmd.ExecuteNonQuery()
 
             Gd_Report = ReportsType.GRDoctorApp
             frmReport.Show()
         Catch ex As Exception
+            If Not Sql.StartsWith("drop view") Then MsgBox(ex.Message, MsgBoxStyle.Critical, Clinic) : Exit Sub
             Sql = "create view App_OneDoc as" & _
             " SELECT emp.empid as D_name,s.Status,app.app_date_modified, Count(app.app_patientId) AS CountOfapp_patientId" & _
 " From (App_Status as s inner join appointments as app on s.StatusId=app.app_status)inner join EMPLOYEES as emp on app.app_doctor=emp.empId" & _
-" WHERE(app.app_date_modified) > #" & DTFrom.Value.ToShortDateString & " # and (app.app_date_modified) < #" & DtTo.Value.ToShortDateString & " # group by emp.empid,s.Status,app.app_date_modified"
+" WHERE(app.app_date_modified) > #" & DTFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and (app.app_date_modified) < #" & DtTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # group by emp.empid,s.Status,app.app_date_modified"
             cmd.CommandText = Sql
             cmd.ExecuteNonQuery()
 
