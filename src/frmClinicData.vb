@@ -45,13 +45,13 @@ Public Class frmClinicData
             txtEmail.Text = Dr("setup_email")
 
             ' A relative path is kept only for the bundled default logo, which is resolved against
-            ' the application folder. Any other stored path is used as it stands, and NULL means
-            ' no logo.
+            ' the application folder. Any other stored path is used as it stands, and NULL or "0"
+            ' (what the clear button stores) means no logo.
             path1 = IIf(IsDBNull(Dr("setup_logo")), "", Dr("setup_logo"))
             If path1 = "Images/galderix-logo.jpg" Then
                 path1 = AppDomain.CurrentDomain.BaseDirectory & "/" & path1
             End If
-            If path1 <> "" Then
+            If path1 <> "" AndAlso path1 <> "0" Then
                 pbLogo.ImageLocation = path1
             End If
 
@@ -341,7 +341,7 @@ Public Class frmClinicData
             iNumberpat & "',setup_patient_file_prefix=?,setup_invoice_file_no='" & iNumberInvo & "',setup_invoice_file_prefix=?,setup_charge_file_no = '" & iNumberCharge & "',setup_charge_file_prefix = ?" & _
             ",setup_Dateformat='" & cmbDateformat.SelectedIndex & "',setup_currency='" & GetItemData(cmbCurrency) & "',setup_financial='" & cmbFinanceMonth.SelectedIndex & _
             "',setup_Dispense_file_no = '" & iNumberdisp & "',setup_Dispense_file_prefix = ?,setup_Purchase_file_no = '" & iNumberpurc & "',setup_Purchase_file_prefix = ?" & _
-            ",Setup_Tax1=" & vtax1 & ",Setup_Tax2=" & vtax2 & ",Setup_Alias1=?,Setup_Alias2=?,Setup_Tax_Type=" & bType & " where setupId=" & clinicID
+            ",Setup_Tax1=" & vtax1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",Setup_Tax2=" & vtax2.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",Setup_Alias1=?,Setup_Alias2=?,Setup_Tax_Type=" & bType & " where setupId=" & clinicID
         ' The add order below must match the ? order in the SQL above. The charge prefix comes
         ' before the dispense and purchase prefixes there, so it is added before them here too.
         cmd.Parameters.Clear()
@@ -429,8 +429,8 @@ Public Class frmClinicData
         cmbDateformat.Items.Add(Format(Date.Now, "dd-MMM-yyyy"))
         cmbDateformat.Items.Add(Format(Date.Now, "MMM dd, yyyy"))
         cmbDateformat.Items.Add(Format(Date.Now, "MMMM dd, yyyy"))
-        cmbDateformat.Items.Add(Format(Date.Now, "dd/mm/yyyy"))
-        cmbDateformat.Items.Add(Format(Date.Now, "mm/dd/yyyy"))
+        cmbDateformat.Items.Add(Format(Date.Now, "dd/MM/yyyy"))
+        cmbDateformat.Items.Add(Format(Date.Now, "MM/dd/yyyy"))
 
         cmbFinanceMonth.Items.Clear()
 
@@ -534,8 +534,10 @@ Public Class frmClinicData
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        pbLogo.ImageLocation = 0
+        pbLogo.ImageLocation = ""
+        ' "0" is the stored "no logo" value that the reports test for.
         FilePath = 0
+        ofdUploadlogo.FileName = ""
     End Sub
 
  
