@@ -84,13 +84,13 @@ Partial Public Class frmDispense
 
         Discount = (Total + Tax) * Discount / 100
 
-        NetTotal = Total + Tax - Discount
+        NetTotal = CDbl(CStr(Total + Tax - Discount))
         Balance = NetTotal - Paid
 
         txtNetFees.Text = NetTotal
         txtBalance.Text = Balance
-        ' This is an exact Double comparison, so Paid must equal NetTotal exactly to count as
-        ' paid. When both are 0 the first case matches and the status is "Paid", not "UnPaid".
+        ' NetTotal holds the amount as shown in txtNetFees, so Paid must equal the shown amount to
+        ' count as paid. When both are 0 the first case matches and the status is "Paid", not "UnPaid".
         Select Case Paid
 
             Case NetTotal
@@ -138,7 +138,7 @@ Partial Public Class frmDispense
             subGridPatient(N)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Company)
         End Try
 
     End Sub
@@ -260,8 +260,8 @@ Partial Public Class frmDispense
                 LBLAdd.Text = "Add"
 
                 ' In Add mode the product line is reset for the new customer. If cmbProduct is
-                ' empty this line throws, and the outer Catch skips the remaining resets.
-                cmbProduct.SelectedIndex = 0
+                ' empty the selection is left as is and the remaining resets still run.
+                If cmbProduct.Items.Count > 0 Then cmbProduct.SelectedIndex = 0
 
                 txtavailable.Text = "0"
 
@@ -277,6 +277,7 @@ Partial Public Class frmDispense
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Company)
         End Try
     End Sub
 
@@ -299,7 +300,7 @@ Partial Public Class frmDispense
             subGridPatient1(N)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Company)
         End Try
 
 
