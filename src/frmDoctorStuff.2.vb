@@ -107,8 +107,8 @@ Partial Public Class frmDoctorStuff
         ' Cleared again so the queries below run with no parameters.
         cmd.Parameters.Clear()
 
-        ' The highest empid is taken as the id of the row just inserted.
-        Sql = "select Max(empid) as Emp_Id From EMPLOYEES"
+        ' The identity generated on this connection is taken as the id of the row just inserted.
+        Sql = "select @@IDENTITY as Emp_Id"
         cmd.CommandText = Sql
         a = cmd.ExecuteScalar
         Sql = "Select * from Rights"
@@ -136,8 +136,8 @@ Partial Public Class frmDoctorStuff
     Private Sub gridDoctorStuff_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gridDoctorStuff.CellClick
 
         Dim bFlag As Boolean = True
-        ' Any error while loading is swallowed. The fields may stay partly filled, and the buttons
-        ' below still switch.
+        ' Any error while loading is reported. The fields may stay partly filled, so Edit is
+        ' disabled and the buttons below do not switch.
         Try
             With gridDoctorStuff
                 Dim RW As Short
@@ -186,6 +186,9 @@ Partial Public Class frmDoctorStuff
 
             End With
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Clinic)
+            cmdEdit.Enabled = False
+            Exit Sub
         End Try
 
 
