@@ -131,6 +131,7 @@ Partial Public Class frmDoctorStuff
         If Not Dr.IsClosed Then Dr.Close()
         ' HolidayId is set only by clicking a grid row, and ClearHoliday does not reset it, so
         ' this updates the row last clicked.
+        If HolidayId = Nothing Then Exit Sub
         Sql = "Update holidays set Holidays ='" & Replace(Trim(txtname.Text), "'", "''") & "',DateFrom='" & Format(Dtpickerfrom.Value, LocalFormat) & "',DateTO='" & Format(Dtpickerto.Value, LocalFormat) & "',ApplyTo='" & Sdoctor & "',Options=" & Options & " where Id =" & HolidayId
         cmd.CommandText = Sql
         cmd.ExecuteNonQuery()
