@@ -459,12 +459,21 @@ Partial Public Class frmExpenses
             ' Tax is a percent added on top: 3 units at 20 with tax 15 give 60 * 1.15 = 69.
             Total = Total * (1 + xTax)
         Catch ex As Exception
-            txtUnits.Text = "0"
-            txtPrice.Text = "0"
+            If IsNumeric(txtUnits.Text) And IsNumeric(txtPrice.Text) Then
+                txtTax.Text = "0"
+                Total = CDbl(txtTotal.Text)
+            Else
+                txtUnits.Text = "0"
+                txtPrice.Text = "0"
+            End If
         End Try
-        ' After a parse failure Total is still 0.
+        ' After a units or price parse failure Total is still 0.
         txtTotal.Text = CDbl(Total)
-        txtBalance.Text = txtTotal.Text - txtPaid.Text
+        If txtPaid.Text = "" Then
+            txtBalance.Text = txtTotal.Text
+        Else
+            txtBalance.Text = txtTotal.Text - txtPaid.Text
+        End If
     End Sub
 
     Private Function getAllParentsCode(ByVal SelecNode As TreeNode) As String
