@@ -26,12 +26,12 @@ Partial Public Class frmExpenses
             Exit Sub
         End If
         Err.Clear()
-        If Trim(txtUnits.Text) = "" Then
+        If Trim(txtUnits.Text) = "" Or Trim(txtUnits.Text) = "0" Then
             errProviderCat.SetError(txtUnits, "Fill How many Unit You want .....")
             Exit Sub
         End If
         Err.Clear()
-        If Trim(txtPrice.Text) = "" Then
+        If Trim(txtPrice.Text) = "" Or Trim(txtPrice.Text) = "0" Then
             errProviderCat.SetError(txtPrice, "Fill the price of each unit ")
             Exit Sub
         End If
@@ -93,11 +93,15 @@ Partial Public Class frmExpenses
         End If
 
 
+        If cmbStatus.SelectedIndex = 0 Then
+            errProviderCat.SetError(cmbStatus, "Select the status")
+            Exit Sub
+        End If
+
         UpdateEmpEx()
 
-        ' cmbStatus is checked only in this condition. With its first entry selected, nothing is
-        ' inserted and no message is shown, yet UpdateEmpEx above has already run.
-        If AccountOfCheck = True And Trim(catName.Text) <> "" And (Trim(txtUnits.Text) <> "" Or Trim(txtUnits.Text) <> "0") And (txtPrice.Text <> "" Or txtPrice.Text <> "0") And (cmbPMode.SelectedIndex <> 0 Or cmbPMode.SelectedIndex <> 1) And (cmbSupplier.SelectedIndex <> 0 Or cmbSupplier.SelectedIndex <> 1) And cmbStatus.SelectedIndex <> 0 Then
+        ' cmbStatus, units and price are also checked above, before UpdateEmpEx runs.
+        If AccountOfCheck = True And Trim(catName.Text) <> "" And (Trim(txtUnits.Text) <> "" And Trim(txtUnits.Text) <> "0") And (txtPrice.Text <> "" And txtPrice.Text <> "0") And (cmbPMode.SelectedIndex <> 0 Or cmbPMode.SelectedIndex <> 1) And (cmbSupplier.SelectedIndex <> 0 Or cmbSupplier.SelectedIndex <> 1) And cmbStatus.SelectedIndex <> 0 Then
             ' The first two supplier entries are not suppliers, as the check above rejects them.
             If cmbSupplier.SelectedIndex > 1 Then suppId = GetItemData(cmbSupplier, -1)
             If cmbPMode.SelectedIndex > 0 Then pmode = GetItemData(cmbPMode, -1)
@@ -165,7 +169,7 @@ Partial Public Class frmExpenses
                 Dr.Close()
             End If
             For J = 0 To EmpID.Count - 1
-                Sql = "Insert into Expenses_Details (expenses_id,employee_id,expenses_amount,Expenses_Paid_Amount,date_created,date_modified) values(" & Barcode & ", " & EmpID.Item(J) & "," & Expen.Item(J) & "," & Paid.Item(J) & ",'" & Format(dtpDate.Value, LocalFormat) & "', '" & Format(dtpDate.Value, LocalFormat) & "')"
+                Sql = "Insert into Expenses_Details (expenses_id,employee_id,expenses_amount,Expenses_Paid_Amount,date_created,date_modified) values(" & Barcode & ", " & EmpID.Item(J) & "," & Str(Expen.Item(J)) & "," & Str(Paid.Item(J)) & ",'" & Format(dtpDate.Value, LocalFormat) & "', '" & Format(dtpDate.Value, LocalFormat) & "')"
                 cmd.CommandText = Sql
                 cmd.ExecuteNonQuery()
             Next
@@ -246,17 +250,17 @@ Partial Public Class frmExpenses
                 While I < allValues.Length - 1
                     If expStatus = 0 Then
                         State()
-                        Sql = "Update Emp_Expenses set Partial_Expenses = " & allValues(I) & ",Partial_Paid=" & allPaid(I) & " where Emp_ExpID  = " & I + 1
+                        Sql = "Update Emp_Expenses set Partial_Expenses = " & Str(allValues(I)) & ",Partial_Paid=" & Str(allPaid(I)) & " where Emp_ExpID  = " & I + 1
                         cmd.CommandText = Sql
                         cmd.ExecuteNonQuery()
                     Else
                         State()
-                        Sql = "Update Emp_Expenses set Partial_Expenses = " & allValues(I) & ",Partial_Paid=" & allPaid(I) & " where Emp_ExpID  = " & I + 1
+                        Sql = "Update Emp_Expenses set Partial_Expenses = " & Str(allValues(I)) & ",Partial_Paid=" & Str(allPaid(I)) & " where Emp_ExpID  = " & I + 1
                         cmd.CommandText = Sql
                         cmd.ExecuteNonQuery()
                         ' The percentage is the amount over the total times 100. For example, 30
                         ' of 120 stores 25.
-                        Sql = "Update Emp_Expenses set Percentage = " & allValues(I) / txtTotal.Text * 100 & ",Percentage_Paid= " & allPaid(I) & " where Emp_ExpID  = " & I + 1
+                        Sql = "Update Emp_Expenses set Percentage = " & Str(allValues(I) / txtTotal.Text * 100) & ",Percentage_Paid= " & Str(allPaid(I)) & " where Emp_ExpID  = " & I + 1
                         cmd.CommandText = Sql
                         cmd.ExecuteNonQuery()
                     End If
