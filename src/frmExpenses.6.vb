@@ -173,9 +173,9 @@ Partial Public Class frmExpenses
                                                         Call UpdateEmpEx()
                                                         If AccountOfCheck = True And _
                                                         catName.Text <> "" And _
-                                                        (txtUnits.Text <> "" Or _
+                                                        (txtUnits.Text <> "" And _
                                                          txtUnits.Text <> "0") _
-                                                        And (txtPrice.Text <> "" Or _
+                                                        And (txtPrice.Text <> "" And _
                                                              txtPrice.Text <> "0") And _
                                                         (cmbPMode.SelectedIndex <> 0 Or cmbPMode.SelectedIndex <> 1) And (cmbSupplier.SelectedIndex <> 0 _
                                                              Or cmbSupplier.SelectedIndex <> 1) And cmbStatus.SelectedIndex <> 0 _
@@ -213,8 +213,8 @@ Partial Public Class frmExpenses
                                                             If Dr.HasRows Then
                                                                 Dr.Read()
                                                                 catid = Dr("CatId")
-                                                                Dr.Close()
                                                             End If
+                                                            Dr.Close()
 
                                                             Call State()
                                                             Call UpdateEmpEx()
