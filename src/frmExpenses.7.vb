@@ -28,8 +28,8 @@ Partial Public Class frmExpenses
                 If Dr.HasRows Then
                     Dr.Read()
                     Exp_Code = Dr("Exp_Code")
-                    Dr.Close()
                 End If
+                Dr.Close()
 
                 txtDescription.Text = .Rows(r).Cells(2).Value.ToString
                 ' DBNull cells become 0 before Val, so an empty supplier, mode or status selects
@@ -66,6 +66,11 @@ Partial Public Class frmExpenses
                 Dim totalaPaid As Double = Dr("exp_paid")
                 Dr.Close()
                 j = 0
+                ReDim allValues(-1)
+                ReDim allPaid(-1)
+                ReDim Pall(-1)
+                ReDim PallPaid(-1)
+                ReDim empIds(-1)
                 Sql = "Select expenses_details.employee_id,expenses_details.expenses_amount,expenses_details.expenses_Paid_amount from expenses_details where expenses_details.Expenses_id = " & seExpId
                 cmd.CommandText = Sql
 
@@ -221,6 +226,10 @@ Partial Public Class frmExpenses
 
             ' The reader is closed so the shared command can open another one on the next action.
             Dr.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, msgTitle)
+            clearMe()
+            EditG = False
+            Exit Sub
         End Try
 
 
@@ -395,7 +404,7 @@ Partial Public Class frmExpenses
         chEx = chExp.Split(" ")
         len = chEx.Length
         While (len > 1)
-            While (j < chEx.Length - 1)
+            While (j < len - 1)
                 sdchExp = sdchExp & chEx(j) & " "
                 j = j + 1
             End While
@@ -415,9 +424,9 @@ Partial Public Class frmExpenses
                 ReDim Preserve catIds(i)
                 catIds(i) = catId2
 
-                Dr.Close()
                 i = i + 1
             End If
+            Dr.Close()
             sdchExp = ""
             len = len - 1
             j = 0
