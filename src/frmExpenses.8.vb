@@ -44,9 +44,12 @@ Handles cmdprintbal.Click
         State()
         subExpGridView()
         Gs_SelectionFormula = ""
-        Sql1 = "Drop view Exp_Print "
-        cmd.CommandText = Sql1
-        cmd.ExecuteNonQuery()
+        Try
+            Sql1 = "Drop view Exp_Print "
+            cmd.CommandText = Sql1
+            cmd.ExecuteNonQuery()
+        Catch ex As Exception
+        End Try
         ' Exp_Print is rebuilt on every print from SqlQuery as it stands after subExpGridView, so
         ' the report reads the same query as the grid.
         Sql1 = "create view Exp_Print as " & SqlQuery
@@ -65,10 +68,9 @@ Handles cmdprintbal.Click
     End Sub
 
     Private Sub Label25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label25.Click
-        ' Assigning the Double to an Integer rounds to the nearest whole number, with halves going
-        ' to even: 12.5 becomes 12. The comparison with txtTotal.Text then uses that rounded
-        ' value.
-        Dim total As Integer = allValues(allValues.Length - 1)
+        ' The last stored value is kept as a Double, so a total such as 12.5 is compared with
+        ' txtTotal.Text without rounding.
+        Dim total As Double = allValues(allValues.Length - 1)
         If total = txtTotal.Text Then
             panExp.Visible = False
             gridEmpExpenses.Visible = False
@@ -342,11 +344,9 @@ Handles Button2.Click
                     End If
 
                 End While
-                ' After the loop, montfrom is one past Monthto. Both branches run the same query
-                ' over that month, from its 1st to the 1st of the next month, and tag the rows
-                ' with that month's number. For example, March to May adds June 1 to July 1,
-                ' tagged 6.
-                If montfrom = 12 Then
+                ' After the loop, montfrom is one past Monthto, so neither branch below runs and
+                ' only the chosen months are gathered.
+                If montfrom <= Monthto Then
                     State()
                     Sql = "SELECT Cat_test.Exp_Name as ExpN,Cat_test.CatId as Cat, Sum(exp_quantity*exp_price) as catTot FROM expenses INNER JOIN Cat_test ON expenses.exp_category = Cat_test.CatId"
                     Sql &= " WHERE (((expenses.exp_date_modified) Between #" & montfrom & "/1/" & Yea & "# and #" & (montfrom + 1) & "/1/" & Yea & "#  ))"
@@ -363,7 +363,7 @@ Handles Button2.Click
                         End While
                     End If
                     If Not Dr.IsClosed Then Dr.Close()
-                Else
+                ElseIf montfrom <= Monthto Then
                     State()
                     Sql = "SELECT Cat_test.Exp_Name as ExpN,Cat_test.CatId as Cat, Sum(exp_quantity*exp_price) as catTot FROM expenses INNER JOIN Cat_test ON expenses.exp_category = Cat_test.CatId"
                     Sql &= " WHERE (((expenses.exp_date_modified) Between #" & montfrom & "/1/" & Yea & "# and #" & (montfrom + 1) & "/1/" & Yea & "#  ))"
