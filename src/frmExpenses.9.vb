@@ -40,6 +40,7 @@ Partial Public Class frmExpenses
                 ToCurrYear = ToCurrMon - 1
             End If
         End If
+        Dr.Close()
 
         ' CurrYear and CurrMon both hold the start month and HolderYear the end month, while
         ' HolderMonth and X hold years.
@@ -66,7 +67,7 @@ Partial Public Class frmExpenses
                 Value.Add(Total) : Months.Add(X) : X += 1
             Loop
         Else
-            ' This picks the last day of the end month; month 2 always gets 28.
+            ' This picks the last day of the end month; month 2 gets 28 here and is set per year in the loop.
             If HolderYear = 4 Or HolderYear = 6 Or HolderYear = 9 Or HolderYear = 11 Then
                 DayMonth = 30
             ElseIf HolderYear = 1 Or HolderYear = 3 Or HolderYear = 5 Or HolderYear = 7 Or HolderYear = 8 Or HolderYear = 10 Or HolderYear = 12 Then
@@ -79,6 +80,7 @@ Partial Public Class frmExpenses
                 ' Each financial year runs from the start month of year X to the end month of year
                 ' X+1, written as #month/day/year#; setup_financial 3 and X 2008 give #4/1/2008#
                 ' to #3/31/2009#.
+                If HolderYear = 2 Then DayMonth = DateTime.DaysInMonth(X + 1, 2)
                 Sql = "Select Sum(exp_quantity*exp_price) from expenses where exp_date_created Between #" & CurrYear & "/1/" & X & "# and #" & HolderYear & "/" & DayMonth & "/" & X + 1 & "# "
                 cmd.CommandText = Sql
                 If IsDBNull(cmd.ExecuteScalar) Then Value.Add(0) : Months.Add(X) : X += 1 : Continue Do
