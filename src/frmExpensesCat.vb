@@ -105,8 +105,8 @@ Public Class frmExpensesCat
     ''' <summary>
     ''' Finds the stored row whose code equals the selected node's path. It then adds a child
     ''' (OperationType 1) or deletes the branch (OperationType 2). If no code matches, the index
-    ''' runs past UnodesCode and the IndexOutOfRangeException is swallowed, as is a
-    ''' NullReferenceException from a missing node. Either way the operation ends without a message.
+    ''' runs past UnodesCode and the select-first message is shown. A NullReferenceException
+    ''' from a missing node is passed on to the caller, which shows its own message.
     ''' </summary>
     Private Sub getCode_ParentNodes(ByVal ParentOne As Boolean, ByVal ChildNode As TreeNode)
         Dim strArray() As String
@@ -179,7 +179,7 @@ Public Class frmExpensesCat
 
                         ' A prefix match on the stored code collects the selected row and the rows
                         ' whose codes extend it.
-                        Sql = "Select CatId from Cat_Test where Exp_Code like '" & UnnodesCode & "%'"
+                        Sql = "Select CatId from Cat_Test where Exp_Code = '" & UnnodesCode & "' or Exp_Code like '" & UnnodesCode & " %'"
                         cmd.CommandText = Sql
                         Dr = cmd.ExecuteReader
                         Dim categoryarr As New ArrayList
@@ -243,8 +243,9 @@ Public Class frmExpensesCat
             End While
 
         Catch ex As System.NullReferenceException
+            Throw
         Catch ex As System.IndexOutOfRangeException
-
+            MsgBox("You Should Select Category First To add or delete or edit it..", 64, Clinic)
         End Try
     End Sub
     ''' <summary>
@@ -333,7 +334,7 @@ Public Class frmExpensesCat
                     cmd.ExecuteNonQuery()
                     ' Matches on the sibling's old code. The sibling row, already given its new
                     ' code, is not picked up again.
-                    Sql = "Select CatId,Exp_Code from  Cat_Test where Exp_Code like '" & ChangeBrothersCode(j) & "%' "
+                    Sql = "Select CatId,Exp_Code from  Cat_Test where Exp_Code like '" & ChangeBrothersCode(j) & " %' "
                     cmd.CommandText = Sql
                     Dr = cmd.ExecuteReader
                     Dim nodCod As New ArrayList
@@ -407,7 +408,7 @@ Public Class frmExpensesCat
     End Sub
 
     ''' <summary>
-    ''' Removes every row whose code starts with desiredNodeCode. Shows a message instead when the
+    ''' Removes the row coded desiredNodeCode and every row beneath it. Shows a message instead when the
     ''' table has no rows.
     ''' </summary>
     Private Sub DeleteAllChild(ByVal desiredNodeCode As String, ByVal newParentId As Integer)
@@ -417,7 +418,7 @@ Public Class frmExpensesCat
 
         If Dr.HasRows Then
             Dr.Close()
-            Sql = "delete * from Cat_Test where Exp_Code like '" & desiredNodeCode & "%'"
+            Sql = "delete * from Cat_Test where Exp_Code = '" & desiredNodeCode & "' or Exp_Code like '" & desiredNodeCode & " %'"
             cmd.CommandText = Sql
             cmd.ExecuteNonQuery()
         Else
