@@ -273,14 +273,17 @@ Public Class frmGroups
                 txtcontactmail.Text = Trim(txtcontactmail.Text)
             End With
 
+            cmbType.SelectedIndex = 0
+            cmbcountry.SelectedIndex = 0
             State()
             ' The earlier reader is closed before the shared command opens a new one.
             Dr.Close()
             cmd.CommandText = "select * from group_Type where cat_id=" & groub_categ
             Dr = cmd.ExecuteReader
-            Dr.Read()
-            G_pre = Dr("cat_id")
-            SelectCombo(cmbType, groub_categ, "")
+            If Dr.Read() Then
+                G_pre = Dr("cat_id")
+                SelectCombo(cmbType, groub_categ, "")
+            End If
             State()
             Dr.Close()
             cmd.CommandText = "select * from groubs where groub_id=" & groub_id
@@ -296,6 +299,7 @@ Public Class frmGroups
 
         Catch ex As Exception
         End Try
+        If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
         cmdEdit.Enabled = True
 
         FormValidate(Me)
@@ -596,12 +600,13 @@ Public Class frmGroups
     End Sub
 
     ''' <summary>
-    ''' Assigning Text moves the caret to the start, so End is sent to put it back after each
+    ''' Assigning Text moves the caret to the start, so its position is restored after each
     ''' keystroke.
     ''' </summary>
     Private Sub txtZip_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtZip.TextChanged
+        Dim pos As Integer = txtZip.SelectionStart
         txtZip.Text = UCase(txtZip.Text)
-        SendKeys.Send("{End}")
+        txtZip.SelectionStart = pos
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
@@ -788,6 +793,7 @@ Public Class frmGroups
                 Do While Dr.Read()
                     colL.Add(Dr("groub_id"))
                 Loop
+                Dr.Close()
 
                 Try
 
