@@ -145,6 +145,7 @@ Public Class frmInsuPrices
             spe = CInt(Dr.Item("spe_code"))
             treat = CInt(Dr.Item("Treat_code"))
             ins = CInt(Dr.Item("Ins_CompId"))
+            Dr.Close()
 
             ' Speciality is set before treatment because it fires the reload of cmbTreatment;
             ' reversing these two lines would lose the treatment selection.
@@ -153,7 +154,9 @@ Public Class frmInsuPrices
             SelectCombo(cmbInsurance, ins, "")
 
         Catch ex As Exception
-
+            If Dr IsNot Nothing Then Dr.Close()
+            ' No row could be loaded, so Edit and Delete must not act on a stale key.
+            priceid = 0
 
         End Try
     End Sub
