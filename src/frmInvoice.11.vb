@@ -130,6 +130,7 @@ Partial Public Class frmInvoice
             cmd.ExecuteNonQuery()
             cmbPayMode.Items.Clear()
             LoadCombo(cmbPayMode, "PAYMENT_MODES", "select modeId as code,mode as name from PAYMENT_MODES order by mode", "-Select-", 0)
+            LoadCombo(cmbSeMode, "PAYMENT_MODES", "select modeId as code,mode as name from PAYMENT_MODES order by mode", "-Select-", 0)
         End If
 
     End Sub
@@ -191,12 +192,14 @@ Partial Public Class frmInvoice
             ' department and a treatment id.
             If cmbgraphspec.SelectedIndex = 0 Then
                 Err.SetError(cmbgraphspec, "Please Select One")
+                Me.Cursor = Cursors.Default
                 Exit Sub
             Else
                 Err.Clear()
             End If
             If cmbSearTreatment.SelectedIndex = 0 Then
                 Err.SetError(cmbSearTreatment, "Please Select One")
+                Me.Cursor = Cursors.Default
                 Exit Sub
             Else
                 Err.Clear()
@@ -274,13 +277,15 @@ Partial Public Class frmInvoice
             Dim balance As Double = Val(txtBalance.Text)
 
             ' The balance text is copied into txtBalance before the status is worked out from it.
-            If balance = (0 And (txtFees.Text <> "" Or txtFees.Text <> "0")) Then
+            If balance = 0 Then
+                txtStatus.Text = "Paid"
+            ElseIf balance = (Val(txtNetFees.Text)) Then
                 txtStatus.Text = "Unpaid"
-            ElseIf balance = (Val(txtFees.Text)) Then
-                txtStatus.Text = "paid"
-            ElseIf (balance <= (Val(txtFees.Text))) Then
+            ElseIf balance < 0 Then
+                txtStatus.Text = "Advance Paid"
+            ElseIf (balance <= (Val(txtNetFees.Text))) Then
                 txtStatus.Text = "Partially Paid"
-            ElseIf (balance >= (Val(txtFees.Text))) Then
+            ElseIf (balance >= (Val(txtNetFees.Text))) Then
                 txtStatus.Text = "Advance Paid"
             End If
 
