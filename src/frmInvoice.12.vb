@@ -27,6 +27,8 @@ Partial Public Class frmInvoice
                 .Columns(7).Visible = False
             End With
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
         DataGridView2.Visible = True
         Panel1.Visible = True
@@ -138,7 +140,7 @@ Partial Public Class frmInvoice
         End If
         Tempid = Temp_ID
         TempQty = 0
-        CurQty = Trim(TxtAmount.Text)
+        CurQty = Val(Trim(TxtAmount.Text))
         Obalnce = 0
         Found = True
         Profuct = 0
@@ -180,6 +182,8 @@ Partial Public Class frmInvoice
                 Olb = Dr("Quantity")
             End If
             Dr.Close()
+            ' These two updates are built but not run: Save and Edit give the stock back from the
+            ' negative line added below.
             Sql = "Update Products Set Quantity =  " & Olb + (Val(TxtAmount.Text)) & " where Product_Id=" & Profuct
             cmd.CommandText = Sql
             If Dr.IsClosed = False Then Dr.Close()
