@@ -163,8 +163,8 @@ Partial Public Class frmInvoice
         ' The range runs from the very start of the From day to the last second of the To day, so
         ' both end days are fully included. The # delimiters mark date literals in this SQL
         ' dialect.
-        Dim from As String = "#" & dtpFrom.Value.ToShortDateString & " 00:00:00" & "#"
-        Dim de As String = "#" & dtpTo.Value.ToShortDateString & " 23:59:59 # "
+        Dim from As String = "#" & dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " 00:00:00" & "#"
+        Dim de As String = "#" & dtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " 23:59:59 # "
 
         ' The date range is applied only when LoadOthers is nonzero; otherwise every date matches.
         If LoadOthers <> 0 Then
@@ -212,26 +212,26 @@ Partial Public Class frmInvoice
             .Columns(2).AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
 
             .Columns(4).HeaderText = "Fees"
-            .Columns(4).CellTemplate.Style.Format = "####.##"
+            .Columns(4).DefaultCellStyle.Format = "####.##"
             .Columns(4).Width = 50
             .Columns(5).HeaderText = "Discount%"
             .Columns(5).Width = 80
             .Columns(6).HeaderText = "Net Fees"
-            .Columns(6).CellTemplate.Style.Format = "####.##"
+            .Columns(6).DefaultCellStyle.Format = "####.##"
             .Columns(6).Width = 60
             .Columns(7).HeaderText = "Paid"
-            .Columns(7).CellTemplate.Style.Format = "####.##"
+            .Columns(7).DefaultCellStyle.Format = "####.##"
             .Columns(7).Width = 50
             .Columns(8).HeaderText = "Other Paid"
-            .Columns(8).CellTemplate.Style.Format = "####.##"
+            .Columns(8).DefaultCellStyle.Format = "####.##"
             .Columns(8).Width = 60
             .Columns(8).Visible = False
             .Columns(9).Visible = False
             .Columns(10).HeaderText = "Balance"
-            .Columns(10).CellTemplate.Style.Format = "####.##"
+            .Columns(10).DefaultCellStyle.Format = "####.##"
             .Columns(10).Width = 60
             .Columns(11).HeaderText = "Date"
-            .Columns(11).CellTemplate.Style.Format = DateFormate
+            .Columns(11).DefaultCellStyle.Format = DateFormate
             .Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
             .Columns(12).Visible = False
             .Columns(13).Visible = False
