@@ -173,9 +173,12 @@ Partial Public Class frmInvoice
             If Not Dr.IsClosed Then Dr.Close()
 
             Dim StrqRow As DataGridViewRow
+            Dim DoneIds As New System.Collections.Generic.List(Of String)
             For Each StrqRow In GRDT.Rows
                 Dim S_Id As Object, TreqQty As Integer
                 S_Id = StrqRow.Cells(3).Value
+                If DoneIds.Contains(Convert.ToString(S_Id)) Then Continue For
+                DoneIds.Add(Convert.ToString(S_Id))
                 cmd.CommandText = "Select * from Temp_Treate where inv_treatid=" & S_Id
                 Dr = cmd.ExecuteReader
                 TreqQty = 0
