@@ -47,9 +47,10 @@ Partial Public Class frmInvoice
         cmd.CommandText = Sql
         Dr = cmd.ExecuteReader()
         ' A doctor with no Rights row gets no discount.
-        If Not Dr.HasRows Then Discount = 0 : Exit Sub
+        If Not Dr.HasRows Then Discount = 0 : Dr.Close() : Exit Sub
         Dr.Read()
         Discount = Dr.Item("emp_discount")
+        Dr.Close()
     End Sub
     Private Sub cmbInsurance_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbInsurance.SelectedIndexChanged
         If Access_Insurance = False Then Exit Sub
@@ -99,12 +100,12 @@ Partial Public Class frmInvoice
             Case 0 And (txtFees.Text <> "" Or txtFees.Text <> "0")
                 txtStatus.Text = "Unpaid"
             ' This case sits before the range cases so an exact match reads "paid". With fees 100:
-            ' paid 100 is "paid", 40 is "Partially Paid", 150 is "Advance Paid".
-            Case Val(txtFees.Text)
+            ' paid 100 is "paid", 40 is "Partially Paid", 150 is "Advance Paid" (fees here are net fees).
+            Case Val(txtNetFees.Text)
                 txtStatus.Text = "paid"
-            Case Is <= Val(txtFees.Text)
+            Case Is <= Val(txtNetFees.Text)
                 txtStatus.Text = "Partially Paid"
-            Case Is >= Val(txtFees.Text)
+            Case Is >= Val(txtNetFees.Text)
                 txtStatus.Text = "Advance Paid"
         End Select
     End Sub
@@ -196,17 +197,13 @@ Partial Public Class frmInvoice
                 cmbScrType.Items.Add("Invoice")
                 cmbScrType.Items.Add("Quotation")
                 cmbScrType.Items.Add("Receipt")
-                If Val(txtBalance.Text) > 0 Then
-                    cmbScrType.Items.Add("Balance Payment")
-                    cmdEdit.Enabled = True
-                End If
                 cmdSave.Enabled = False
                 cmbScrType.SelectedIndex = Inv
                 'txtPaid recieve: rowcells(7).value for the balance paid before + rowcells(8).value paid during this time
                 Try
                     ' Paid is the earlier balance payment in cell 7 plus the payment in cell 8,
                     ' for example 30 + 50 = 80.
-                    txtPaid.Text = (.Rows(row).Cells(7).Value + .Rows(row).Cells(8).Value).ToString
+                    txtPaid.Text = (Val(IIf(IsDBNull(.Rows(row).Cells(7).Value), 0, .Rows(row).Cells(7).Value)) + Val(IIf(IsDBNull(.Rows(row).Cells(8).Value), 0, .Rows(row).Cells(8).Value))).ToString
                 Catch ex As Exception
 
 
@@ -227,11 +224,14 @@ Partial Public Class frmInvoice
                 Else
                     txtBalance.Text = Val(txtNetFees.Text) - Val(txtPaid.Text)
                 End If
+                If Val(txtBalance.Text) > 0 Then
+                    cmbScrType.Items.Add("Balance Payment")
+                    cmdEdit.Enabled = True
+                End If
 
                 'To update the Status TEXT
                 Select Case Val(txtPaid.Text)
-                    ' Paid is compared with net fees here, while the txtPaid handler compares with
-                    ' gross fees.
+                    ' Paid is compared with net fees here, as in the txtPaid handler.
                     Case 0 And (txtNetFees.Text <> "" Or txtNetFees.Text <> "0")
                         txtStatus.Text = "Unpaid"
                     Case Val(txtNetFees.Text)
@@ -256,6 +256,12 @@ Partial Public Class frmInvoice
         Catch ex As Exception
             Cursor = Cursors.Default
             Click = False
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, msgTitle)
+            clearMe()
+            cmdEdit.Enabled = False
+            cmdDelete.Enabled = False
+            cmdPrintInvo.Enabled = False
+            Exit Sub
         End Try
         Click = False
         Try
@@ -310,7 +316,11 @@ Partial Public Class frmInvoice
                 If cmbSeDoctor.SelectedIndex <> 0 Then
                     ' With patient text present, the doctor filter is combined with the patient
                     ' prefix.
-                    ds.Tables("invoices").DefaultView.RowFilter = "Docname= '" & Replace(cmbSeDoctor.Text, "'", "''") & "' And patname like '" & Replace(txtSePatient.Text, "'", "''") & "%'"
+                    If txtSePatient.Text = "" Then
+                        ds.Tables("invoices").DefaultView.RowFilter = "Docname= '" & Replace(cmbSeDoctor.Text, "'", "''") & "' And patname= '" & Replace(cmbSePatient2.Text, "'", "''") & "'"
+                    Else
+                        ds.Tables("invoices").DefaultView.RowFilter = "Docname= '" & Replace(cmbSeDoctor.Text, "'", "''") & "' And patname like '" & Replace(txtSePatient.Text, "'", "''") & "%'"
+                    End If
                 Else
                     ds.Tables("invoices").DefaultView.RowFilter = "patname<>''"
                 End If
