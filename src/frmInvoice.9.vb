@@ -38,7 +38,11 @@ Partial Public Class frmInvoice
                 q = Dr("inv_qty")
                 q += Val(TxtAmount.Text)
                 Amount = Dr("Amount")
-                Amount += Val(TxtAmount.Text) * ATPrice.Item(j)
+                If Click = True Then
+                    Amount += Val(TxtAmount.Text) * ATPrice.Item(j)
+                Else
+                    Amount += Val(TxtAmount.Text) * APrice.Item(j)
+                End If
                 n = False
                 inv_ID = Dr("inv_id")
             End If
@@ -84,7 +88,7 @@ Partial Public Class frmInvoice
                     cmd.CommandText = Sql
                     cmd.ExecuteNonQuery()
                 Else
-                    Sql = "Update TeMP_Treate set inv_qty=" & q & ",inv_price=" & ATPrice.Item(j) & ",Amount= " & Amount & " where Id=" & id
+                    Sql = "Update TeMP_Treate set inv_qty=" & q & ",inv_price=" & APrice.Item(j) & ",Amount= " & Amount & " where Id=" & id
                     cmd.CommandText = Sql
                     cmd.ExecuteNonQuery()
                 End If
@@ -319,18 +323,17 @@ Partial Public Class frmInvoice
 
     Private Sub TxtInsPaid_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtInsPaid.TextChanged
         ' Val reads an empty box as 0, so an invoice of 500 with 200 paid shows 300.
-        TxtBalanceB.Text = Val(TxtInv.Text) - Val(TxtInsPaid.Text)
+        TxtBalanceB.Text = Val(TxtInv.Text) - Val(TxtInsPaid.Text) - Val(TxtPpaid.Text)
         txtBalance.Text = TxtBalanceB.Text
     End Sub
 
     Private Sub TxtPpaid_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtPpaid.TextChanged
-        TxtBalanceB.Text = Val(TxtInv.Text) - Val(TxtPpaid.Text)
+        TxtBalanceB.Text = Val(TxtInv.Text) - Val(TxtInsPaid.Text) - Val(TxtPpaid.Text)
         txtBalance.Text = TxtBalanceB.Text
     End Sub
 
     Private Sub TxtInv_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtInv.TextChanged
-        TxtBalanceB.Text = Val(TxtInv.Text) - Val(TxtInsPaid.Text)
-        TxtBalanceB.Text = Val(TxtInv.Text) - Val(TxtPpaid.Text)
+        TxtBalanceB.Text = Val(TxtInv.Text) - Val(TxtInsPaid.Text) - Val(TxtPpaid.Text)
         txtBalance.Text = TxtBalanceB.Text
     End Sub
 
@@ -374,6 +377,9 @@ Partial Public Class frmInvoice
             For i As Object = 0 To invoices.Count - 1
                 p1 = p1 & invoices(i) & ","
             Next
+            If p1.EndsWith(",") Then
+                p1 = p1.Substring(0, p1.Length - 1)
+            End If
             p1 += ")"
             ' A patient with no invoices gets "(0)", so the IN list is never empty.
             If p1 = "()" Then
