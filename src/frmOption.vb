@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Public Class frmOption
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        ' Any exception ends the method without a message, and status bar changes or an update
+        ' Any exception ends the method with an error message, and status bar changes or an update
         ' already run are kept.
         Try
             If RBMonth.Checked = True Then
@@ -68,6 +68,7 @@ Public Class frmOption
             cmd.ExecuteNonQuery()
             MsgBox(msgSuccess, vbInformation, Clinic)
         Catch ex As Exception
+            MsgBox(ex.Message, vbCritical, Clinic)
         End Try
 
     End Sub
