@@ -100,6 +100,7 @@ Partial Public Class frmPatFile
             Gd_Patient_File_No = FileNoType.FileNoNone
             Gs_Patient_File_Prefix = ""
         End If
+        Dr.Close()
         ' Only manual numbering lets the user type a file number; in every other mode the proposed
         ' number is shown but cannot be edited.
         txtFile.Enabled = (Gd_Patient_File_No = FileNoType.FileNoManual)
