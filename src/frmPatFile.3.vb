@@ -271,7 +271,7 @@ Partial Public Class frmPatFile
             clearME()
             gridView()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, msgTitle)
         End Try
 
     End Sub
