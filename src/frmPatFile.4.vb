@@ -205,12 +205,12 @@ Partial Public Class frmPatFile
             ' patient_image.
             ImagePath = ""
             ' This is reached only when the update, the delete and every insert have finished. Any
-            ' exception skips to the empty Catch, so the user sees no message at all.
+            ' exception skips to the Catch, which shows the error message to the user.
             MsgBox(msgEdited, vbOKOnly, msgTitle)
             clearME()
             gridView()
         Catch ex As Exception
-
+            MsgBox(ex.Message, vbOKOnly, msgTitle)
         End Try
 
     End Sub
