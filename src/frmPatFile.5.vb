@@ -87,7 +87,7 @@ Partial Public Class frmPatFile
                 GroupBox2.Enabled = True
 
                 GroupBox3.Text = "Customer Photo"
-                pbPatient.ImageLocation = imageCell
+                If imageCell <> "0" Then pbPatient.ImageLocation = imageCell
                 OwnerImage = imageCell
                 ImagePath = imageCell
 
@@ -167,13 +167,14 @@ Partial Public Class frmPatFile
     Private Sub cmdUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpload.Click
 
         ClearI = 0
+        ofdPatientPhoto.FileName = ""
         ofdPatientPhoto.ShowDialog()
         Try
+            ' FileName stays empty when the dialog is cancelled, and nothing changes then.
+            If ofdPatientPhoto.FileName = "" Then Exit Sub
 
             Path = ""
             ImagePath = ofdPatientPhoto.FileName
-            ' FileName stays empty when the dialog is cancelled, and nothing changes then.
-            If ImagePath = "" Then Exit Sub
             imgname = ImagePath.Substring(ImagePath.LastIndexOfAny("\/".ToCharArray))
             pbPatient.ImageLocation = ofdPatientPhoto.FileName
             Dim SubPath As Object
@@ -379,6 +380,11 @@ Partial Public Class frmPatFile
                 cmd.ExecuteNonQuery()
                 cmd.CommandText = "Delete * from inv_treatments where inv_id = " & InvArray(i)
                 cmd.ExecuteNonQuery()
+                cmd.CommandText = "Delete * from invoices where inv_id = ?"
+                cmd.Parameters.Clear()
+                cmd.Parameters.AddWithValue("?", InvArray(i))
+                cmd.ExecuteNonQuery()
+                cmd.Parameters.Clear()
             Next
             State()
             Sql = "delete from Patient_Details where patientId=" & patientId
