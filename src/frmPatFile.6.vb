@@ -42,7 +42,7 @@ Partial Public Class frmPatFile
                 If SCond = "" Then
                     SCond = "where patient_firstname = '" & CusName & "' and patient_lastname = '" & PatientLastName & "' "
                 Else
-                    SCond = SCond & " and patient_firstname = '" & CusName & "' and patient_lastname = '" & PatientLastName & " '"
+                    SCond = SCond & " and patient_firstname = '" & CusName & "' and patient_lastname = '" & PatientLastName & "' "
                 End If
             End If
 
