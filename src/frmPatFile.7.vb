@@ -399,8 +399,9 @@ Partial Public Class frmPatFile
         cmd.CommandText = Sql
 
         ' The next key is the current maximum plus one, so a highest locationId of 12 gives 13. A
-        ' Max over no rows returns DBNull, and assigning it to an Integer throws.
-        Dim maxkey As Integer = cmd.ExecuteScalar
+        ' Max over no rows returns DBNull, which is taken as 0.
+        Dim maxObj As Object = cmd.ExecuteScalar
+        Dim maxkey As Integer = If(IsDBNull(maxObj), 0, CInt(maxObj))
         Dim Nextkey As Integer
         Nextkey = maxkey + 1
 
@@ -507,7 +508,8 @@ Partial Public Class frmPatFile
         Sql = "Select Max(locationId) From PATIENT_NATIONALITY"
         cmd.CommandText = Sql
 
-        Dim maxkey As Integer = cmd.ExecuteScalar
+        Dim maxObj As Object = cmd.ExecuteScalar
+        Dim maxkey As Integer = If(IsDBNull(maxObj), 0, CInt(maxObj))
         Dim Nextkey As Integer
         Nextkey = maxkey + 1
 
