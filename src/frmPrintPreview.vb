@@ -16,7 +16,10 @@ Public Class frmPrintPreview
 
     Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
         ' Edits imgpd's page settings, which the preview also uses.
-        psd.ShowDialog()
+        If psd.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            ppc.InvalidatePreview()
+            imgpd.Print()
+        End If
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
