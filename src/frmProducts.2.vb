@@ -71,7 +71,7 @@ Partial Public Class frmProducts
         Dim catCodes As Object
 
         State()
-        cmd.CommandText = "SELECT catId, exp_parentId,exp_code ,[exp_name] FROM Pharmacy_CATEGORY"
+        cmd.CommandText = "SELECT catId, exp_parentId,exp_code ,[exp_name] FROM Pharmacy_CATEGORY ORDER BY catId"
         Dr = cmd.ExecuteReader
 
 
