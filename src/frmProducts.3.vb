@@ -129,6 +129,15 @@ Partial Public Class frmProducts
         cmd.Parameters.AddWithValue("@Limit", txtlimit.Text)
         cmd.ExecuteNonQuery()
         cmd.Parameters.Clear()
+        Dim idw As Integer
+        Try
+            ' The identity made by the Products insert on this connection is the new
+            ' product's id, so this runs straight after that insert.
+            cmd.CommandText = "Select @@IDENTITY"
+            idw = cmd.ExecuteScalar
+        Catch ex As InvalidCastException
+            idw = 1
+        End Try
 
         If CheckBox1.Checked = True Then
             State()
@@ -151,16 +160,6 @@ Partial Public Class frmProducts
             ' The reader is closed before the next command runs on the same connection,
             ' because a connection with an open reader cannot run another command.
             If Not Dr.IsClosed Then Dr.Close()
-            Dim idw As Integer
-
-            Try
-                cmd.CommandText = "Select Max(Product_Id) from Products"
-                ' The highest Product_Id is taken as the id of the row just inserted, so this
-                ' must run straight after the Products insert.
-                idw = cmd.ExecuteScalar
-            Catch ex As InvalidCastException
-                idw = 1
-            End Try
 
             ' The charge price starts as the product's retail price.
             Sql = "insert into Treatments(treat_price,T_S_Id,Charge_Id,Product_Id,Code)values(@TreatPrice,'5', 1 ," & idw & ",'" & Code & "')"
@@ -171,9 +170,9 @@ Partial Public Class frmProducts
             cmd.Parameters.Clear()
             Dim id As Integer
             Try
-                cmd.CommandText = "Select Max(treatId) from Treatments"
-                ' The highest treatId is taken as the Treatments row inserted just above. The
-                ' Treate_Spec row depends on it.
+                cmd.CommandText = "Select @@IDENTITY"
+                ' The identity made on this connection by the Treatments insert just above is
+                ' taken. The Treate_Spec row depends on it.
                 id = cmd.ExecuteScalar
             Catch ex As InvalidCastException
                 id = 1
@@ -360,7 +359,7 @@ Partial Public Class frmProducts
 
                 State()
                 If Not Dr.IsClosed Then Dr.Close()
-                ' Edit already knows the product id, so there is no Max lookup here as there
+                ' Edit already knows the product id, so there is no id lookup here as there
                 ' is on save.
                 Dim idw As Integer = Product_Id
                 Sql = "insert into Treatments(treat_price,T_S_Id,Charge_Id,Product_Id,Code)values(@TreatPrice,'5', 1 ," & idw & ",'" & Code & "')"
@@ -372,7 +371,7 @@ Partial Public Class frmProducts
 
                 Dim id As Integer
                 Try
-                    cmd.CommandText = "Select Max(treatId) from Treatments"
+                    cmd.CommandText = "Select @@IDENTITY"
                     id = cmd.ExecuteScalar
                 Catch ex As InvalidCastException
                     id = 1
