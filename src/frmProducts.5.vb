@@ -94,6 +94,19 @@ Partial Public Class frmProducts
                     clearMe()
                     SubProduct()
                 End If
+            Else
+                Dr.Close()
+                Sql = "Delete * from Form where Form_Id = ?"
+                cmd.CommandText = Sql
+                cmd.Parameters.Clear()
+                cmd.Parameters.AddWithValue("?", GetItemData(CmbForm, -1))
+                cmd.ExecuteNonQuery()
+                cmd.Parameters.Clear()
+                MsgBox("Form Deleted Successfuly", MsgBoxStyle.Information, Clinic)
+                CmbForm.Items.Clear()
+                LoadCombo(CmbForm, "Form", "select Form_Id as code,Form_Name as name from Form", "-Select-", 0)
+                clearMe()
+                SubProduct()
             End If
         End If
 
@@ -180,6 +193,19 @@ Partial Public Class frmProducts
                         clearMe()
                         SubProduct()
                     End If
+                Else
+                    Dr.Close()
+                    Sql = "Delete from Manufacturer where Manufacturer_Id=?"
+                    cmd.CommandText = Sql
+                    cmd.Parameters.Clear()
+                    cmd.Parameters.AddWithValue("?", GetItemData(CmbManufacturer, -1))
+                    cmd.ExecuteNonQuery()
+                    cmd.Parameters.Clear()
+                    MsgBox("Manufacturer Deleted Successfuly", MsgBoxStyle.Information, Company)
+                    LoadComboAdd(CmbManufacturer, "Manufacturer", "select Manufacturer_Id as code,Manufacturer as name from Manufacturer Order by Manufacturer", "-Select-", "-Add New-", 0)
+                    LoadCombo(CmbSeManufacturer, "Manufacturer", "select Manufacturer_Id as code,Manufacturer as name from Manufacturer Order by Manufacturer", "-Select-", 0)
+                    clearMe()
+                    SubProduct()
                 End If
             End If
         End If
