@@ -60,9 +60,9 @@ Public Class frmReferral
             ' match the current filters must reset it first, as cmdPrint_Click does. The formula
             ' uses the Crystal Reports {Table.field} syntax.
             If Gs_SelectionFormula = "" Then
-                Gs_SelectionFormula = "{Referral.ref_contact_person} = '" & txtSeConPerson.Text & "'"
+                Gs_SelectionFormula = "{Referral.ref_contact_person} = '" & Replace(Trim(txtSeConPerson.Text), "'", "''") & "'"
             Else
-                Gs_SelectionFormula = Gs_SelectionFormula & " and {Referral.ref_contact_person} = '" & txtSeConPerson.Text & "'"
+                Gs_SelectionFormula = Gs_SelectionFormula & " and {Referral.ref_contact_person} = '" & Replace(Trim(txtSeConPerson.Text), "'", "''") & "'"
             End If
         End If
         If cmbSeCountry.SelectedIndex <> 0 Then
@@ -84,9 +84,9 @@ Public Class frmReferral
                 s = s & " and r.ref_name = ?"
             End If
             If Gs_SelectionFormula = "" Then
-                Gs_SelectionFormula = "{Referral.ref_name }= '" & txtSeRef.Text & "'"
+                Gs_SelectionFormula = "{Referral.ref_name }= '" & Replace(Trim(txtSeRef.Text), "'", "''") & "'"
             Else
-                Gs_SelectionFormula = Gs_SelectionFormula & " and {Referral.ref_name }= '" & txtSeRef.Text & "'"
+                Gs_SelectionFormula = Gs_SelectionFormula & " and {Referral.ref_name }= '" & Replace(Trim(txtSeRef.Text), "'", "''") & "'"
             End If
         End If
 
@@ -163,7 +163,8 @@ Public Class frmReferral
                 txtcontactmail.Text = .Rows(rowindex).Cells(13).Value.ToString
             End With
         Catch ex As Exception
-
+            reference_id = 0
+            Exit Sub
         End Try
         ' Enabling Edit and disabling Save switches the form from insert to update for the loaded
         ' row; clearMe switches it back.
@@ -723,10 +724,13 @@ Public Class frmReferral
     End Sub
 
     Private Sub txtzip_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtzip.TextChanged
-        ' Assigning Text moves the caret to the start; sending End puts it back so typing
-        ' continues at the end.
-        txtzip.Text = UCase(txtzip.Text)
-        SendKeys.Send("{End}")
+        ' Assigning Text moves the caret to the start, so its position is kept and put back
+        ' after the text is changed.
+        Dim pos As Integer = txtzip.SelectionStart
+        If txtzip.Text <> UCase(txtzip.Text) Then
+            txtzip.Text = UCase(txtzip.Text)
+            txtzip.SelectionStart = pos
+        End If
     End Sub
 
     Private Sub txtFax_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFax.TextChanged
