@@ -61,7 +61,9 @@ Public Class frmSpecialities
             End With
 
         Catch ex As Exception
-
+            deptId = 0
+            cmdEdit.Enabled = False
+            Exit Sub
         End Try
         cmdEdit.Enabled = True
         FormValidate(Me)
@@ -121,6 +123,7 @@ Public Class frmSpecialities
                 Dr = cmd.ExecuteReader
                 Call Dr.Read()
                 deptString = Dr("T_S_Id")
+                Dr.Close()
 
                 Dim token As String() = deptString.Split(","c)
                 Dim ch_token As Integer = 0
