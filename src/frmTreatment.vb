@@ -87,16 +87,28 @@ Public Class frmTreatment
                 Gs_SelectionFormula = Gs_SelectionFormula & " and {Treatments.treatId}=" & GetItemData(cmbseTreatment)
             End If
         End If
-        If cmbSeSpeciality.SelectedIndex > 0 Then
+        If CbSeService.SelectedIndex > 0 Then
             If filter = "" Then
-                filter = " where Treatments.treatId=" & GetItemData(cmbSeSpeciality)
+                filter = " where Treatments.treatId=" & GetItemData(CbSeService)
             Else
-                filter = filter & " and Treatments.treatId=" & GetItemData(cmbSeSpeciality)
+                filter = filter & " and Treatments.treatId=" & GetItemData(CbSeService)
             End If
             If Gs_SelectionFormula = "" Then
-                Gs_SelectionFormula = "{Treatments.treatId}=" & GetItemData(cmbSeSpeciality)
+                Gs_SelectionFormula = "{Treatments.treatId}=" & GetItemData(CbSeService)
             Else
-                Gs_SelectionFormula = Gs_SelectionFormula & " and {Treatments.treatId}=" & GetItemData(cmbSeSpeciality)
+                Gs_SelectionFormula = Gs_SelectionFormula & " and {Treatments.treatId}=" & GetItemData(CbSeService)
+            End If
+        End If
+        If cmbSeSpeciality.SelectedIndex > 0 Then
+            If filter = "" Then
+                filter = " where Treatments.treatId in (select Treate_Id from Treate_Spec where Spec_Id=" & GetItemData(cmbSeSpeciality) & ")"
+            Else
+                filter = filter & " and Treatments.treatId in (select Treate_Id from Treate_Spec where Spec_Id=" & GetItemData(cmbSeSpeciality) & ")"
+            End If
+            If Gs_SelectionFormula = "" Then
+                Gs_SelectionFormula = "(("","" + {Treatments.T_S_Id} + "","") like ""*," & GetItemData(cmbSeSpeciality) & ",*"")"
+            Else
+                Gs_SelectionFormula = Gs_SelectionFormula & " and (("","" + {Treatments.T_S_Id} + "","") like ""*," & GetItemData(cmbSeSpeciality) & ",*"")"
             End If
         End If
 
@@ -239,13 +251,14 @@ Public Class frmTreatment
 
     Private Sub gridTreatment_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gridTreatment.CellClick
         Dim c As Boolean = True
+        If e.RowIndex < 0 Then Exit Sub
         Try
             With gridTreatment
                 Dim row As Int16 = .CurrentCell.RowIndex
                 treatmentID = .Rows(row).Cells(0).Value.ToString
                 txtTreatment.Text = .Rows(row).Cells(1).Value.ToString
                 Dim spec = Split(.Rows(row).Cells(15).Value, ",")
-                If spec(0) = 0 Then
+                If spec(0) = "0" Then
                     c = True
                 Else
                     c = False
@@ -257,7 +270,7 @@ Public Class frmTreatment
 
                 For q As Integer = 0 To UBound(spec) Step 1
 
-                    CheckItem(clbSpiciality, True, spec(q))
+                    CheckItem(clbSpiciality, True, Val(spec(q)))
                 Next
 
                 Txtcode.Text = .Rows(row).Cells(23).Value.ToString
@@ -269,8 +282,8 @@ Public Class frmTreatment
                     Dr = cmd.ExecuteReader
                     Dr.Read()
                     If Dr.HasRows Then
-                        fileNoKind = Dr.Item("setup_menu_file_no")
-                        fileprefix = Dr.Item("setup_menu_file_prefix")
+                        fileNoKind = Dr.Item("setup_Charge_file_no")
+                        fileprefix = Dr.Item("setup_Charge_file_prefix")
                     Else
                         fileNoKind = 0
                         fileprefix = ""
@@ -293,8 +306,23 @@ Public Class frmTreatment
                         txtTreatment.Visible = False
                 End Select
                 txtPrice.Text = .Rows(row).Cells(3).Value.ToString
+                SelectCombo(cmbIns, .Rows(row).Cells(6).Value, "")
+                rbInsPrice.Checked = (Val(.Rows(row).Cells(7).Value.ToString) <> 0)
+                rbInsPercent.Checked = (Val(.Rows(row).Cells(8).Value.ToString) <> 0)
+                txtInsPrice.Text = .Rows(row).Cells(7).Value.ToString
+                txtInsPercent.Text = .Rows(row).Cells(8).Value.ToString
+                cbInsAll.Checked = (Val(.Rows(row).Cells(9).Value.ToString) = 1)
+                SelectCombo(cmbGroups, .Rows(row).Cells(10).Value, "")
+                rbGroPrice.Checked = (Val(.Rows(row).Cells(11).Value.ToString) <> 0)
+                rbGroPercent.Checked = (Val(.Rows(row).Cells(12).Value.ToString) <> 0)
+                txtGroPrice.Text = .Rows(row).Cells(11).Value.ToString
+                txtGroPercent.Text = .Rows(row).Cells(12).Value.ToString
+                cbGroupsAll.Checked = (Val(.Rows(row).Cells(13).Value.ToString) = 1)
             End With
         Catch ex As Exception
+            cmdEdit.Enabled = False
+            cmdDelete.Enabled = False
+            Exit Sub
         End Try
         If (Trim(txtInsPrice.Text) = "" Or Trim(txtInsPrice.Text) = "0") And (Trim(txtInsPercent.Text) = "" Or Trim(txtInsPercent.Text) = "0") Then
             cbInsPrice.Checked = False
@@ -634,12 +662,28 @@ Public Class frmTreatment
             cmd.CommandText = Sql
             cmd.ExecuteNonQuery()
         Next
+        Dim mainprice As Double = Trim(txtPrice.Text)
+        Dim Inspriceorg As Double = Trim(txtInsPrice.Text)
+        Dim Inspercent As Double = Trim(txtInsPercent.Text)
+        Dim Grpriceorg As Double = Trim(txtGroPrice.Text)
+        Dim Grpercent As Double = Trim(txtGroPercent.Text)
+        Dim Insp, Grp As Double
+        If Inspercent = 0 Then
+            Insp = Inspriceorg
+        Else
+            Insp = mainprice * ((100 - Inspercent) / 100)
+        End If
+        If Grpercent = 0 Then
+            Grp = Grpriceorg
+        Else
+            Grp = mainprice * ((100 - Grpercent) / 100)
+        End If
         'fill the table treatment
         Sql = "Update Treatments set treat_name = ?,treat_price = '" & Trim(txtPrice.Text) & "',"
         Sql = Sql & "inscompany = '" & cbIns & "',insPrice = '" & Trim(txtInsPrice.Text) & "',insPercent = '" & Trim(txtInsPercent.Text) & "',"
         Sql = Sql & "insAll = '" & Trim(insall) & "',gropCo = '" & cbGr & "',gropPrice = '" & Trim(txtGroPrice.Text) & "',"
         Sql = Sql & "groupPercent = '" & Trim(txtGroPercent.Text) & "',groupAll = '" & grpall & "',"
-        Sql = Sql & "T_S_Id ='" & Mid(strtreats, 1, strtreats.Length - 1) & "',Code=?,Charge_Id=" & chargeType & ",Product_Id=" & selectprod & ""
+        Sql = Sql & "T_S_Id ='" & Mid(strtreats, 1, strtreats.Length - 1) & "',Code=?,Charge_Id=" & chargeType & ",Product_Id=" & selectprod & ",Ins=" & Insp & ",Grp=" & Grp & ""
         Sql = Sql & " where treatId=" & treatmentID
         cmd.CommandText = Sql
         cmd.Parameters.Clear()
