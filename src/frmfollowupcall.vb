@@ -58,9 +58,9 @@ Public Class frmfollowupcall
         Sql = "SELECT followup_call.follow_id, IIf(PATIENT_DETAILS.[Pet_Owner_SP]=0,PATIENT_DETAILS.patient_firstname+' '+PATIENT_DETAILS.patient_lastname,PATIENT_DETAILS.patient_firstname) AS name, EMPLOYEES.emp_firstname+' '+EMPLOYEES.emp_lastname AS Employee, followup_call.follow_date, followup_call" & _
         ".follow_time, PATIENT_DETAILS.patient_mobile, PATIENT_DETAILS.patient_phone,followup_call.follow_Notes FROM (followup_call INNER JOIN PATIENT_DETAILS ON followup_call.follow_patientid = PATIENT_DETAILS.patientId) INNER JOIN EMPLOYEES ON followup_call.follow_doctorid = EMPLOYEES.empId "
 
-        ' The date literal is built from the machine's short date format, so the match depends on
-        ' the database reading that format as the intended date.
-        cmd.CommandText = Sql & " where EMPLOYEES.empId in (" & All_Doctors & ") and PATIENT_DETAILS.patient_doctor in (" & All_Doctors & ") and follow_date=#" & Dtdate.Value.ToShortDateString & "# " & filter
+        ' The date literal is written month-first with invariant separators, which is how the
+        ' database reads a # date literal.
+        cmd.CommandText = Sql & " where EMPLOYEES.empId in (" & All_Doctors & ") and PATIENT_DETAILS.patient_doctor in (" & All_Doctors & ") and follow_date=#" & Dtdate.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# " & filter
         ad.SelectCommand = cmd
         ad.Fill(ds, "followup_call")
         gridfollowup.DataSource = ds.Tables.Item("followup_call")
@@ -268,6 +268,7 @@ Public Class frmfollowupcall
     Private Sub ClearFrm()
         ApplyFormat(Dtdate)
         patientId = Nothing
+        folloid = 0
         ' Clearing the text fires TextChanged. PASESR then clears patientId and returns without
         ' showing the panel.
         TextBox1.Text = ""
@@ -314,7 +315,7 @@ Public Class frmfollowupcall
 
         Sql = "create view reminder_follow as SELECT followup_call.follow_id,IIf(PATIENT_DETAILS.[Pet_Owner_SP]=0,PATIENT_DETAILS.patient_firstname+' '+PATIENT_DETAILS.patient_lastname,PATIENT_DETAILS.patient_firstname) AS name, EMPLOYEES.emp_firstname+ ' ' + EMPLOYEES.emp_lastname as Employee, followup_call.follow_date, followup_call.follow_time,PATIENT_DETAILS.patient_mobile,PATIENT_DETAILS.patient_phone,PATIENT_DETAILS.patient_email,followup_call.follow_notes FROM (followup_call " & _
                                     " INNER JOIN PATIENT_DETAILS " & _
-                                    " ON PATIENT_DETAILS.patientId = followup_call.follow_patientid) INNER JOIN EMPLOYEES ON EMPLOYEES.empId = followup_call.follow_doctorid where follow_doctorid in (" & All_Doctors & ") and follow_date=# " & Dtdate.Value.ToShortDateString & " #"
+                                    " ON PATIENT_DETAILS.patientId = followup_call.follow_patientid) INNER JOIN EMPLOYEES ON EMPLOYEES.empId = followup_call.follow_doctorid where follow_doctorid in (" & All_Doctors & ") and follow_date=# " & Dtdate.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #"
         cmd.CommandText = Sql
         cmd.ExecuteNonQuery()
         Gs_SelectionFormula = ""
