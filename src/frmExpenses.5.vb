@@ -117,10 +117,10 @@ Partial Public Class frmExpenses
                     ' Row n is written to Emp_ExpID n + 1, so grid order must match those IDs.
                     ' Percentage is amount / total * 100, so 200 of 800 is stored as 25.
                     For n = 0 To allValues.Length - 2
-                        Sql = "Update Emp_Expenses set Partial_Expenses = " & allValues(n) & " where Emp_ExpID = " & n + 1
+                        Sql = "Update Emp_Expenses set Partial_Expenses = " & Str(allValues(n)) & " where Emp_ExpID = " & n + 1
                         cmd.CommandText = Sql
                         cmd.ExecuteNonQuery()
-                        Sql = "Update Emp_Expenses set Percentage = " & allValues(n) / txtTotal.Text * 100 & " where Emp_ExpID = " & n + 1
+                        Sql = "Update Emp_Expenses set Percentage = " & Str(allValues(n) / txtTotal.Text * 100) & " where Emp_ExpID = " & n + 1
                         cmd.CommandText = Sql
                         cmd.ExecuteNonQuery()
                     Next
@@ -178,10 +178,10 @@ Partial Public Class frmExpenses
                         End If
 
                         For n = 0 To allValues.Length - 2
-                            Sql = "Update Emp_Expenses set Partial_Expenses = " & allValues(n) & " where Emp_ExpID = " & n + 1
+                            Sql = "Update Emp_Expenses set Partial_Expenses = " & Str(allValues(n)) & " where Emp_ExpID = " & n + 1
                             cmd.CommandText = Sql
                             cmd.ExecuteNonQuery()
-                            Sql = "Update Emp_Expenses set Percentage = " & allValues(n) / txtTotal.Text * 100 & " where Emp_ExpID = " & n + 1
+                            Sql = "Update Emp_Expenses set Percentage = " & Str(allValues(n) / txtTotal.Text * 100) & " where Emp_ExpID = " & n + 1
                             cmd.CommandText = Sql
                             cmd.ExecuteNonQuery()
                         Next
@@ -237,10 +237,10 @@ Partial Public Class frmExpenses
                         End If
 
                         For n = 0 To allValues.Length - 2
-                            Sql = "Update Emp_Expenses set Partial_Expenses = " & allValues(n) & " where Emp_ExpID = " & n + 1
+                            Sql = "Update Emp_Expenses set Partial_Expenses = " & Str(allValues(n)) & " where Emp_ExpID = " & n + 1
                             cmd.CommandText = Sql
                             cmd.ExecuteNonQuery()
-                            Sql = "Update Emp_Expenses set Percentage = " & allValues(n) / txtTotal.Text * 100 & " where Emp_ExpID = " & n + 1
+                            Sql = "Update Emp_Expenses set Percentage = " & Str(allValues(n) / txtTotal.Text * 100) & " where Emp_ExpID = " & n + 1
                             cmd.CommandText = Sql
                             cmd.ExecuteNonQuery()
                         Next
@@ -292,10 +292,10 @@ Partial Public Class frmExpenses
                             Label15.Text = "  " & Math.Round((txtTotal.Text - allValues(allValues.Length() - 1)) / txtTotal.Text, 1) * 100
                         End If
                         For n = 0 To allValues.Length - 2
-                            Sql = "Update Emp_Expenses set Partial_Expenses = " & allValues(n) & " where Emp_ExpID = " & n + 1
+                            Sql = "Update Emp_Expenses set Partial_Expenses = " & Str(allValues(n)) & " where Emp_ExpID = " & n + 1
                             cmd.CommandText = Sql
                             cmd.ExecuteNonQuery()
-                            Sql = "Update Emp_Expenses set Percentage = " & allValues(n) / txtTotal.Text * 100 & " where Emp_ExpID = " & n + 1
+                            Sql = "Update Emp_Expenses set Percentage = " & Str(allValues(n) / txtTotal.Text * 100) & " where Emp_ExpID = " & n + 1
                             cmd.CommandText = Sql
                             cmd.ExecuteNonQuery()
                         Next
