@@ -327,7 +327,7 @@ Partial Public Class frmExpenses
                                                                 ' In percentage mode, expenses_amount and
                                                                 ' Expenses_Paid_Amount receive the percentages read
                                                                 ' above, not money amounts.
-                                                                Sql = "Insert into Expenses_Details (expenses_id,employee_id,expenses_amount,Expenses_Paid_Amount,date_created,date_modified) values(" & seExpId & ", " & Y(i) & "," & x(i) & "," & z(i) & ",'" & Format(dtpDate.Value, LocalFormat) & "', '" & Format(dtpDate.Value, LocalFormat) & "')"
+                                                                Sql = "Insert into Expenses_Details (expenses_id,employee_id,expenses_amount,Expenses_Paid_Amount,date_created,date_modified) values(" & seExpId & ", " & Y(i) & "," & Str(x(i)) & "," & Str(z(i)) & ",'" & Format(dtpDate.Value, LocalFormat) & "', '" & Format(dtpDate.Value, LocalFormat) & "')"
                                                                 cmd.CommandText = Sql
                                                                 cmd.ExecuteNonQuery()
                                                             Next
