@@ -113,14 +113,14 @@ Partial Public Class frmExpenses
                 dropEmp()
                 For j = 0 To allValues.Length - 1
                     If expStatus = 0 Then
-                        Sql = "Update Emp_Expenses set Partial_Expenses = " & allValues(j) & ",Partial_Paid=" & allPaid(j) & " where Emp_ID  = " & empIds(j)
+                        Sql = "Update Emp_Expenses set Partial_Expenses = " & Str(allValues(j)) & ",Partial_Paid=" & Str(allPaid(j)) & " where Emp_ID  = " & empIds(j)
                         cmd.CommandText = Sql
                         cmd.ExecuteNonQuery()
                     Else
-                        Sql = "Update Emp_Expenses set Partial_Expenses = " & allValues(j) & ",Partial_Paid=" & allPaid(j) & " where Emp_ID  = " & empIds(j)
+                        Sql = "Update Emp_Expenses set Partial_Expenses = " & Str(allValues(j)) & ",Partial_Paid=" & Str(allPaid(j)) & " where Emp_ID  = " & empIds(j)
                         cmd.CommandText = Sql
                         cmd.ExecuteNonQuery()
-                        Sql = "Update Emp_Expenses set Percentage = " & Pall(j) & ",Percentage_Paid=" & PallPaid(j) & " where Emp_ID  = " & empIds(j)
+                        Sql = "Update Emp_Expenses set Percentage = " & Str(Pall(j)) & ",Percentage_Paid=" & Str(PallPaid(j)) & " where Emp_ID  = " & empIds(j)
                         cmd.CommandText = Sql
                         cmd.ExecuteNonQuery()
                     End If
