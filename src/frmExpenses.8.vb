@@ -233,7 +233,7 @@ Handles cmdGraph.Click
                         tot = cmd.ExecuteScalar()
                         If Not Dr.IsClosed Then Dr.Close()
                         monrec.Add(tot)
-                        Sql = "Update Exp_Month set TotalExp = " & tot & " where MonthId = " & montfrom
+                        Sql = "Update Exp_Month set TotalExp = " & Str(tot) & " where MonthId = " & montfrom
                         cmd.CommandText = Sql
                         cmd.ExecuteNonQuery()
                         montfrom += 1
@@ -400,7 +400,7 @@ Handles Button2.Click
                 For j As Integer = 0 To MonamentIdArr.Count - 1
                     ' Single quotes in category names are doubled so the SQL string literal stays
                     ' intact.
-                    Sql = "insert into exp_cat_M(exp_cat_catid,exp_cat_category,exp_cat_Total,exp_cat_month_id) Values(" & CInt(IdArrayCat(j)) & ",'" & Replace(CStr(Catrec(j)), "'", "''") & "'," & CDbl(TotArrayCat(j)) & "," & CInt(MonamentIdArr(j)) & ")"
+                    Sql = "insert into exp_cat_M(exp_cat_catid,exp_cat_category,exp_cat_Total,exp_cat_month_id) Values(" & CInt(IdArrayCat(j)) & ",'" & Replace(CStr(Catrec(j)), "'", "''") & "'," & Str(CDbl(TotArrayCat(j))) & "," & CInt(MonamentIdArr(j)) & ")"
                     cmd.CommandText = Sql
                     cmd.ExecuteNonQuery()
                 Next
