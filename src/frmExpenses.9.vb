@@ -109,7 +109,7 @@ Partial Public Class frmExpenses
         For z As Integer = 0 To Value.Count - 1
             ' Months(z) and Value(z) are paired by index, and Year_ID receives the starting year
             ' X.
-            Sql = "Insert into ExpYear(Year_ID,TotalPrice) Values(" & Months(z) & " , " & Value(z) & ")"
+            Sql = "Insert into ExpYear(Year_ID,TotalPrice) Values(" & Months(z) & " , " & Str(Value(z)) & ")"
             cmd.CommandText = Sql
             cmd.ExecuteNonQuery()
         Next
@@ -210,16 +210,16 @@ Partial Public Class frmExpenses
             ' are written as well.
             If expStatus = 0 Then
                 State()
-                Sql = "Update Emp_Expenses set Partial_Expenses = " & allValues(Z) & ",Partial_Paid=" & allPaid(Z) & " where Emp_ExpID  = " & Z + 1
+                Sql = "Update Emp_Expenses set Partial_Expenses = " & Str(allValues(Z)) & ",Partial_Paid=" & Str(allPaid(Z)) & " where Emp_ExpID  = " & Z + 1
                 cmd.CommandText = Sql
                 cmd.ExecuteNonQuery()
             Else
                 State()
-                Sql = "Update Emp_Expenses set Partial_Expenses = " & allValues(Z) & ",Partial_Paid=" & allPaid(Z) & " where Emp_ExpID  = " & Z + 1
+                Sql = "Update Emp_Expenses set Partial_Expenses = " & Str(allValues(Z)) & ",Partial_Paid=" & Str(allPaid(Z)) & " where Emp_ExpID  = " & Z + 1
                 cmd.CommandText = Sql
                 cmd.ExecuteNonQuery()
                 ' Percentage is this value's share of txtTotal, so 250 of 1000 gives 25.
-                Sql = "Update Emp_Expenses set Percentage = " & allValues(Z) / CDbl(txtTotal.Text) * 100 & ",Percentage_Paid= " & allPaid(Z) & " where Emp_ExpID  = " & Z + 1
+                Sql = "Update Emp_Expenses set Percentage = " & Str(allValues(Z) / CDbl(txtTotal.Text) * 100) & ",Percentage_Paid= " & Str(allPaid(Z)) & " where Emp_ExpID  = " & Z + 1
                 cmd.CommandText = Sql
                 cmd.ExecuteNonQuery()
             End If
