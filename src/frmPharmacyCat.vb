@@ -161,7 +161,7 @@ Public Class frmPharmacyCat
                         newParentId = nodesID(m)
                         Dim ParentNodeId As Integer = nodesParentID(m)
                         'first we select the category from our category string that do in button click event
-                        Sql = "Select CatId from Pharmacy_CATEGORY where Exp_Code like '" & ParentCode & "%'"
+                        Sql = "Select CatId from Pharmacy_CATEGORY where Exp_Code = '" & ParentCode & "' or Exp_Code like '" & ParentCode & " %'"
                         cmd.CommandText = Sql
                         Dr = cmd.ExecuteReader
                         Dim strcatiD As New ArrayList
@@ -347,7 +347,7 @@ Public Class frmPharmacyCat
                     Sql = "Update Pharmacy_CATEGORY set Exp_Code = '" & allBrothersCode(ii) & "' where CatId =  " & ChangeBrothersId(ii)
                     cmd.CommandText = Sql
                     cmd.ExecuteNonQuery()
-                    Sql = "Select CatId,Exp_Code from  Pharmacy_CATEGORY where Exp_Code like '" & ChangeBrothersCode(ii) & "%' "
+                    Sql = "Select CatId,Exp_Code from  Pharmacy_CATEGORY where Exp_Code like '" & ChangeBrothersCode(ii) & " %' "
                     cmd.CommandText = Sql
                     Dr = cmd.ExecuteReader()
                     Dim ArrListExCode As New ArrayList
@@ -420,7 +420,8 @@ Public Class frmPharmacyCat
         Dr.Close()
     End Sub
     ''' <summary>
-    ''' Removes the category rows by code prefix. When the table is empty it shows a prompt instead.
+    ''' Removes the category row coded desiredNodeCode and every row beneath it. When the table is
+    ''' empty it shows a prompt instead.
     ''' newParentId is not read.
     ''' </summary>
     Private Sub DeleteAllChild(ByVal desiredNodeCode As String, ByVal newParentId As Integer)
@@ -430,7 +431,7 @@ Public Class frmPharmacyCat
         If Dr.HasRows Then
             ' The reader must be closed before the same command runs the delete.
             Dr.Close()
-            Sql = "delete * from Pharmacy_CATEGORY where Exp_Code like '" & desiredNodeCode & "%'"
+            Sql = "delete * from Pharmacy_CATEGORY where Exp_Code = '" & desiredNodeCode & "' or Exp_Code like '" & desiredNodeCode & " %'"
             cmd.CommandText = Sql
             cmd.ExecuteNonQuery()
         Else
