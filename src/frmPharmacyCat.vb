@@ -93,8 +93,8 @@ Public Class frmPharmacyCat
     End Function
     ''' <summary>
     ''' Handles both add (OperationType 1) and delete (OperationType 2) for the selected node, found
-    ''' by its path code. Null and out-of-range errors anywhere inside end the method quietly with
-    ''' no message.
+    ''' by its path code. A null error is passed on to the caller, which asks for a category; an
+    ''' out-of-range error shows that message here.
     ''' </summary>
     Private Sub getCode_ParentNodes(ByVal ParentOne As Boolean, ByVal ChildNode As TreeNode)
         Try
@@ -104,7 +104,7 @@ Public Class frmPharmacyCat
             Dim ParentCode As String = ""
             Dim stoploop As Boolean = False
             ' Walks UnodesCode until the selected node's path code is found. If no entry matches,
-            ' m passes the end and the IndexOutOfRangeException ends the method.
+            ' m passes the end and the IndexOutOfRangeException shows the select-first message.
             Do While stoploop = False
                 ParentCode = UnodesCode(m)
                 If ParentCode.Equals(allParentCode) Then
@@ -261,8 +261,9 @@ Public Class frmPharmacyCat
                 m = m + 1
             Loop
         Catch ex As NullReferenceException
-
+            Throw
         Catch ex1 As IndexOutOfRangeException
+            MsgBox("You Should Select Category First To add or delete or edit it..", MsgBoxStyle.Information, Clinic)
         End Try
     End Sub
 
@@ -679,8 +680,8 @@ Public Class frmPharmacyCat
                 Me.cmdSave.Visible = False
                 txtName1.ReadOnly = False
                 ' After a normal add the handler ends here. The code after End Try runs only when
-                ' getCode_ParentNodes throws something other than the two exceptions it handles
-                ' itself.
+                ' getCode_ParentNodes throws something other than a NullReferenceException or the
+                ' IndexOutOfRangeException it handles itself.
                 Exit Sub
             End If
         Catch ex As NullReferenceException
