@@ -136,4 +136,57 @@ Public Class ExpensesTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CategoryDeleteKeepsSiblingsWhoseCodesBeginWithItsCode()
+        ' Twelve top categories are coded 0|0 to 0|11; C10 has an expense.
+        Dim db = TestDb.UseCopy()
+        For i = 0 To 11
+            Sql(db, "insert into Cat_Test(Exp_Code,Exp_Name,Exp_ParentId,Exp_status) values(?,?,0,1)", "0|" & i, "C" & i)
+        Next
+        Sql(db, "insert into expenses(exp_category,exp_details) values((select CatId from Cat_Test where Exp_Name = 'C10'),'Toner')")
+        TestDb.LogIn()
+        MyProject.Forms.Main.ExpencesCategoryToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmExpensesCat
+        Try
+            GetType(TreeView).GetMethod("OnNodeMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance) _
+                .Invoke(f.tvExpenses, New Object() {New TreeNodeMouseClickEventArgs(f.tvExpenses.Nodes(1), MouseButtons.Left, 1, 0, 0)})
+            TestDb.Answered(Sub() f.cmdDelete.PerformClick(), DialogResult.OK)
+
+            ' Only C1 goes; C10 and C11 move up to 0|9 and 0|10 and C10 keeps its expense.
+            Assert.Equal(0L, CLng(Sql(db, "select count(*) from Cat_Test where Exp_Name = 'C1'")))
+            Assert.Equal(11L, CLng(Sql(db, "select count(*) from Cat_Test")))
+            Assert.Equal("0|9", CStr(Sql(db, "select Exp_Code from Cat_Test where Exp_Name = 'C10'")))
+            Assert.Equal(1L, CLng(Sql(db, "select count(*) from expenses")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CategoryGraphHoldsOnlyTheChosenMonths()
+        Dim db = TestDb.UseCopy()
+        Dim y = Date.Today.Year
+        Sql(db, "insert into Cat_Test(Exp_Code,Exp_Name,Exp_ParentId,Exp_status) values('0|0','Rent',0,1)")
+        Sql(db, "insert into expenses(exp_category,exp_quantity,exp_price,exp_date_modified) values(1,1,300,?)", y & "-10-05 00:00:00")
+        Sql(db, "insert into expenses(exp_category,exp_quantity,exp_price,exp_date_modified) values(1,1,500,?)", y & "-11-05 00:00:00")
+        TestDb.LogIn()
+        DordaNix.MoSch.Access_Expenses = True
+        MyProject.Forms.Main.ExpensesToolStripMenuItem1.PerformClick()
+        Dim f = MyProject.Forms.frmExpenses
+        Try
+            ' September to October: the November expense lies after the range.
+            f.cmbYear.Text = CStr(y)
+            f.cmbMonth.SelectedIndex = 8
+            f.cmbMonthTo.SelectedIndex = 9
+            TestDb.Click(f.Button2)
+
+            Assert.Equal(1L, CLng(Sql(db, "select count(*) from exp_cat_M")))
+            Assert.Equal(10L, CLng(Sql(db, "select exp_cat_month_id from exp_cat_M")))
+            Assert.Equal(300.0, CDbl(Sql(db, "select exp_cat_Total from exp_cat_M")))
+        Finally
+            MyProject.Forms.frmReport.Close()
+            f.Close()
+        End Try
+    End Sub
+
 End Class
