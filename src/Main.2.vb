@@ -111,7 +111,7 @@ Partial Public Class Main
 
             State()
             If Dr.IsClosed = False Then Dr.Close()
-            cmd.CommandText = "SELECT followup_call.follow_id,PATIENT_DETAILS.patient_firstname +' ' + PATIENT_DETAILS.patient_mi +' ' + PATIENT_DETAILS.patient_lastname as name, EMPLOYEES.emp_firstname+ ' ' + EMPLOYEES.emp_lastname as provider, followup_call.follow_date, followup_call.follow_time,PATIENT_DETAILS.patient_mobile,PATIENT_DETAILS.patient_phone,PATIENT_DETAILS.patient_email,followup_call.follow_notes FROM (followup_call  INNER JOIN PATIENT_DETAILS  ON PATIENT_DETAILS.patientId = followup_call.follow_patientid) INNER JOIN EMPLOYEES ON EMPLOYEES.empId = followup_call.follow_doctorid where follow_doctorid in (" & All_Doctors & ") and follow_date=# " & Date.Today & " #"
+            cmd.CommandText = "SELECT followup_call.follow_id,PATIENT_DETAILS.patient_firstname +' ' + PATIENT_DETAILS.patient_mi +' ' + PATIENT_DETAILS.patient_lastname as name, EMPLOYEES.emp_firstname+ ' ' + EMPLOYEES.emp_lastname as provider, followup_call.follow_date, followup_call.follow_time,PATIENT_DETAILS.patient_mobile,PATIENT_DETAILS.patient_phone,PATIENT_DETAILS.patient_email,followup_call.follow_notes FROM (followup_call  INNER JOIN PATIENT_DETAILS  ON PATIENT_DETAILS.patientId = followup_call.follow_patientid) INNER JOIN EMPLOYEES ON EMPLOYEES.empId = followup_call.follow_doctorid where follow_doctorid in (" & All_Doctors & ") and follow_date=# " & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #"
             Dr = cmd.ExecuteReader
             If Dr.Read Then
                 PopTitle = PopTitle & " Follow Up Calls " & vbCrLf
@@ -132,7 +132,7 @@ Partial Public Class Main
 
             If Dr.IsClosed = False Then Dr.Close()
 
-            cmd.CommandText = "select ev_name,ev_alarm_date,ev_alarm_time,ev_notes from events where ev_alarm_date= #" & Date.Today & "# and empId in (" & All_Doctors & ")"
+            cmd.CommandText = "select ev_name,ev_alarm_date,ev_alarm_time,ev_notes from events where ev_alarm_date= #" & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and empId in (" & All_Doctors & ")"
 
             Dr = cmd.ExecuteReader
             If Dr.Read Then
