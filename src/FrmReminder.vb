@@ -259,9 +259,9 @@ Public Class FrmReminder
             ' Bound grids keep their own DataTable objects. Clearing stops the next Fill from
             ' appending to an existing table of the same name.
             ds.Tables.Clear()
-            ' The date literal uses Date.Today's string form, so it relies on the current date
-            ' format being one the database reads inside #...#.
-            cmd.CommandText = "SELECT followup_call.follow_id,IIf(PATIENT_DETAILS.[Pet_Owner_SP]=0,PATIENT_DETAILS.patient_firstname+' '+PATIENT_DETAILS.patient_lastname,PATIENT_DETAILS.patient_firstname) AS name, EMPLOYEES.emp_firstname+ ' ' + EMPLOYEES.emp_lastname as Employee, followup_call.follow_date, followup_call.follow_time,PATIENT_DETAILS.patient_mobile,PATIENT_DETAILS.patient_phone,PATIENT_DETAILS.patient_email,followup_call.follow_notes FROM (followup_call  INNER JOIN PATIENT_DETAILS  ON PATIENT_DETAILS.patientId = followup_call.follow_patientid) INNER JOIN EMPLOYEES ON EMPLOYEES.empId = followup_call.follow_doctorid where follow_doctorid in (" & allEmp & ") and follow_date=# " & Date.Today & " #"
+            ' The date literal is written month-first with invariant separators, which is how the
+            ' database reads a # date literal.
+            cmd.CommandText = "SELECT followup_call.follow_id,IIf(PATIENT_DETAILS.[Pet_Owner_SP]=0,PATIENT_DETAILS.patient_firstname+' '+PATIENT_DETAILS.patient_lastname,PATIENT_DETAILS.patient_firstname) AS name, EMPLOYEES.emp_firstname+ ' ' + EMPLOYEES.emp_lastname as Employee, followup_call.follow_date, followup_call.follow_time,PATIENT_DETAILS.patient_mobile,PATIENT_DETAILS.patient_phone,PATIENT_DETAILS.patient_email,followup_call.follow_notes FROM (followup_call  INNER JOIN PATIENT_DETAILS  ON PATIENT_DETAILS.patientId = followup_call.follow_patientid) INNER JOIN EMPLOYEES ON EMPLOYEES.empId = followup_call.follow_doctorid where follow_doctorid in (" & allEmp & ") and follow_date=# " & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #"
             ad.SelectCommand = cmd
             ad.Fill(ds, "followup_call")
             GRDFollow.DataSource = ds.Tables("followup_call")
@@ -298,14 +298,14 @@ Public Class FrmReminder
             ' Options 1 to 4 match the Daily, Monthly, Weekly and Every Year radio buttons,
             ' compared on day, day of month, weekday and day plus month. Option 5 matches the
             ' exact alarm date only.
-            Sql = "select ev_name,ev_alarm_date,ev_alarm_time,ev_notes from events where (ev_alarm_option=5 and ev_alarm_date= # " & Date.Today & " #) or "
-            Sql = Sql & "(ev_alarm_option=1 and ev_alarm_date<= # " & Date.Today & "#) or"
-            Sql = Sql & " (ev_alarm_option=2 and day(ev_alarm_date)= day(# " & Date.Today & "#) )or "
-            Sql = Sql & " (ev_alarm_option=3 and DatePart('w', ev_alarm_date)=DatePart('w',(# " & Date.Today & " #)))or"
+            Sql = "select ev_name,ev_alarm_date,ev_alarm_time,ev_notes from events where (ev_alarm_option=5 and ev_alarm_date= # " & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #) or "
+            Sql = Sql & "(ev_alarm_option=1 and ev_alarm_date<= # " & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#) or"
+            Sql = Sql & " (ev_alarm_option=2 and day(ev_alarm_date)= day(# " & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#) )or "
+            Sql = Sql & " (ev_alarm_option=3 and DatePart('w', ev_alarm_date)=DatePart('w',(# " & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #)))or"
             ' In SQL, AND binds tighter than OR, so the trailing empId and day conditions apply
             ' only to the option 4 branch, not to the whole filter.
-            Sql = Sql & " (ev_alarm_option=4 and year(ev_alarm_date)<= year(# " & Date.Today & "  #) and day(ev_alarm_date)=day(# " & Date.Today & " #) and month(ev_alarm_date)=month(# " & Date.Today & " #)) and "
-            Sql = Sql & " empId in (1,4,3,2,9,10,0) and day(ev_alarm_date)=day( # " & Date.Today & "#)"
+            Sql = Sql & " (ev_alarm_option=4 and year(ev_alarm_date)<= year(# " & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "  #) and day(ev_alarm_date)=day(# " & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #) and month(ev_alarm_date)=month(# " & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #)) and "
+            Sql = Sql & " empId in (1,4,3,2,9,10,0) and day(ev_alarm_date)=day( # " & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#)"
 
             ' ad.SelectCommand is still cmd from the earlier fills, so changing CommandText here
             ' changes what Fill runs.
@@ -471,7 +471,7 @@ Public Class FrmReminder
 
         End Try
         State()
-        Sql = "create view reminder_follow as SELECT followup_call.follow_id,PATIENT_DETAILS.patient_firstname +' ' + PATIENT_DETAILS.patient_mi +' ' + PATIENT_DETAILS.patient_lastname as name, EMPLOYEES.emp_firstname+ ' ' + EMPLOYEES.emp_lastname as Employee, followup_call.follow_date, followup_call.follow_time,PATIENT_DETAILS.patient_mobile,PATIENT_DETAILS.patient_phone,PATIENT_DETAILS.patient_email,followup_call.follow_notes FROM (followup_call  INNER JOIN PATIENT_DETAILS  ON PATIENT_DETAILS.patientId = followup_call.follow_patientid) INNER JOIN EMPLOYEES ON EMPLOYEES.empId = followup_call.follow_doctorid where follow_doctorid in (" & allEmp & ") and follow_date=# " & Date.Today & " #"
+        Sql = "create view reminder_follow as SELECT followup_call.follow_id,PATIENT_DETAILS.patient_firstname +' ' + PATIENT_DETAILS.patient_mi +' ' + PATIENT_DETAILS.patient_lastname as name, EMPLOYEES.emp_firstname+ ' ' + EMPLOYEES.emp_lastname as Employee, followup_call.follow_date, followup_call.follow_time,PATIENT_DETAILS.patient_mobile,PATIENT_DETAILS.patient_phone,PATIENT_DETAILS.patient_email,followup_call.follow_notes FROM (followup_call  INNER JOIN PATIENT_DETAILS  ON PATIENT_DETAILS.patientId = followup_call.follow_patientid) INNER JOIN EMPLOYEES ON EMPLOYEES.empId = followup_call.follow_doctorid where follow_doctorid in (" & allEmp & ") and follow_date=# " & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #"
         cmd.CommandText = Sql
         cmd.ExecuteNonQuery()
         ' The report reads the filtered view, so no extra selection formula is needed.
