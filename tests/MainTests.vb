@@ -44,6 +44,22 @@ Public Class MainTests
     End Sub
 
     <Fact>
+    Public Sub Each_menu_shortcut_key_runs_one_item_only()
+        Dim main = MyProject.Forms.Main
+        Dim used As New List(Of Keys)
+        Dim walk As Action(Of ToolStripItemCollection) = Nothing
+        walk = Sub(items)
+                   For Each item In items.OfType(Of ToolStripMenuItem)()
+                       If item.ShortcutKeys <> Keys.None Then used.Add(item.ShortcutKeys)
+                       walk(item.DropDownItems)
+                   Next
+               End Sub
+        walk(main.MenuStrip.Items)
+        walk(main.ContextMenuStrip1.Items)
+        Assert.Empty(used.GroupBy(Function(k) k).Where(Function(g) g.Count() > 1).Select(Function(g) g.Key.ToString()))
+    End Sub
+
+    <Fact>
     Public Sub Windows_menu_tiles_the_open_windows_and_Close_All_closes_them()
         Dim main = LoggedInMain()
         Try

@@ -38,6 +38,27 @@ Public Class MastersTests
     End Sub
 
     <Fact>
+    Public Sub CompanyData_SavesAFractionalTaxTypedWithADecimalComma()
+        Dim db = TestDb.UseCopy()
+        TestDb.LogIn()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        MyProject.Forms.Main.ClinicDataToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmClinicData
+        Try
+            f.txtPhone.Text = "555-1234"
+            f.txtCountry.Text = "Ireland"
+            f.txtCity.Text = "Dublin"
+            f.Tax10.Text = "7,5"
+            TestDb.Answered(Sub() f.cmdSave.PerformClick(), DialogResult.OK)
+            Assert.Equal(7.5, CDbl(Sql(db, "select Setup_Tax1 from setup")))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EmployeesHolidays_EditAfterAnotherRowKeepsOnlyItsOwnEmployees()
         Dim db = TestDb.UseCopy()
         Sql(db, "insert into EMPLOYEES(empId,emp_title,emp_firstname,emp_lastname,emp_designation,emp_dayoff) values(2,1,'Mary','Byrne',1,'')")
