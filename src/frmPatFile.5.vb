@@ -140,10 +140,11 @@ Partial Public Class frmPatFile
     End Sub
 
     Private Sub txtZip_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtZip.TextChanged
-        ' Setting Text moves the caret to the start, so End is sent to put it back after the
+        ' Setting Text moves the caret to the start, so its position is restored after the
         ' uppercased text.
+        Dim pos As Integer = txtZip.SelectionStart
         txtZip.Text = UCase(txtZip.Text)
-        SendKeys.Send("{End}")
+        txtZip.SelectionStart = pos
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
