@@ -564,12 +564,13 @@ Public Class frmClinicData
     End Sub
 
     ''' <summary>
-    ''' Setting Text moves the caret to the start, so End puts it back for further typing. The
+    ''' Setting Text moves the caret to the start, so its position is put back for typing. The
     ''' second assignment leaves the text unchanged, so it raises no further TextChanged.
     ''' </summary>
     Private Sub txtPostal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPostal.TextChanged
+        Dim pos As Integer = txtPostal.SelectionStart
         txtPostal.Text = UCase(txtPostal.Text)
-        SendKeys.Send("{End}")
+        txtPostal.SelectionStart = pos
     End Sub
 
     Private Sub cmdAddCurr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
