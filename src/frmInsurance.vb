@@ -374,10 +374,11 @@ Public Class frmInsurance
         IsNumber(txtFax)
     End Sub
     Private Sub txtzip_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtzip.TextChanged
-        ' Assigning Text moves the caret to the start, so End is sent to put it back at the end.
+        ' Assigning Text moves the caret to the start, so its position is put back afterwards.
         ' The TextChanged raised by the assignment finds the text already upper case.
+        Dim pos As Integer = txtzip.SelectionStart
         txtzip.Text = UCase(txtzip.Text)
-        Windows.Forms.SendKeys.Send("{End}")
+        txtzip.SelectionStart = pos
     End Sub
     Private Sub cmdprint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdprint.Click
         ' Report type and an empty selection formula are set before frmReport is shown.
