@@ -796,11 +796,11 @@ Public Class frmSupplier
     End Sub
 
     Private Sub txtzip_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtzip.TextChanged
-        ' Assigning Text moves the caret to the start of the box. The End key sent next puts it
-        ' back after the last character so typing continues at the end. SendKeys goes to whichever
-        ' window has focus.
+        ' Assigning Text moves the caret to the start of the box, so its position is put back
+        ' afterwards and typing continues where it was.
+        Dim pos As Integer = txtzip.SelectionStart
         txtzip.Text = UCase(txtzip.Text)
-        SendKeys.Send("{End}")
+        txtzip.SelectionStart = pos
     End Sub
 
     ''' <summary>
