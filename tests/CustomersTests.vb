@@ -82,4 +82,41 @@ Public Class CustomersTests
             f.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Deleting_a_customer_also_deletes_the_customers_invoices()
+        Dim db = TestDb.UseCopy()
+        Dim pat = CInt(Sql(db, "insert into PATIENT_DETAILS (patient_regno, Pet_Owner_SP, patient_firstname, patient_lastname, patient_doctor, patient_status, patient_disease, patient_entrydate) " &
+            "values ('00001', 0, 'Hanna', 'Berg', 1, 1, '1', '2026-12-01 00:00:00'); select last_insert_rowid()"))
+        Sql(db, "insert into invoices (inv_number, inv_patientid, inv_doctorid, inv_date) values ('00001', ?, 1, '2026-12-01 00:00:00')", pat)
+        TestDb.LogIn()
+        MyProject.Forms.Main.PatientFileToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmPatFile
+        Try
+            ClickCell(f.gridPatient, 0)
+            Assert.Equal(2, TestDb.Answered(Sub() f.cmdDelete.PerformClick()))
+            Assert.Equal(0L, Sql(db, "select count(*) from invoices"))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Patient_Prescription_Clear_after_searching_by_a_customer_empties_the_search()
+        Dim db = TestDb.UseCopy()
+        Sql(db, "insert into PATIENT_DETAILS (patient_regno, Pet_Owner_SP, patient_title, patient_firstname, patient_lastname, patient_mobile, patient_doctor, patient_status) " &
+            "values ('00001', 0, 3, 'Nora', 'Vance', '5550102', 1, 1)")
+        TestDb.LogIn()
+        MyProject.Forms.Main.PatientPrescriptionToolStripMenuItem.PerformClick()
+        Dim p = MyProject.Forms.PatientPrescription
+        Try
+            p.txtsepat.Text = "Van"
+            ClickCell(p.gridsepat, 0)
+            p.cmdSearch.PerformClick()
+            p.cmdClear.PerformClick()
+            Assert.Equal("", p.txtsepat.Text)
+        Finally
+            p.Close()
+        End Try
+    End Sub
 End Class

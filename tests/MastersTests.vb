@@ -124,4 +124,23 @@ Public Class MastersTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Providers_AnEntryWithAMissingTypeIsNotEditedWithThePreviousEntrysTypeAndCountry()
+        Dim db = TestDb.UseCopy()
+        Sql(db, "insert into groubs(groub_categ,groub_name,group_country) values(1,'Acme',3)")
+        Sql(db, "insert into groubs(groub_categ,groub_name,group_country) values(99,'Orphan',NULL)")
+        TestDb.LogIn()
+        MyProject.Forms.Main.InsurancesPriceToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmGroups
+        Try
+            ClickCell(f.gridGroups, 0)
+            ClickCell(f.gridGroups, 1)
+            Assert.Equal({"Orphan", "-- Select --", "-- Select --"}, {f.txtname.Text, f.cmbType.Text, f.cmbcountry.Text})
+            TestDb.Answered(Sub() f.cmdEdit.PerformClick(), DialogResult.OK)
+            Assert.Equal(99L, CLng(Sql(db, "select groub_categ from groubs where groub_name = 'Orphan'")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
 End Class
