@@ -216,6 +216,45 @@ Public Class FormsTests
     End Sub
 
     <Fact>
+    Public Sub AccessRights_NewLoginGetsNoRightItsTreeLeavesUnchecked()
+        LogIn()
+        Scalar("insert into EMPLOYEES(empId,emp_title,emp_firstname,emp_lastname,emp_designation,emp_dayoff) values(2,1,'Mary','Byrne',1,'')")
+        MyProject.Forms.Main.AccessRightsToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmAccessRights
+        Try
+            Answering(Sub() SelectCombo(f.cmbName, 2, ""))
+            f.txtLoginName.Text = "mary"
+            f.txtPassword.Text = "pw"
+            f.txtConfirmPassword.Text = "pw"
+            f.tvAccess.Nodes(0).Nodes(0).Checked = True
+            f.tvAccess.Nodes(1).Nodes(0).Checked = True
+            f.clbDoctors.SetItemChecked(0, True)
+            Answering(Sub() f.cmdSave.PerformClick())
+            ' Insurance, Groups, Genetics, Medical and Prescription have no box of their own: the
+            ' logged-in admin's rights are not handed on.
+            Assert.Equal(1L, CLng(Scalar("select count(*) from Rights where emp_login='mary' and emp_clinicdata=1 and emp_patFile=1 and emp_insurance=0 and emp_Groups=0 and emp_Genitic=0 and emp_patMedical=0 and emp_pre=0")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AccessRights_EditRefusesALoginNameAnotherLoginHas()
+        LogIn()
+        Scalar("insert into Rights(empId,emp_login,emp_password,All_Doctors,emp_Search,emp_delete,emp_All) select empId,'clerk',emp_password,All_Doctors,0,0,0 from Rights where rightsId=1")
+        MyProject.Forms.Main.AccessRightsToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmAccessRights
+        Try
+            Answering(Sub() ClickCell(f.gridEmployee, DataRows(f.gridEmployee).FindIndex(Function(r) CStr(r.Cells(2).Value) = "clerk")))
+            f.txtLoginName.Text = "admin"
+            Assert.Contains("The Login Name already exists!", Answering(Sub() f.cmdEdit.PerformClick()))
+            Assert.Equal(1L, CLng(Scalar("select count(*) from Rights where emp_login='admin'")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Products_AddNewSupplierOpensTheSupplierScreen()
         LogIn()
         Scalar("insert into Suppliers(sup_name,sup_country) values('Acme',1)")
