@@ -130,6 +130,10 @@ Namespace Global.System.Data.OleDb
                         j += 1
                     End While
                     flat.Add(New Tok(TokType.Word, sql.Substring(i, j - i)))
+                ElseIf String.Compare(sql, i, "@@IDENTITY", 0, 10, StringComparison.OrdinalIgnoreCase) = 0 Then
+                    ' Jet's @@IDENTITY: the counter value this connection inserted last.
+                    j = i + 10
+                    flat.Add(New Tok(TokType.Word, "last_insert_rowid()"))
                 ElseIf ch = "?"c OrElse ch = "@"c Then
                     ' ? and @name alike are bound by position.
                     If ch = "@"c Then
