@@ -59,10 +59,9 @@ Partial Public Class frmDoctorStuff
                 cmd.ExecuteNonQuery()
             Next
             Dim arr2 As New ArrayList
-            ' The # delimiters are Access date-literal syntax. The text comes from the machine's
-            ' short date format, so only appointments dated today or later are counted for the
-            ' prompt.
-            Sql = "Select * from Appointments where app_doctor = " & empID & " and app_date_modified >=#" & Date.Today.ToShortDateString & "#"
+            ' The # delimiters are Access date-literal syntax, read month first. Only appointments
+            ' dated today or later are counted for the prompt.
+            Sql = "Select * from Appointments where app_doctor = " & empID & " and app_date_modified >=#" & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
             cmd.CommandText = Sql
             Dr = cmd.ExecuteReader
             If Dr.HasRows Then
