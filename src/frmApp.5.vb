@@ -204,7 +204,7 @@ Partial Public Class frmApp
 
         ' Only the seven days from Dates(0) to Dates(6) are loaded, for DocID alone, ordered by
         ' start time.
-        Dim Sql As String = "SELECT appointments.app_time, IIf(PATIENT_DETAILS.[Pet_Owner_SP]=0,PATIENT_DETAILS.patient_firstname+' '+PATIENT_DETAILS.patient_lastname,PATIENT_DETAILS.patient_firstname) AS FullName, appointments.appId, appointments.app_time_from, appointments.app_time_to, appointments.app_status, appointments.app_doctor, appointments.app_date_modified, App_Status.Status, EMPLOYEES.emp_firstname + ' ' +  EMPLOYEES.emp_lastname as Doctor ,PATIENT_DETAILS.patientId, PATIENT_DETAILS.patient_status, PATIENT_DETAILS.patient_mobile,appointments.Notes,App_Status.Color FROM ((appointments INNER JOIN PATIENT_DETAILS ON appointments.app_patientId = PATIENT_DETAILS.patientId) INNER JOIN App_Status ON appointments.app_status = App_Status.StatusId) INNER JOIN EMPLOYEES ON appointments.app_doctor = EMPLOYEES.empId where app_date_modified between #" & Dates(0).ToShortDateString & "# and #" & Dates(6).ToShortDateString & "# and appointments.app_doctor in (" & All_Doctors & ") and appointments.app_doctor =" & DocID
+        Dim Sql As String = "SELECT appointments.app_time, IIf(PATIENT_DETAILS.[Pet_Owner_SP]=0,PATIENT_DETAILS.patient_firstname+' '+PATIENT_DETAILS.patient_lastname,PATIENT_DETAILS.patient_firstname) AS FullName, appointments.appId, appointments.app_time_from, appointments.app_time_to, appointments.app_status, appointments.app_doctor, appointments.app_date_modified, App_Status.Status, EMPLOYEES.emp_firstname + ' ' +  EMPLOYEES.emp_lastname as Doctor ,PATIENT_DETAILS.patientId, PATIENT_DETAILS.patient_status, PATIENT_DETAILS.patient_mobile,appointments.Notes,App_Status.Color FROM ((appointments INNER JOIN PATIENT_DETAILS ON appointments.app_patientId = PATIENT_DETAILS.patientId) INNER JOIN App_Status ON appointments.app_status = App_Status.StatusId) INNER JOIN EMPLOYEES ON appointments.app_doctor = EMPLOYEES.empId where app_date_modified between #" & Dates(0).ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & Dates(6).ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and appointments.app_doctor in (" & All_Doctors & ") and appointments.app_doctor =" & DocID
 
         Sql = Sql & Condition
 
@@ -389,7 +389,7 @@ Partial Public Class frmApp
    "SELECT emp.empid as D_name,s.Status,app.app_date_modified, " & _
    "Count(app.app_patientId) AS CountOfapp_patientId " & _
    "From (App_Status as s inner join appointments as app on s.StatusId=app.app_status)inner join EMPLOYEES as emp on app.app_doctor=emp.empId " & _
-   "WHERE(app.app_date_modified) >= #" & DTFrom.Value.ToShortDateString & " # and (app.app_date_modified) <= #" & DtTo.Value.ToShortDateString & " # group by emp.empid,s.Status,app.app_date_modified"
+   "WHERE(app.app_date_modified) >= #" & DTFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and (app.app_date_modified) <= #" & DtTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # group by emp.empid,s.Status,app.app_date_modified"
 
             cmd.CommandText = Sql
             cmd.ExecuteNonQuery()
@@ -412,7 +412,7 @@ Partial Public Class frmApp
    "SELECT emp.empid as D_name,s.Status,app.app_date_modified, " & _
    "Count(app.app_patientId) AS CountOfapp_patientId " & _
    "From (App_Status as s inner join appointments as app on s.StatusId=app.app_status)inner join EMPLOYEES as emp on app.app_doctor=emp.empId " & _
-   "WHERE(app.app_date_modified) >= #" & DTFrom.Value.ToShortDateString & " # and (app.app_date_modified) <= #" & DtTo.Value.ToShortDateString & " # group by emp.empid,s.Status,app.app_date_modified"
+   "WHERE(app.app_date_modified) >= #" & DTFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and (app.app_date_modified) <= #" & DtTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # group by emp.empid,s.Status,app.app_date_modified"
 
             cmd.CommandText = Sql
             cmd.ExecuteNonQuery()
@@ -457,7 +457,7 @@ Partial Public Class frmApp
    "SELECT emp.empid as D_name,s.Status,app.app_date_modified, " & _
    "Count(app.app_patientId) AS CountOfapp_patientId " & _
    "From (App_Status as s inner join appointments as app on s.StatusId=app.app_status)inner join EMPLOYEES as emp on app.app_doctor=emp.empId " & _
-   "WHERE(app.app_date_modified) >= #" & DTFrom.Value.ToShortDateString & " # and (app.app_date_modified) <= #" & DtTo.Value.ToShortDateString & " # " & "and emp.empid = " & GetItemData(cmbdoc, -1) & _
+   "WHERE(app.app_date_modified) >= #" & DTFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and (app.app_date_modified) <= #" & DtTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # " & "and emp.empid = " & GetItemData(cmbdoc, -1) & _
     " group by emp.empid,s.Status,app.app_date_modified"
 
                 cmd.CommandText = Sql
@@ -481,7 +481,7 @@ Partial Public Class frmApp
    "SELECT emp.empid as D_name,s.Status,app.app_date_modified, " & _
    "Count(app.app_patientId) AS CountOfapp_patientId " & _
    "From (App_Status as s inner join appointments as app on s.StatusId=app.app_status)inner join EMPLOYEES as emp on app.app_doctor=emp.empId " & _
-   "WHERE(app.app_date_modified) >= #" & DTFrom.Value.ToShortDateString & " # and (app.app_date_modified) <= #" & DtTo.Value.ToShortDateString & " # " & "and emp.empid = " & GetItemData(cmbdoc, -1) & _
+   "WHERE(app.app_date_modified) >= #" & DTFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and (app.app_date_modified) <= #" & DtTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # " & "and emp.empid = " & GetItemData(cmbdoc, -1) & _
     " group by emp.empid,s.Status,app.app_date_modified"
 
                 cmd.CommandText = Sql
