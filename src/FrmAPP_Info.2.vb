@@ -224,7 +224,7 @@ Partial Public Class FrmAPP_Info
         If CmbStatus.Text = "Booked" Then
             ' This only runs for Booked. It refuses when the same customer has a Waiting (status 1)
             ' row on the chosen day starting at or after the new start time.
-            Sql = "Select * from appointments where app_patientId = " & patientId & " and app_status = 1 and app_date_modified =#" & DtPicker.Value.ToShortDateString & "# and app_time_from >= #" & CDate(CmbFrom.Text) & "#"
+            Sql = "Select * from appointments where app_patientId = " & patientId & " and app_status = 1 and app_date_modified =#" & DtPicker.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and app_time_from >= #" & CDate(CmbFrom.Text) & "#"
             cmd.CommandText = Sql
             Dr = cmd.ExecuteReader
             If Dr.HasRows = True Then
@@ -261,7 +261,7 @@ Partial Public Class FrmAPP_Info
 
         State()
         If Dr.IsClosed = False Then Dr.Close()
-        Me.Strsql = "Select * from appointments where app_patientId=" & PatId & " and app_status <> 3 and app_date_modified = #" & DtPicker.Value.ToShortDateString & "#"
+        Me.Strsql = "Select * from appointments where app_patientId=" & PatId & " and app_status <> 3 and app_date_modified = #" & DtPicker.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
         cmd.CommandText = Strsql
         Dr = cmd.ExecuteReader
         varFrom = CmbFrom.Text
@@ -301,7 +301,7 @@ Partial Public Class FrmAPP_Info
 
         State()
         If Dr.IsClosed = False Then Dr.Close()
-        Me.Strsql = "Select * from appointments where app_doctor=" & GetItemData(cmbDoctor, -1) & " and app_status <> 3 and app_date_modified = #" & DtPicker.Value.ToShortDateString & "#"
+        Me.Strsql = "Select * from appointments where app_doctor=" & GetItemData(cmbDoctor, -1) & " and app_status <> 3 and app_date_modified = #" & DtPicker.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
         cmd.CommandText = Strsql
         Dr = cmd.ExecuteReader
         varFrom = CmbFrom.Text
