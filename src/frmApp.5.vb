@@ -406,8 +406,9 @@ Partial Public Class frmApp
             frmReport.Show()
 
         Catch ex As Exception
-            ' This runs when anything in the Try throws, including a failed drop when the view
-            ' does not exist yet. It must build the same view as the Try branch.
+            ' A failed drop, when the view does not exist yet, builds the same view as the Try
+            ' branch; any other error is shown.
+            If Not Sql.StartsWith("drop view") Then MsgBox(ex.Message, MsgBoxStyle.Critical, Clinic) : Exit Try
             Sql = "create view App_OneDoc as " & _
    "SELECT emp.empid as D_name,s.Status,app.app_date_modified, " & _
    "Count(app.app_patientId) AS CountOfapp_patientId " & _
@@ -476,7 +477,9 @@ Partial Public Class frmApp
                 frmReport.Show()
             Catch ex As Exception
 
-                ' This branch must build the same filtered view as the Try branch.
+                ' A failed drop builds the same filtered view as the Try branch; any other error is
+                ' shown.
+                If Not Sql.StartsWith("drop view") Then MsgBox(ex.Message, MsgBoxStyle.Critical, Clinic) : Exit Try
                 Sql = "create view App_OneDoc as " & _
    "SELECT emp.empid as D_name,s.Status,app.app_date_modified, " & _
    "Count(app.app_patientId) AS CountOfapp_patientId " & _
