@@ -280,12 +280,10 @@ Partial Public Class FrmAPP_Info
                 mAppTimes(1) = VarTimeFrom
                 mAppTimes(2) = VarTimeTo
                 ' Index 0 is the new start and 3 the new end. 1 and 2 hold the stored slot of the
-                ' current row. The first test catches a new slot lying wholly inside a stored one,
-                ' for example 10:00–10:30 against 09:30–11:00. The second catches a stored slot
-                ' lying wholly inside the new one. End points count as inside because the tests
-                ' use >= and <=.
-                If mAppTimes(0) >= mAppTimes(1) And mAppTimes(0) <= mAppTimes(2) And _
-              mAppTimes(3) >= mAppTimes(1) And mAppTimes(3) <= mAppTimes(2) Then
+                ' current row. The first test catches any overlap, for example 10:30–11:30 against
+                ' 10:00–11:00; slots that only touch, such as 11:00–11:30, pass. The second catches a
+                ' stored slot lying wholly inside the new one, end points included.
+                If mAppTimes(0) < mAppTimes(2) And mAppTimes(3) > mAppTimes(1) Then
                     ' The early exits leave the reader open. The IsClosed checks before each new
                     ' query close it on the next save.
                     MsgBox("This Customer Has An Appointment with Another Employee,please select another time", MsgBoxStyle.Critical, Clinic)
