@@ -264,7 +264,7 @@ Public Class FrmEvents
 
         ' The grid only ever shows events dated exactly on the picked day, whatever text filters
         ' apply.
-        cmd.CommandText = Sql & " where empId in (" & All_Doctors & ") and ev_alarm_date=#" & DtPicker.Value.ToShortDateString & "# " & str
+        cmd.CommandText = Sql & " where empId in (" & All_Doctors & ") and ev_alarm_date=#" & DtPicker.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# " & str
         cmd.Parameters.Clear()
         ' A trailing % makes this a prefix match. For example, "JO" becomes "JO%" and matches
         ' "JOHN".
