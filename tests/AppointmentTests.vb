@@ -4,7 +4,7 @@ Imports DordaNix.My
 Imports Mono.Data.Sqlite
 
 ''' <summary>
-''' Appointments > Daily Appointments (frmApp and its grid) and the pending-reminders pop-up of Main.
+''' Appointments > Daily Appointments (frmApp and its grid), Follow-up calls, and the pending-reminders pop-up of Main.
 ''' </summary>
 Public Class AppointmentTests
 
@@ -187,6 +187,48 @@ Public Class AppointmentTests
             Assert.Equal(1L, Sql(db, "select count(*) from appointments where app_time_from='1899-12-30 10:30:00' and app_time_to='1899-12-30 11:00:00'"))
         Finally
             MyProject.Forms.frmApp.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub A_follow_up_partly_overlapping_the_customers_booking_is_refused()
+        Dim db = TestDb.UseCopy()
+        Dim color As Integer
+        BookedDay(db, color)
+        Dim grid = OpenDailyAppointments().grd_Apps
+        Try
+            Assert.Equal(0, ClickCell(grid, 5, 1))
+            Dim info = MyProject.Forms.FrmAPP_Info
+            info.CmbFrom.Text = "10:30"
+            info.CmbTo.Text = "11:30"
+            Assert.Equal(1, TestDb.Answered(Sub() info.CmdFollow.PerformClick()))
+            Assert.Equal(1, CInt(Sql(db, "select count(*) from appointments")))
+        Finally
+            MyProject.Forms.frmApp.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Follow_up_calls_list_the_picked_day_under_a_day_first_date_format()
+        Dim db = TestDb.UseCopy()
+        Dim emp As Integer = CInt(Sql(db, "select empId from Rights where rightsId=1"))
+        Dim pat As Integer = CInt(Sql(db, "insert into PATIENT_DETAILS (Pet_Owner_SP, patient_firstname, patient_lastname, patient_doctor, patient_status) " &
+            "values (0, 'Ann', 'Lee', ?, 1); select last_insert_rowid()", emp))
+        For Each day In {"2026-03-05", "2026-05-03"}
+            Sql(db, "insert into followup_call (follow_patientid, follow_doctorid, follow_date, follow_time, follow_Notes) values (?, ?, ?, '1899-12-30 09:30:00', ?)",
+                pat, emp, day & " 00:00:00", day)
+        Next
+        TestDb.LogIn()
+        MyProject.Forms.Main.FollowUpCallsToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmfollowupcall
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+            f.Dtdate.Value = New Date(2026, 3, 5)
+            Assert.Equal({"2026-03-05"}, f.gridfollowup.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(7).Value)).ToArray())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            f.Close()
         End Try
     End Sub
 
