@@ -414,9 +414,9 @@ Partial Public Class frmInvoice
                 .Columns(7).Visible = False
             End With
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
-        ' The panel is shown even when the search or column setup failed, because the empty Catch
-        ' lets the code reach this point.
         DataGridView1.Visible = True
         Panel2.Visible = True
         PictureBox2.Visible = True
