@@ -367,6 +367,7 @@ Partial Public Class frmInvoice
         For i = 0 To lstargs.Count - 1
             s = s & lstargs(i) & ","
         Next i
+        If s.EndsWith(",") Then s = s.Substring(0, s.Length - 1)
         s = s + ")"
         ' When the patient has no invoices, the list becomes "(0)" so the IN clause is never
         ' empty.
