@@ -26,6 +26,7 @@ Partial Public Class frmDispense
             For x = 0 To List.Count - 1
                 sValue = sValue & List(x) & ","
             Next
+            If sValue.EndsWith(",") Then sValue = sValue.Substring(0, sValue.Length - 1)
             sValue = sValue & ")"
             ' With no invoices the loop leaves "()", which is not a valid IN list, so it becomes
             ' "(0)" and matches only a Dispense_Id of 0.
@@ -70,6 +71,7 @@ Partial Public Class frmDispense
             For x = 0 To List.Count - 1
                 sValue = sValue & List(x) & ","
             Next
+            If sValue.EndsWith(",") Then sValue = sValue.Substring(0, sValue.Length - 1)
             sValue = sValue & ")"
             If sValue = "()" Then sValue = "(0)"
             Sql = "SELECT Dispense_Payment.Dispense_Pay_Id, Dispense_Payment.Dispense_Id, Dispense.Dispense_Number, Dispense_Payment.Total, Dispense.Discount, Dispense_Payment.Paid, Dispense_Payment.Balance, Dispense_Payment.Date_Created FROM Dispense_Payment INNER JOIN Dispense ON Dispense_Payment.Dispense_Id = Dispense.Dispense_Id where Dispense.Dispense_Id in " & sValue
