@@ -29,7 +29,7 @@ Partial Public Class frmDispense
     Private Sub SubDispense()
         If ds.Tables.Contains("Dispense") Then ds.Tables.Remove("Dispense")
         Gs_SelectionFormula = ""
-        If Cond <> "" Then Cond = Cond & " and Dispense.Date_Created between #" & dtpFrom.Value.ToShortDateString() & "# and #" & dtpTo.Value.ToShortDateString() & "# " Else Cond = " where Dispense.Date_Created between #" & dtpFrom.Value.ToShortDateString() & "# and #" & dtpTo.Value.ToShortDateString() & "# "
+        If Cond <> "" Then Cond = Cond & " and Dispense.Date_Created between #" & dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & dtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# " Else Cond = " where Dispense.Date_Created between #" & dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & dtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# "
 
         If Gs_SelectionFormula = "" Or Gs_SelectionFormula Is Nothing Then
             Gs_SelectionFormula = "{Dispense.Date_Created} >= #" & dtpFrom.Value.ToShortDateString() _
