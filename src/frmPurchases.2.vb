@@ -167,9 +167,9 @@ Partial Public Class frmPurchases
         ' The date range is always added, whatever filters follow. Cond may already hold a clause
         ' when this runs, so the range is joined with "and" in that case.
         If Cond <> "" Then
-            Cond = Cond & " and Purchase.Date_Created between #" & dtpFrom.Value.ToShortDateString & "# and #" & dtpTo.Value.ToShortDateString & "# "
+            Cond = Cond & " and Purchase.Date_Created between #" & dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & dtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# "
         Else
-            Cond = " where Purchase.Date_Created between #" & dtpFrom.Value.ToShortDateString & "# and #" & dtpTo.Value.ToShortDateString & "# "
+            Cond = " where Purchase.Date_Created between #" & dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & dtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# "
         End If
 
         ''search by product
