@@ -154,21 +154,21 @@ Partial Public Class frmProducts
             den = dtpFrom.Value.ToShortDateString
 
             If Cond = "" Then
-                ' The # delimiters mark date literals, built from the short date strings of the
-                ' pickers.
-                Cond = " where Products.Date_Created Between #" & den & " # and # " & dtpTo.Value.ToShortDateString & " #"
+                ' The # delimiters mark date literals, written month-first with invariant separators,
+                ' which is how the database reads them.
+                Cond = " where Products.Date_Created Between #" & dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and # " & dtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #"
             Else
 
-                Cond = Cond & " and Products.Date_Created Between #" & den & " # and # " & dtpTo.Value.ToShortDateString & " #"
+                Cond = Cond & " and Products.Date_Created Between #" & dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and # " & dtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #"
 
             End If
 
             dtpFrom.Value = CType(den, Date)
         Else
             If Cond = "" Then
-                Cond = " where Products.Date_Created Between #" & dtpFrom.Value.ToShortDateString & "# and #" & dtpTo.Value.ToShortDateString & " #"
+                Cond = " where Products.Date_Created Between #" & dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & dtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #"
             Else
-                Cond = Cond & " and Products.Date_Created Between #" & dtpFrom.Value.ToShortDateString & "# and #" & dtpTo.Value.ToShortDateString & " #"
+                Cond = Cond & " and Products.Date_Created Between #" & dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & dtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #"
             End If
         End If
         Sql = _
