@@ -267,7 +267,7 @@ Public Class FrmReminder
             GRDFollow.DataSource = ds.Tables("followup_call")
             With GRDFollow
                 ' "t" is the short time format, so only the call time is shown.
-                .Columns(4).CellTemplate.Style.Format = "t"
+                .Columns(4).DefaultCellStyle.Format = "t"
                 .Columns(0).Visible = False
                 .Columns(1).HeaderCell.Value = "Customer"
                 .Columns(2).HeaderCell.Value = "Employee"
@@ -314,7 +314,7 @@ Public Class FrmReminder
 
             With gridremindevent
                 .DataSource = ds.Tables("events")
-                .Columns(2).CellTemplate.Style.Format = "t"
+                .Columns(2).DefaultCellStyle.Format = "t"
                 .Columns(0).HeaderCell.Value = "EventName"
                 .Columns(1).HeaderCell.Value = "Alarm Date"
                 .Columns(1).DefaultCellStyle.Format = DateFormate
