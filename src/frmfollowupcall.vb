@@ -71,7 +71,7 @@ Public Class frmfollowupcall
             .Columns(3).HeaderCell.Value = "Date"
             .Columns(3).DefaultCellStyle.Format = DateFormate
             .Columns(4).HeaderCell.Value = "Follow Up Time"
-            .Columns(4).CellTemplate.Style.Format = "t"
+            .Columns(4).DefaultCellStyle.Format = "t"
             .Columns(5).HeaderCell.Value = "Mobile"
             .Columns(6).HeaderCell.Value = "Phone"
             .Columns(7).HeaderCell.Value = "Notes"
