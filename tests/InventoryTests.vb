@@ -4,7 +4,7 @@ Imports DordaNix.My
 ''' <summary>
 ''' Inventory screens opened from Main's menu after logging in as the shipped admin: a purchase
 ''' order with cents in its total, two lines of an order received in one Edit, a purchase return
-''' of part of a received line, and Products' quick find.
+''' of part of a received line, Products' quick find, and a sales order paid to the cent.
 ''' </summary>
 Public Class InventoryTests
 
@@ -126,6 +126,27 @@ Public Class InventoryTests
             Assert.Equal("Drugs", f.secatN.Text)
             Assert.Equal(#3/1/2025#, f.dtpFrom.Value.Date)
             Assert.False(f.gridResult.Visible)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SalesOrder_PayingTheShownNetAfterTaxAndDiscountIsPaid()
+        TestDb.UseCopy()
+        TestDb.LogIn()
+        MyProject.Forms.Main.DispenseToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmDispense
+        Try
+            ' 10 with 7% tax and 10% off is 9.63.
+            f.txtTempTotal.Text = "10"
+            f.TxtTax.Text = "7"
+            f.txtDiscount.Text = "10"
+            Assert.Equal("9.63", f.txtNetFees.Text)
+            f.txtPaid.Text = "9.63"
+
+            Assert.Equal("Paid", f.txtStatus.Text)
+            Assert.Equal("0", f.txtBalance.Text)
         Finally
             f.Close()
         End Try

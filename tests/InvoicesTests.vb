@@ -80,4 +80,52 @@ Public Class InvoicesTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ChargeGivenBackInPartOnTheDraftTakesItsProductOutOfStockOnce()
+        Dim f = OpenInvoices()
+        Try
+            Scalar("insert into Products(Cat_Id,Item_Name,Item_Price,Retail_Price,Quantity,Sup_Id,Date_Created) values(1,'Aspirin',5,20,20,1,'2025-03-01 00:00:00')")
+            Scalar("update Treatments set Product_Id=(select max(Product_Id) from Products) where treatId=1")
+            f.TextBox1.Text = "Lee"
+            ClickCell(f.DataGridView1, 0)
+            f.CmbTreat.SelectedIndex = 1
+            f.TxtAmount.Text = "3"
+            Click(f.LBLAdd)
+            ' One of the three is given back, which adds a line of -1 for the same charge.
+            ClickCell(f.GRDT, 0)
+            f.TxtAmount.Text = "1"
+            Click(f.Label70)
+            f.cmbPayMode.SelectedIndex = 1
+            TestDb.Answered(Sub() f.cmdSave.PerformClick())
+
+            Assert.Equal(18, CInt(Scalar("select Quantity from Products")))
+            Assert.Equal(18, CInt(Scalar("select Closing_Stock from Stock")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BalancePaidByCustomerAndInsurerLeavesWhatNeitherPaid()
+        Dim f = OpenInvoices()
+        Try
+            f.TextBox1.Text = "Lee"
+            ClickCell(f.DataGridView1, 0)
+            f.CmbTreat.SelectedIndex = 1
+            Click(f.LBLAdd)
+            f.txtPaid.Text = "10"
+            f.cmbPayMode.SelectedIndex = 1
+            TestDb.Answered(Sub() f.cmdSave.PerformClick())
+            ClickCell(f.gridViewInv, 0)
+            f.cmbScrType.SelectedIndex = 3
+            f.TxtPpaid.Text = "20"
+            f.TxtInsPaid.Text = "10"
+            TestDb.Answered(Sub() f.cmdEdit.PerformClick())
+
+            Assert.Equal(10.0, CDbl(Scalar("select Inv_Balance from invoices")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
 End Class
