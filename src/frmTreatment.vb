@@ -980,7 +980,7 @@ Public Class frmTreatment
 
         Dim Tid As Integer
         Try
-            cmd.CommandText = "Select Max(treatId) from Treatments"
+            cmd.CommandText = "Select @@IDENTITY"
             Tid = cmd.ExecuteScalar()
         Catch ex As InvalidCastException
             Tid = 1
