@@ -143,4 +143,43 @@ Public Class MastersTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Charges_EditKeepsTheInsurancePercentAndRepricesIt()
+        Dim db = TestDb.UseCopy()
+        Sql(db, "insert into Patient_Insurances(InsId,Ins_name) values(1,'Acme Health')")
+        Sql(db, "insert into Treatments(treatId,treat_name,treat_price,inscompany,insPrice,insPercent,T_S_Id,Ins,Code,Charge_Id) values(1,'CHECK-UP',100,1,0,10,'1',90,'00001',0)")
+        Sql(db, "insert into Treate_Spec(Treate_Id,Spec_Id) values(1,1)")
+        TestDb.LogIn()
+        MyProject.Forms.Main.TrearmentsToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmTreatment
+        Try
+            ClickCell(f.gridTreatment, 0, 2)
+            f.txtPrice.Text = "200"
+            TestDb.Answered(Sub() f.cmdEdit.PerformClick(), DialogResult.OK)
+
+            Assert.Equal(10.0, CDbl(Sql(db, "select insPercent from Treatments where treatId = 1")))
+            Assert.Equal(180.0, CDbl(Sql(db, "select Ins from Treatments where treatId = 1")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Departments_EditAfterClickingTheBlankRowRenamesNothing()
+        Dim db = TestDb.UseCopy()
+        TestDb.LogIn()
+        MyProject.Forms.Main.SpecialitiesToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmSpecialities
+        Try
+            ClickCell(f.grdDisease, 0)
+            ClickCell(f.grdDisease, f.grdDisease.NewRowIndex)
+            f.txtSpeciality.Text = "Audit"
+            TestDb.Answered(Sub() f.cmdEdit.PerformClick(), DialogResult.OK)
+
+            Assert.Equal(0L, CLng(Sql(db, "select count(*) from DEPARTMENTS where dept_name = 'Audit'")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
 End Class
