@@ -545,7 +545,7 @@ Public Class frmPharmacyCat
     Private Sub Fill_TreeView(ByVal tree As TreeView)
         State()
         'get the data from the Database here
-        cmd.CommandText = "SELECT catId, exp_parentId,exp_code ,[exp_name] FROM Pharmacy_CATEGORY"
+        cmd.CommandText = "SELECT catId, exp_parentId,exp_code ,[exp_name] FROM Pharmacy_CATEGORY ORDER BY catId"
         Dr = cmd.ExecuteReader
         'store the returned value and set it to the datadisplayobject
         If Not Dr.HasRows Then
