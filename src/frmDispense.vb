@@ -133,7 +133,7 @@ Partial Public Class frmDispense
         'Reading data from table to arrays
         State()
 
-        cmd.CommandText = "SELECT catId, exp_parentId,exp_code ,[exp_name] FROM Pharmacy_CATEGORY"
+        cmd.CommandText = "SELECT catId, exp_parentId,exp_code ,[exp_name] FROM Pharmacy_CATEGORY ORDER BY catId"
         dr = cmd.ExecuteReader
         While dr.Read
             ' Each array grows by one slot per row. nodesCount is the next free index and ends as
