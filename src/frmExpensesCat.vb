@@ -528,7 +528,7 @@ Public Class frmExpensesCat
     End Sub
     Private Sub Fill_TreeView(ByVal tree As TreeView)
         State()
-        cmd.CommandText = "SELECT catId, exp_parentId,exp_code ,[exp_name] FROM Cat_Test"
+        cmd.CommandText = "SELECT catId, exp_parentId,exp_code ,[exp_name] FROM Cat_Test ORDER BY catId"
         Dr = cmd.ExecuteReader
         If Not Dr.HasRows Then
             cmdClear.Enabled = False
