@@ -7,7 +7,7 @@ Partial Public Class frmExpenses
         State()
         Dim strCat, SubCat, NCode As String
         Dim arrCat(), arrCon() As String
-        cmd.CommandText = "SELECT catId, exp_parentId,exp_code ,[exp_name] FROM Cat_Test"
+        cmd.CommandText = "SELECT catId, exp_parentId,exp_code ,[exp_name] FROM Cat_Test ORDER BY catId"
         Dr = cmd.ExecuteReader
         If Dr.HasRows = False Then Exit Sub
         Do While Dr.Read
