@@ -31,9 +31,9 @@ Public Class frmSupplier
             End If
 
             If Gs_SelectionFormula = "" Then
-                Gs_SelectionFormula = "{Suppliers.Sup_contact_person} = '" & txtSeConPerson.Text & "'"
+                Gs_SelectionFormula = "{Suppliers.Sup_contact_person} = '" & Replace(Trim(txtSeConPerson.Text), "'", "''") & "'"
             Else
-                Gs_SelectionFormula = Gs_SelectionFormula & " and {Suppliers.Sup_contact_person} = '" & txtSeConPerson.Text & "'"
+                Gs_SelectionFormula = Gs_SelectionFormula & " and {Suppliers.Sup_contact_person} = '" & Replace(Trim(txtSeConPerson.Text), "'", "''") & "'"
             End If
         End If
         ' Index 0 is the "-- Select --" entry, so it means no country filter.
@@ -58,9 +58,9 @@ Public Class frmSupplier
             End If
 
             If Gs_SelectionFormula = "" Then
-                Gs_SelectionFormula = "{Suppliers.Sup_name} = '" & txtSeSup.Text & "'"
+                Gs_SelectionFormula = "{Suppliers.Sup_name} = '" & Replace(Trim(txtSeSup.Text), "'", "''") & "'"
             Else
-                Gs_SelectionFormula = Gs_SelectionFormula & " and {Suppliers.Sup_name} = '" & txtSeSup.Text & "'"
+                Gs_SelectionFormula = Gs_SelectionFormula & " and {Suppliers.Sup_name} = '" & Replace(Trim(txtSeSup.Text), "'", "''") & "'"
             End If
         End If
 
