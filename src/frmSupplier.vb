@@ -139,8 +139,8 @@ Public Class frmSupplier
     ''' <summary>
     ''' Copies the clicked row into the entry fields using the column positions from gridView's
     ''' select list. Cell 14 is the country id, with DBNull taken as 0. The country is then selected
-    ''' again from a fresh read of the Suppliers row. Any exception is swallowed, and Edit is still
-    ''' enabled afterwards.
+    ''' again from a fresh read of the Suppliers row. On any exception no supplier stays picked, so
+    ''' Edit and Delete do nothing.
     ''' </summary>
     Private Sub grdSupplier_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdSupplier.CellClick
         Try
@@ -177,7 +177,8 @@ Public Class frmSupplier
             SelectCombo(cmbCountry, CType(intGetCombo, Integer), "")
 
         Catch ex As Exception
-
+            supplier_id = 0
+            Exit Sub
         End Try
         cmdEdit.Enabled = True
         FormValidate(Me)
