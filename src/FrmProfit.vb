@@ -53,28 +53,28 @@ Public Class FrmProfit
                 ' Index 0 is the "All" entry, so it adds no employee filter. Any other entry
                 ' filters on the id from GetItemData.
                 If Not CmbDoctors.SelectedIndex = 0 Then
-                    ' The dates are written as # literals in the current culture's short date
-                    ' format. Between includes both end dates.
+                    ' The dates are written as # literals, month first as Jet reads them, whatever the
+                    ' regional format. Between includes both end dates.
                     cmd.CommandText = "Create View Profit_Actual_Invoices as SELECT Sum(inv_amounts.inv_amount) AS Invoices FROM inv_amounts INNER JOIN Invoices ON inv_amounts.inv_id = Invoices.inv_id WHERE (((Invoices.Inv_Inv)=0)) and Invoices.inv_date between #" & _
-                    dtpFrom.Value.ToShortDateString & "# and #" & _
-                    DtpTo.Value.ToShortDateString & "# and Invoices.inv_doctorid=" & GetItemData(CmbDoctors)
+                    dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & _
+                    DtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and Invoices.inv_doctorid=" & GetItemData(CmbDoctors)
                     cmd.ExecuteNonQuery()
                 Else
                     cmd.CommandText = "Create View Profit_Actual_Invoices as SELECT Sum(inv_amounts.inv_amount) AS Invoices FROM inv_amounts INNER JOIN Invoices ON inv_amounts.inv_id = Invoices.inv_id WHERE (((Invoices.Inv_Inv)=0)) and Invoices.inv_date between #" & _
-                    dtpFrom.Value.ToShortDateString & "# and #" & _
-                    DtpTo.Value.ToShortDateString & "#"
+                    dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & _
+                    DtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
                     cmd.ExecuteNonQuery()
                 End If
             Catch ex As Exception
                 If Not CmbDoctors.SelectedIndex = 0 Then
                     cmd.CommandText = "Create View Profit_Actual_Invoices as SELECT Sum(inv_amounts.inv_amount) AS Invoices FROM inv_amounts INNER JOIN Invoices ON inv_amounts.inv_id = Invoices.inv_id WHERE (((Invoices.Inv_Inv)=0)) and Invoices.inv_date between #" & _
-                    dtpFrom.Value.ToShortDateString & "# and #" & _
-                    DtpTo.Value.ToShortDateString & "# and Invoices.inv_doctorid=" & GetItemData(CmbDoctors)
+                    dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & _
+                    DtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and Invoices.inv_doctorid=" & GetItemData(CmbDoctors)
                     cmd.ExecuteNonQuery()
                 Else
                     cmd.CommandText = "Create View Profit_Actual_Invoices as SELECT Sum(inv_amounts.inv_amount) AS Invoices FROM inv_amounts INNER JOIN Invoices ON inv_amounts.inv_id = Invoices.inv_id WHERE (((Invoices.Inv_Inv)=0)) and Invoices.inv_date between #" & _
-                    dtpFrom.Value.ToShortDateString & "# and #" & _
-                    DtpTo.Value.ToShortDateString & "#"
+                    dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & _
+                    DtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
                     cmd.ExecuteNonQuery()
                 End If
             End Try
@@ -86,26 +86,26 @@ Public Class FrmProfit
                     ' Expenses are filtered by employee_id and purchases by Doc_Id. Both use the
                     ' same combo value as inv_doctorid.
                     cmd.CommandText = "Create View Profit_Actual_Expenses as SELECT Sum([expenses_amount]) AS Expenses FROM expenses_details where  expenses_details.date_created between #" & _
-                    dtpFrom.Value.ToShortDateString & "# and #" & _
-                    DtpTo.Value.ToShortDateString & "# and expenses_details.employee_id=" & GetItemData(CmbDoctors)
+                    dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & _
+                    DtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and expenses_details.employee_id=" & GetItemData(CmbDoctors)
                     cmd.ExecuteNonQuery()
                 Else
                     cmd.CommandText = "Create View Profit_Actual_Expenses as SELECT Sum([expenses_amount]) AS Expenses FROM expenses_details where  expenses_details.date_created between #" & _
-                    dtpFrom.Value.ToShortDateString & "# and #" & _
-                    DtpTo.Value.ToShortDateString & "#"
+                    dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & _
+                    DtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
                     cmd.ExecuteNonQuery()
 
                 End If
             Catch ex As Exception
                 If Not CmbDoctors.SelectedIndex = 0 Then
                     cmd.CommandText = "Create View Profit_Actual_Expenses as SELECT Sum([expenses_amount]) AS Expenses FROM expenses_details where  expenses_details.date_created between #" & _
-                    dtpFrom.Value.ToShortDateString & "# and #" & _
-                    DtpTo.Value.ToShortDateString & "# and expenses_details.employee_id=" & GetItemData(CmbDoctors)
+                    dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & _
+                    DtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and expenses_details.employee_id=" & GetItemData(CmbDoctors)
                     cmd.ExecuteNonQuery()
                 Else
                     cmd.CommandText = "Create View Profit_Actual_Expenses as SELECT Sum([expenses_amount]) AS Expenses FROM expenses_details where  expenses_details.date_created between #" & _
-                    dtpFrom.Value.ToShortDateString & "# and #" & _
-                    DtpTo.Value.ToShortDateString & "#"
+                    dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & _
+                    DtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
                     cmd.ExecuteNonQuery()
 
                 End If
@@ -118,25 +118,25 @@ Public Class FrmProfit
                     ' For example, Total 100, Tax 10 and Discount 5 give 100 + 10 = 110, then 110
                     ' - 5.5 = 104.5.
                     cmd.CommandText = "Create View Profit_Actual_Purchases as SELECT Sum ((Purchase.Total +  ((Purchase.Total  * Purchase.Tax)/100)-((Purchase.Total + ((Purchase.Total  * Purchase.Tax)/100)) * Purchase.Discount/100))) AS [Pharmacy Purchases] FROM(Purchase) where  Purchase.Date_Created between #" & _
-                    dtpFrom.Value.ToShortDateString & "# and #" & _
-                    DtpTo.Value.ToShortDateString & "# and  Purchase.Doc_Id=" & GetItemData(CmbDoctors)
+                    dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & _
+                    DtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and  Purchase.Doc_Id=" & GetItemData(CmbDoctors)
                     cmd.ExecuteNonQuery()
                 Else
                     cmd.CommandText = "Create View Profit_Actual_Purchases as SELECT Sum ((Purchase.Total +  ((Purchase.Total  * Purchase.Tax)/100)-((Purchase.Total + ((Purchase.Total  * Purchase.Tax)/100)) * Purchase.Discount/100))) * Purchase.Tax/100))) AS [Pharmacy Purchases] FROM(Purchase) where  Purchase.Date_Created between #" & _
-                    dtpFrom.Value.ToShortDateString & "# and #" & _
-                    DtpTo.Value.ToShortDateString & "#"
+                    dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & _
+                    DtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
                     cmd.ExecuteNonQuery()
                 End If
             Catch ex As Exception
                 If Not CmbDoctors.SelectedIndex = 0 Then
                     cmd.CommandText = "Create View Profit_Actual_Purchases as SELECT Sum ((Purchase.Total +  ((Purchase.Total  * Purchase.Tax)/100)-((Purchase.Total + ((Purchase.Total  * Purchase.Tax)/100)) * Purchase.Discount/100))) AS [Pharmacy Purchases] FROM(Purchase) where  Purchase.Date_Created between #" & _
-                    dtpFrom.Value.ToShortDateString & "# and #" & _
-                    DtpTo.Value.ToShortDateString & "# and  Purchase.Doc_Id=" & GetItemData(CmbDoctors)
+                    dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & _
+                    DtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and  Purchase.Doc_Id=" & GetItemData(CmbDoctors)
                     cmd.ExecuteNonQuery()
                 Else
                     cmd.CommandText = "Create View Profit_Actual_Purchases as SELECT Sum ((Purchase.Total +  ((Purchase.Total  * Purchase.Tax)/100)-((Purchase.Total + ((Purchase.Total  * Purchase.Tax)/100)) * Purchase.Discount/100))) AS [Pharmacy Purchases] FROM(Purchase) where  Purchase.Date_Created between #" & _
-                    dtpFrom.Value.ToShortDateString & "# and #" & _
-                    DtpTo.Value.ToShortDateString & "#"
+                    dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & _
+                    DtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
                     cmd.ExecuteNonQuery()
                 End If
             End Try
@@ -147,25 +147,25 @@ Public Class FrmProfit
                     ' This uses the same tax-then-discount formula as Profit_Actual_Purchases, but
                     ' filters on Dispense.Emp_Id.
                     cmd.CommandText = "Create View Profit_Actual_Dispense as SELECT sum (((Dispense.Total +   ((Dispense.Total  * Dispense.Tax)/100)-((Dispense.Total + ((Dispense.Total  * Dispense.Tax)/100)) * Dispense.Discount/100)))) AS [Pharmacy Dispenses] FROM Dispense  where  Dispense.Date_Created between #" & _
-                    dtpFrom.Value.ToShortDateString & "# and #" & _
-                    DtpTo.Value.ToShortDateString & "# and Dispense.Emp_Id=" & GetItemData(CmbDoctors)
+                    dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & _
+                    DtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and Dispense.Emp_Id=" & GetItemData(CmbDoctors)
                     cmd.ExecuteNonQuery()
                 Else
                     cmd.CommandText = "Create View Profit_Actual_Dispense as SELECT sum (((Dispense.Total +   ((Dispense.Total  * Dispense.Tax)/100)-((Dispense.Total + ((Dispense.Total  * Dispense.Tax)/100)) * Dispense.Discount/100)))) AS [Pharmacy Dispenses] FROM Dispense  where  Dispense.Date_Created between #" & _
-                    dtpFrom.Value.ToShortDateString & "# and #" & _
-                    DtpTo.Value.ToShortDateString & "#"
+                    dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & _
+                    DtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
                     cmd.ExecuteNonQuery()
                 End If
             Catch ex As Exception
                 If Not CmbDoctors.SelectedIndex = 0 Then
                     cmd.CommandText = "Create View Profit_Actual_Dispense as SELECT sum (((Dispense.Total +   ((Dispense.Total  * Dispense.Tax)/100)-((Dispense.Total + ((Dispense.Total  * Dispense.Tax)/100)) * Dispense.Discount/100)))) AS [Pharmacy Dispenses] FROM Dispense  where  Dispense.Date_Created between #" & _
-                    dtpFrom.Value.ToShortDateString & "# and #" & _
-                    DtpTo.Value.ToShortDateString & "# and Dispense.Emp_Id=" & GetItemData(CmbDoctors)
+                    dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & _
+                    DtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and Dispense.Emp_Id=" & GetItemData(CmbDoctors)
                     cmd.ExecuteNonQuery()
                 Else
                     cmd.CommandText = "Create View Profit_Actual_Dispense as SELECT sum (((Dispense.Total +   ((Dispense.Total  * Dispense.Tax)/100)-((Dispense.Total + ((Dispense.Total  * Dispense.Tax)/100)) * Dispense.Discount/100)))) AS [Pharmacy Dispenses] FROM Dispense  where  Dispense.Date_Created between #" & _
-                    dtpFrom.Value.ToShortDateString & "# and #" & _
-                    DtpTo.Value.ToShortDateString & "#"
+                    dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and #" & _
+                    DtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
                     cmd.ExecuteNonQuery()
                 End If
             End Try
