@@ -169,11 +169,11 @@ Public Class PatientPrescription
         ' wCond is reset here, so each call builds its filter afresh.
         wCond = ""
         If wCond <> "" Then
-            wCond = wCond & " and rx.rx_visited_date >= #" & Dtfrom.Value.ToShortDateString & "# and rx.rx_visited_date <= #" & Dtto.Value.ToShortDateString & "# "
+            wCond = wCond & " and rx.rx_visited_date >= #" & Dtfrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and rx.rx_visited_date <= #" & Dtto.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# "
         Else
             ' Both bounds are inclusive and use Access # date literals. With both pickers at
             ' today, only rows dated today are shown.
-            wCond = " rx.rx_visited_date >= #" & Dtfrom.Value.ToShortDateString & "# and rx.rx_visited_date <= #" & Dtto.Value.ToShortDateString & "# "
+            wCond = " rx.rx_visited_date >= #" & Dtfrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and rx.rx_visited_date <= #" & Dtto.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# "
         End If
         ' Only the presence of text is checked here. The filter value is patientId, set by a click
         ' in gridsepat or gridPatMed, not read from the typed text.
@@ -750,7 +750,7 @@ Public Class PatientPrescription
         ' buttons. They build the Doctor_Pat_Visit view from it and apply patient or doctor
         ' through the report selection formula. wCond is cleared so the next gridView starts
         ' fresh.
-        SelectQ = "SELECT RX.rxId, PATIENT_DETAILS.patient_firstname+' '+PATIENT_DETAILS.patient_mi+' '+PATIENT_DETAILS.patient_lastname AS patname, EMPLOYEES.emp_firstname+' '+EMPLOYEES.emp_lastname AS doctor, RX.rx_patient, RX.rx_doctor, RX.rx_visited_date, RX.rx_weight, RX.rx_height, RX.rx_pulse, RX.rx_respiration, RX.rx_systolic, RX.rx_diastolic, RX.rx_temperator, RX.rx_tempchk, RX.rx_complaints, RX.rx_tests, RX.rx_results, RX.rx_diagnosis, RX.rx_diagnosistxt, RX.rx_pres, RX.rx_weightch, MaxVisit.Count_visit, PATIENT_DETAILS.patient_image FROM MaxVisit Left Outer JOIN ((RX Left Outer JOIN PATIENT_DETAILS ON RX.rx_patient = PATIENT_DETAILS.patientId) Left Outer JOIN EMPLOYEES ON RX.rx_doctor = EMPLOYEES.empId) ON (RX.rx_visited_date = MaxVisit.Max_date) AND (MaxVisit.rx_patient = RX.rx_patient) And (MaxVisit.rx_doctor = RX.rx_doctor) where  rx_visited_date>=#" & Dtfrom.Value.ToShortDateString & "# and rx_visited_date<=#" & Dtto.Value.ToShortDateString & "#"
+        SelectQ = "SELECT RX.rxId, PATIENT_DETAILS.patient_firstname+' '+PATIENT_DETAILS.patient_mi+' '+PATIENT_DETAILS.patient_lastname AS patname, EMPLOYEES.emp_firstname+' '+EMPLOYEES.emp_lastname AS doctor, RX.rx_patient, RX.rx_doctor, RX.rx_visited_date, RX.rx_weight, RX.rx_height, RX.rx_pulse, RX.rx_respiration, RX.rx_systolic, RX.rx_diastolic, RX.rx_temperator, RX.rx_tempchk, RX.rx_complaints, RX.rx_tests, RX.rx_results, RX.rx_diagnosis, RX.rx_diagnosistxt, RX.rx_pres, RX.rx_weightch, MaxVisit.Count_visit, PATIENT_DETAILS.patient_image FROM MaxVisit Left Outer JOIN ((RX Left Outer JOIN PATIENT_DETAILS ON RX.rx_patient = PATIENT_DETAILS.patientId) Left Outer JOIN EMPLOYEES ON RX.rx_doctor = EMPLOYEES.empId) ON (RX.rx_visited_date = MaxVisit.Max_date) AND (MaxVisit.rx_patient = RX.rx_patient) And (MaxVisit.rx_doctor = RX.rx_doctor) where  rx_visited_date>=#" & Dtfrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and rx_visited_date<=#" & Dtto.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#"
         wCond = ""
     End Sub
     Private Sub txtPrescri_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPrescri.Leave
@@ -1164,7 +1164,7 @@ Public Class PatientPrescription
         ' Counts prescriptions whose text contains the product text, grouped by exact rx_pres text
         ' and month. Ds joins month and year with "/", so March 2024 gives "3/2024", with no
         ' leading zero.
-        Sql = "create view pres_prod_graph_Insert as select Count(rx.rx_pres),rx.rx_pres,month(rx_visited_date),year(rx_visited_date),month(rx_visited_date)& '/' & year(rx_visited_date) as Ds from rx where rx.rx_pres like '%" & Replace(txtseproduct.Text, "'", "''") & "%' and rx_visited_date >= #" & Dtfrom.Value & "# and rx_visited_date <=#" & Dtto.Value & "# group by rx.rx_pres,month(rx_visited_date),year(rx_visited_date)"
+        Sql = "create view pres_prod_graph_Insert as select Count(rx.rx_pres),rx.rx_pres,month(rx_visited_date),year(rx_visited_date),month(rx_visited_date)& '/' & year(rx_visited_date) as Ds from rx where rx.rx_pres like '%" & Replace(txtseproduct.Text, "'", "''") & "%' and rx_visited_date >= #" & Dtfrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and rx_visited_date <=#" & Dtto.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# group by rx.rx_pres,month(rx_visited_date),year(rx_visited_date)"
         cmd.CommandText = Sql
         cmd.ExecuteNonQuery()
         State()
