@@ -189,24 +189,24 @@ Partial Public Class frmExpenses
             dt = xM & "/" & xD & "/" & xY
             dt = dtpFrom.Value.ToShortDateString
             If SCond = "" Then
-                SCond = " where expenses.exp_date_modified Between #" & dt & " # and # " & dtpTo.Value.ToShortDateString & " #"
+                SCond = " where expenses.exp_date_modified Between #" & dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and # " & dtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #"
             Else
-                SCond = SCond & " and expenses.exp_date_modified Between #" & dt & " # and # " & dtpTo.Value.ToShortDateString & " #"
+                SCond = SCond & " and expenses.exp_date_modified Between #" & dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and # " & dtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #"
             End If
             dtpFrom.Value = dt
 
         Else
             If fload = 0 And fload1 = 0 And fload2 = 0 And fload3 = 0 Then
                 If SCond = "" Then
-                    SCond = " where expenses.exp_date_modified Between #" & dtpFrom.Value.ToShortDateString & " # and # " & dtpTo.Value.ToShortDateString & " #"
+                    SCond = " where expenses.exp_date_modified Between #" & dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and # " & dtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #"
                 Else
-                    SCond = SCond & " and expenses.exp_date_modified Between #" & dtpFrom.Value.ToShortDateString & " # and # " & dtpTo.Value.ToShortDateString & " #"
+                    SCond = SCond & " and expenses.exp_date_modified Between #" & dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and # " & dtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #"
                 End If
             Else
                 If SCond = "" Then
-                    SCond = " where expenses.exp_date_modified Between #" & dtpFrom.Value.ToShortDateString & " # and # " & dtpTo.Value.ToShortDateString & " #"
+                    SCond = " where expenses.exp_date_modified Between #" & dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and # " & dtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #"
                 Else
-                    SCond = SCond & " and expenses.exp_date_modified Between #" & dtpFrom.Value.ToShortDateString & " # and # " & dtpTo.Value.ToShortDateString & " #"
+                    SCond = SCond & " and expenses.exp_date_modified Between #" & dtpFrom.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " # and # " & dtpTo.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " #"
                 End If
             End If
         End If
