@@ -131,7 +131,7 @@ NewPayment:
                             ' PayEdit. A blank box counts as 0.
                             If CDbl(txtPaid.Text) = PayEdit Then
                                 cmd.CommandText = "insert into inv_payments(inv_id,inv_pay_date,inv_pay_notes,inv_pay_pat,inv_pay_ins,inv_pay_modeid,inv_pay_madebyid,inv_pay_date_created,inv_pay_date_modified) values(" & inv_ID & _
-                                                            ",#" & Format(Date.Today, LocalFormat) & "#,'" & Replace(txtNotes.Text, "'", "''") & "'," & PayPayment & "," & InsPayment & "," & _
+                                                            ",#" & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#,'" & Replace(txtNotes.Text, "'", "''") & "'," & PayPayment & "," & InsPayment & "," & _
                                                             GetItemData(cmbPayMode) & ",'" & GetItemData(cmbMadeBy) _
                                                             & "','" & Format(Date.Today, LocalFormat) & "','" & Format(Date.Today, LocalFormat) & "')"
                                 cmd.ExecuteNonQuery()
@@ -347,7 +347,7 @@ NewPayment:
             ' An opening payment row is always written, with insurance set to 0 and the patient
             ' amount taken from txtPaid.
             cmd.CommandText = "insert into inv_payments(inv_id,inv_pay_date,inv_pay_notes,inv_pay_pat,inv_pay_ins,inv_pay_modeid,inv_pay_madebyid,inv_pay_date_created,inv_pay_date_modified) values(" & inv_ID & _
-                                        ",#" & Format(Date.Today, LocalFormat) & "#,'" & Replace(txtNotes.Text, "'", "''") & "',?," & 0 & "," & _
+                                        ",#" & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#,'" & Replace(txtNotes.Text, "'", "''") & "',?," & 0 & "," & _
                                         GetItemData(cmbPayMode) & ",'" & GetItemData(cmbMadeBy) _
                                         & "','" & Format(Date.Today, LocalFormat) & "','" & Format(Date.Today, LocalFormat) & "')"
             cmd.Parameters.Clear()
