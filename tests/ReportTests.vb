@@ -60,6 +60,32 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub ProfitAndLossSumsThePickedDayUnderADayFirstDateFormat()
+        TestDb.UseCopy()
+        MainModule.State()
+        MainModule.cmd.CommandText = "INSERT INTO Purchase (Total, Tax, Discount, Date_Created, Doc_Id) VALUES (100, 0, 0, '2024-03-05 00:00:00', 1)"
+        MainModule.cmd.ExecuteNonQuery()
+        MainModule.cmd.CommandText = "INSERT INTO Purchase (Total, Tax, Discount, Date_Created, Doc_Id) VALUES (200, 0, 0, '2024-05-03 00:00:00', 1)"
+        MainModule.cmd.ExecuteNonQuery()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+            MyProject.Forms.FrmProfit.Show()
+            MyProject.Forms.FrmProfit.dtpFrom.Value = New Date(2024, 3, 5)
+            MyProject.Forms.FrmProfit.DtpTo.Value = New Date(2024, 3, 5)
+            MyProject.Forms.FrmProfit.CmbDoctors.SelectedIndex = 0
+            MyProject.Forms.FrmProfit.cmdPrint.PerformClick()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        ' Under a day-first format 5 March must not be read as 3 May.
+        MainModule.cmd.CommandText = "SELECT [Pharmacy Purchases] FROM Profit_Actual_Purchases"
+        Assert.Equal(100, CDbl(MainModule.cmd.ExecuteScalar()), 6)
+        MyProject.Forms.frmReport.Close()
+        MyProject.Forms.FrmProfit.Close()
+    End Sub
+
+    <Fact>
     Public Sub CustomerPrintShowsThePhotoReportForThatCustomer()
         TestDb.UseCopy()
         Dim photo = Path.GetTempFileName()
