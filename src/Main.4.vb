@@ -183,22 +183,22 @@ Partial Public Class Main
     End Sub
 
     Private Sub PictureBox2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicInvoice.MouseLeave
-        CL(PicInvoice)
+        UnhighlightPicture(PicInvoice)
     End Sub
     Private Sub PictureBox2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicInvoice.MouseMove
-        CM(PicInvoice)
+        HighlightPicture(PicInvoice)
     End Sub
     Private Sub PictureBox5_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicExpenses.MouseLeave
-        CL(PicExpenses)
+        UnhighlightPicture(PicExpenses)
     End Sub
     Private Sub PictureBox5_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicExpenses.MouseMove
-        CM(PicExpenses)
+        HighlightPicture(PicExpenses)
     End Sub
     Private Sub PictureBox6_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicProfit.MouseLeave
-        CL(PicProfit)
+        UnhighlightPicture(PicProfit)
     End Sub
     Private Sub PictureBox6_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicProfit.MouseMove
-        CM(PicProfit)
+        HighlightPicture(PicProfit)
     End Sub
     ''' <summary>
     ''' Toggles the patient sub-panel. Hidepanel runs first so only one sub-panel is open at a time.
@@ -245,86 +245,86 @@ Partial Public Class Main
         End If
     End Sub
     ''' <summary>
-    ''' Hover highlight. It is undone by CL.
+    ''' Hover highlight. It is undone by UnhighlightPicture.
     ''' </summary>
-    Private Sub CM(ByRef Pic As PictureBox)
+    Private Sub HighlightPicture(ByRef Pic As PictureBox)
         Pic.BorderStyle = BorderStyle.FixedSingle
         Pic.BackColor = Color.AliceBlue
     End Sub
-    Private Sub CL(ByRef Pic As PictureBox)
+    Private Sub UnhighlightPicture(ByRef Pic As PictureBox)
         Pic.BorderStyle = BorderStyle.None
         ' Restores PnlMain's colour so the picture blends back into the panel.
         Pic.BackColor = PnlMain.BackColor
     End Sub
     Private Sub PictureBox15_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicPres.MouseLeave
-        CL(PicPres)
+        UnhighlightPicture(PicPres)
     End Sub
     Private Sub PictureBox15_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicPres.MouseMove
-        CM(PicPres)
+        HighlightPicture(PicPres)
     End Sub
     Private Sub PictureBox16_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicMid.MouseLeave
-        CL(PicMid)
+        UnhighlightPicture(PicMid)
     End Sub
     Private Sub PictureBox16_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicMid.MouseMove
-        CM(PicMid)
+        HighlightPicture(PicMid)
     End Sub
 
     Private Sub PictureBox14_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicPat.MouseLeave
-        CL(PicPat)
+        UnhighlightPicture(PicPat)
     End Sub
     Private Sub PictureBox14_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicPat.MouseMove
-        CM(PicPat)
+        HighlightPicture(PicPat)
     End Sub
     Private Sub PictureBox9_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicApp.MouseLeave
-        CL(PicApp)
+        UnhighlightPicture(PicApp)
     End Sub
     Private Sub PictureBox9_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicApp.MouseMove
-        CM(PicApp)
+        HighlightPicture(PicApp)
     End Sub
     Private Sub PictureBox10_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicEvent.MouseLeave
-        CL(PicEvent)
+        UnhighlightPicture(PicEvent)
     End Sub
     Private Sub PictureBox10_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicEvent.MouseMove
-        CM(PicEvent)
+        HighlightPicture(PicEvent)
     End Sub
 
     Private Sub PictureBox13_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicFollow.MouseLeave
-        CL(PicFollow)
+        UnhighlightPicture(PicFollow)
     End Sub
 
     Private Sub PictureBox13_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicFollow.MouseMove
-        CM(PicFollow)
+        HighlightPicture(PicFollow)
     End Sub
     Private Sub PictureBox11_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicRet.MouseLeave
-        CL(PicRet)
+        UnhighlightPicture(PicRet)
     End Sub
     Private Sub PictureBox11_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicRet.MouseMove
-        CM(PicRet)
+        HighlightPicture(PicRet)
     End Sub
     Private Sub PictureBox8_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicPur.MouseLeave
-        CL(PicPur)
+        UnhighlightPicture(PicPur)
     End Sub
     Private Sub PictureBox8_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicPur.MouseMove
-        CM(PicPur)
+        HighlightPicture(PicPur)
     End Sub
     Private Sub PictureBox12_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
-        ' sender is passed straight to CL, so the handler only works when sender is a PictureBox.
-        CL(sender)
+        ' sender is passed straight to UnhighlightPicture, so the handler only works when sender is a PictureBox.
+        UnhighlightPicture(sender)
     End Sub
     Private Sub PictureBox12_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        CM(sender)
+        HighlightPicture(sender)
     End Sub
     Private Sub PictureBox1_MouseLeave_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicPhoto.MouseLeave
-        CL(PicPhoto)
+        UnhighlightPicture(PicPhoto)
     End Sub
     Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicPhoto.MouseMove
-        CM(PicPhoto)
+        HighlightPicture(PicPhoto)
     End Sub
     Private Sub PictureBox3_MouseLeave_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicReminder.MouseLeave
-        CL(PicReminder)
+        UnhighlightPicture(PicReminder)
     End Sub
     Private Sub PictureBox3_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicReminder.MouseMove
-        CM(PicReminder)
+        HighlightPicture(PicReminder)
     End Sub
 
     ''' <summary>
@@ -346,22 +346,22 @@ Partial Public Class Main
     End Sub
 
     Private Sub PicPharmMain_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicPharmMain.MouseMove
-        CM(PicPharmMain)
+        HighlightPicture(PicPharmMain)
     End Sub
     Private Sub PicPharmMain_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicPharmMain.MouseLeave
-        CL(PicPharmMain)
+        UnhighlightPicture(PicPharmMain)
     End Sub
     Private Sub PicPatMain_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicPatMain.MouseLeave
-        CL(PicPatMain)
+        UnhighlightPicture(PicPatMain)
     End Sub
     Private Sub PicPatMain_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicPatMain.MouseMove
-        CM(PicPatMain)
+        HighlightPicture(PicPatMain)
     End Sub
     Private Sub PicAppMain_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicAppMain.MouseLeave
-        CL(PicAppMain)
+        UnhighlightPicture(PicAppMain)
     End Sub
     Private Sub PicAppMain_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicAppMain.MouseMove
-        CM(PicAppMain)
+        HighlightPicture(PicAppMain)
     End Sub
     Private Sub Main_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseClick
 
@@ -383,7 +383,7 @@ Partial Public Class Main
             If TypeOf CTL Is Panel Then
                 For Each SubCTL As Object In CTL.Controls
                     If TypeOf SubCTL Is PictureBox Then
-                        CL(SubCTL)
+                        UnhighlightPicture(SubCTL)
                     End If
                 Next
             End If
