@@ -22,7 +22,7 @@ Module RMadule
         AppointmentAll
         AppointmentPatnt
         AppointmentAllPatnt
-        DoctorPatientMedReportttt
+        DoctorPatientMedReport
         Expenses
         GRExp
         GRExpYear
@@ -69,7 +69,7 @@ Module RMadule
         AppointmentAll
         AppointmentPatnt
         AppointmentAllPatnt
-        DoctorPatientMedReportttt
+        DoctorPatientMedReport
         PatMidAllNames
         DocMidAllNames
         Expenses

@@ -714,7 +714,7 @@ Public Class PatientPrescription
                     End If
                 End If
                 Me.Cursor = Cursors.WaitCursor
-                Gd_Report = ReportsType.DoctorPatientMedReportttt
+                Gd_Report = ReportsType.DoctorPatientMedReport
                 frmReport.Show()
                 Me.Cursor = Cursors.Default
                 cmbSePat.Enabled = True

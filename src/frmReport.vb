@@ -113,7 +113,7 @@ Public Class frmReport
             Case ReportsType.AppointmentAllPatnt
                 crpt = New crptAppointmentAllPatnt
                 myText = "Employees & Stuff"
-            Case ReportsType.DoctorPatientMedReportttt
+            Case ReportsType.DoctorPatientMedReport
                 crpt = New DoctorPatientMedReport
                 myText = "Customer Medical Report"
             Case ReportsType.DocPresDiffPatnt

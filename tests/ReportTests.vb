@@ -16,7 +16,7 @@ Public Class ReportTests
         ReportsType.Appointment, ReportsType.AppointmentAll, ReportsType.BALANCES_reminder, ReportsType.Customer_Department,
         ReportsType.Customer_Designation, ReportsType.Customer_Grade, ReportsType.Customer_Type, ReportsType.Despense_doctor,
         ReportsType.Despense_patient, ReportsType.Dis_product, ReportsType.Dispense, ReportsType.Dispense_Balance,
-        ReportsType.Dispense_Info_logo, ReportsType.DocPresDiffPatnt_logo, ReportsType.DoctorPatientMedReportttt,
+        ReportsType.Dispense_Info_logo, ReportsType.DocPresDiffPatnt_logo, ReportsType.DoctorPatientMedReport,
         ReportsType.DoctorStuff, ReportsType.Expenses, ReportsType.GRDisease, ReportsType.GRDoctorApp, ReportsType.GRExp,
         ReportsType.GRExpYear, ReportsType.GRExpcateg_month, ReportsType.GROneDocApp, ReportsType.GRPatientGroups,
         ReportsType.GRSex, ReportsType.GRTreatment, ReportsType.GrCustomer_Grade, ReportsType.GrInvoice,
