@@ -449,7 +449,7 @@ Partial Public Class frmApp
 
 
     Private Sub txtPatient_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPatient.TextChanged
-        PASESR()
+        SearchCustomers()
     End Sub
 
     ''' <summary>
@@ -457,7 +457,7 @@ Partial Public Class frmApp
     ''' failure in the search or the column setup is swallowed, and the grid is still shown
     ''' afterwards.
     ''' </summary>
-    Private Sub PASESR()
+    Private Sub SearchCustomers()
         Dim N As Object
         Dim NI As Boolean = False
 
@@ -497,24 +497,24 @@ Partial Public Class frmApp
             With gridResult
                 R = .CurrentCell.RowIndex
                 ' Cell 0 is the hidden patientId column and cell 1 the visible name, as laid out
-                ' in PASESR. An empty grid or a null id throws, and the Catch leaves the result
+                ' in SearchCustomers. An empty grid or a null id throws, and the Catch leaves the result
                 ' panel open.
                 patientId = .Rows(R).Cells(0).Value
                 txtPatient.Text = .Rows(R).Cells(1).Value.ToString
             End With
             ' This must stay after the text assignment above. That assignment raises TextChanged,
-            ' which runs PASESR again and shows pPoss, so hiding it any earlier would be undone.
+            ' which runs SearchCustomers again and shows pPoss, so hiding it any earlier would be undone.
             pPoss.Visible = False
         Catch ex As Exception
         End Try
     End Sub
 
     Private Sub cmbpn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbpn.SelectedIndexChanged
-        PASESR()
+        SearchCustomers()
     End Sub
 
     Private Sub cmbrec_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbrec.SelectedIndexChanged
-        PASESR()
+        SearchCustomers()
     End Sub
 
     Private Sub Label29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label29.Click

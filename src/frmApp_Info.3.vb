@@ -403,9 +403,9 @@ ExitPoint:
     End Sub
 
     Private Sub txtPatient_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPatient.TextChanged
-        PASESR()
+        SearchCustomers()
     End Sub
-    Private Sub PASESR()
+    Private Sub SearchCustomers()
         Dim n As Boolean = False
         Try
             If Trim(txtPatient.Text) = "" Then
@@ -435,16 +435,16 @@ ExitPoint:
     End Sub
 
     Private Sub cmbpn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbpn.SelectedIndexChanged
-        PASESR()
+        SearchCustomers()
     End Sub
 
     Private Sub cmbrec_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbrec.SelectedIndexChanged
-        PASESR()
+        SearchCustomers()
     End Sub
 
     ''' <summary>
     ''' Takes the clicked search result as the appointment's customer: cell 0 is the hidden
-    ''' patientId, 1 the name and 4 the mobile, as PASESR lays them out.
+    ''' patientId, 1 the name and 4 the mobile, as SearchCustomers lays them out.
     ''' </summary>
     Private Sub gridResult_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gridResult.CellClick
         Dim R As Integer
@@ -452,11 +452,11 @@ ExitPoint:
             With gridResult
                 R = .CurrentCell.RowIndex
                 patientId = .Rows(R).Cells(0).Value
-                ' The mobile is read first: the name's TextChanged runs PASESR, which refills the grid.
+                ' The mobile is read first: the name's TextChanged runs SearchCustomers, which refills the grid.
                 TxtMobile.Text = .Rows(R).Cells(4).Value.ToString
                 txtPatient.Text = .Rows(R).Cells(1).Value.ToString
             End With
-            ' After the text assignment, whose TextChanged runs PASESR and shows pPoss again.
+            ' After the text assignment, whose TextChanged runs SearchCustomers and shows pPoss again.
             pPoss.Visible = False
         Catch ex As Exception
         End Try

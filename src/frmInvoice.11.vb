@@ -381,11 +381,11 @@ Partial Public Class frmInvoice
     End Sub
 
     Private Sub TextBox1_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
-        PASESR()
+        SearchCustomers()
 
 
     End Sub
-    Private Sub PASESR()
+    Private Sub SearchCustomers()
         Dim N As Boolean = False
         Try
             ' A blank search clears the selected customer by setting both ids to 0, and leaves the
@@ -531,6 +531,6 @@ Partial Public Class frmInvoice
     End Sub
 
     Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
-        PASESR1()
+        SearchCustomersOfSearchGroup()
     End Sub
 End Class

@@ -6,7 +6,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class frmInvoice
     Inherits System.Windows.Forms.Form
 
-    Private Sub PASESR1()
+    Private Sub SearchCustomersOfSearchGroup()
         Dim X As Boolean
         Try
             If Trim(TextBox2.Text) = "" Then
@@ -237,19 +237,19 @@ Partial Public Class frmInvoice
         txtFees.Text = Mytotal
     End Sub
     Private Sub cmbpn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbpn.SelectedIndexChanged
-        PASESR()
+        SearchCustomers()
     End Sub
 
     Private Sub cmbrec_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbrec.SelectedIndexChanged
-        PASESR()
+        SearchCustomers()
     End Sub
 
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
-        PASESR1()
+        SearchCustomersOfSearchGroup()
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
-        PASESR1()
+        SearchCustomersOfSearchGroup()
     End Sub
 
 #Region " Windows Form Designer generated code "

@@ -504,9 +504,9 @@ Partial Public Class frmPatFile
 
 
     Private Sub txtSePatient_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtSePatient.TextChanged
-        PASESR()
+        SearchCustomers()
     End Sub
-    Private Sub PASESR()
+    Private Sub SearchCustomers()
         Dim a As Object
         Dim m As Boolean = False
         Try

@@ -592,14 +592,14 @@ Partial Public Class frmPatFile
     End Sub
 
     ''' <summary>
-    ''' Both the cmbpn and cmbrec lists run PASESR on every selection change.
+    ''' Both the cmbpn and cmbrec lists run SearchCustomers on every selection change.
     ''' </summary>
     Private Sub cmbpn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbpn.SelectedIndexChanged
-        PASESR()
+        SearchCustomers()
     End Sub
 
     Private Sub cmbrec_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbrec.SelectedIndexChanged
-        PASESR()
+        SearchCustomers()
     End Sub
 
 

@@ -22,7 +22,7 @@ Public Class frmfollowupcall
         dttime.Value = Date.Now
         dttime.Format = DateTimePickerFormat.Time
         ApplyFormat(Dtdate)
-        ' Setting these fires SelectedIndexChanged and so PASESR. While TextBox1 is empty, that
+        ' Setting these fires SelectedIndexChanged and so SearchCustomers. While TextBox1 is empty, that
         ' only clears patientId.
         cmbpn.SelectedIndex = 1
         cmbrec.SelectedIndex = 1
@@ -269,7 +269,7 @@ Public Class frmfollowupcall
         ApplyFormat(Dtdate)
         patientId = Nothing
         folloid = 0
-        ' Clearing the text fires TextChanged. PASESR then clears patientId and returns without
+        ' Clearing the text fires TextChanged. SearchCustomers then clears patientId and returns without
         ' showing the panel.
         TextBox1.Text = ""
         Panel2.Visible = False
@@ -337,9 +337,9 @@ Public Class frmfollowupcall
 
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
-        PASESR()
+        SearchCustomers()
     End Sub
-    Private Sub PASESR()
+    Private Sub SearchCustomers()
         Dim be As Boolean = False
         Try
             ' Empty text clears the picked customer and returns before the panel is shown. Exit
@@ -431,7 +431,7 @@ Public Class frmfollowupcall
             ptid = patientId
             Me.gridfollowups()
             ' This must stay after the TextBox1.Text assignment above. That assignment fires
-            ' TextChanged, which runs PASESR and shows the panel again.
+            ' TextChanged, which runs SearchCustomers and shows the panel again.
             Panel2.Visible = False
         Catch ex As Exception
         End Try
@@ -439,11 +439,11 @@ Public Class frmfollowupcall
 
 
     Private Sub cmbpn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbpn.SelectedIndexChanged
-        PASESR()
+        SearchCustomers()
     End Sub
 
     Private Sub cmbrec_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbrec.SelectedIndexChanged
-        PASESR()
+        SearchCustomers()
     End Sub
 
 

@@ -207,7 +207,7 @@ Public Class frmnewPatPhoto
         gridview()
     End Sub
     ''' <summary>
-    ''' Emptying txtsepat reruns PASESR1, which sets patientid to 0. patientid is also zeroed before
+    ''' Emptying txtsepat reruns SearchCustomersOfSearchGroup, which sets patientid to 0. patientid is also zeroed before
     ''' gridview so the list is not left filtered to the last customer.
     ''' </summary>
     Private Sub ClearME()
@@ -250,7 +250,7 @@ Public Class frmnewPatPhoto
                 rxid = CType(.Rows(rin).Cells(6).Value.ToString, Integer)
                 Sepatientid = CType(.Rows(rin).Cells(0).Value, Integer)
                 TextBox1.Text = .Rows(rin).Cells(1).Value.ToString
-                ' Setting TextBox1.Text runs PASESR, which shows the search panel, so it is hidden
+                ' Setting TextBox1.Text runs SearchCustomers, which shows the search panel, so it is hidden
                 ' again after the assignment.
                 Panel2.Visible = False
                 dtpDate.Value = CDate(.Rows(rin).Cells(2).Value.ToString)
@@ -843,7 +843,7 @@ Public Class frmnewPatPhoto
     End Sub
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
-        PASESR()
+        SearchCustomers()
     End Sub
 
 
@@ -853,7 +853,7 @@ Public Class frmnewPatPhoto
     ''' Empty text zeroes patientid and leaves the panel as it is. A failed search is swallowed, and
     ''' the panel is still shown below.
     ''' </summary>
-    Private Sub PASESR()
+    Private Sub SearchCustomers()
         Dim N As Boolean = False
         Try
 
@@ -945,7 +945,7 @@ Public Class frmnewPatPhoto
                 TextBox1.Text = .Rows(selectedSerial).Cells(1).Value.ToString()
                 Me.cmdSave.Enabled = True
             End With
-            ' Assigning TextBox1.Text above reran PASESR and reopened this panel, so hiding it has
+            ' Assigning TextBox1.Text above reran SearchCustomers and reopened this panel, so hiding it has
             ' to come last.
             Panel2.Visible = False
 
@@ -959,11 +959,11 @@ Public Class frmnewPatPhoto
 #End Region
 
     Private Sub txtsepat_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtsepat.TextChanged
-        PASESR1()
+        SearchCustomersOfSearchGroup()
     End Sub
 
 #Region "subNumbersearch1"
-    Private Sub PASESR1()
+    Private Sub SearchCustomersOfSearchGroup()
         Dim N As Boolean = False
 
         Try
@@ -1055,7 +1055,7 @@ Public Class frmnewPatPhoto
 
             End With
 
-            ' Assigning txtsepat.Text reran PASESR1 and showed the panel again, so these lines
+            ' Assigning txtsepat.Text reran SearchCustomersOfSearchGroup and showed the panel again, so these lines
             ' must stay after it.
             Me.panpat.Visible = False
             Me.gridsepat.Visible = False
@@ -1073,16 +1073,16 @@ Public Class frmnewPatPhoto
     ''' Changing a search option reruns the current search.
     ''' </summary>
     Private Sub cmbpn_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbpn.SelectedIndexChanged
-        PASESR()
+        SearchCustomers()
     End Sub
     Private Sub cmbrec_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbrec.SelectedIndexChanged
-        PASESR()
+        SearchCustomers()
     End Sub
     Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
-        PASESR1()
+        SearchCustomersOfSearchGroup()
     End Sub
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
-        PASESR1()
+        SearchCustomersOfSearchGroup()
     End Sub
 #End Region
 End Class
