@@ -129,7 +129,7 @@ Partial Public Class FrmAPP_Info
         ' Cancelled is refused before any other check, so a new appointment always starts as
         ' another status.
         If CmbStatus.Text = "Cancelled" Then
-            MsgBox("Cannot make status " & CmbStatus.Text & " without making it Booked or Waiting!", 16, Clinic)
+            MsgBox("Cannot make status " & CmbStatus.Text & " without making it Booked or Waiting!", MsgBoxStyle.Critical, Clinic)
             ErrProvider.SetError(CmbStatus, "Please Select True Status")
             CmbStatus.Focus()
             Exit Sub

@@ -143,10 +143,10 @@ Public Class frmExpensesCat
                         Dr.Close()
 
                         If Trim(txtCategory.Text).Equals("") Then
-                            MsgBox("Please Enter the Category Data ", 64, Clinic)
+                            MsgBox("Please Enter the Category Data ", MsgBoxStyle.Information, Clinic)
                             Exit Sub
                         ElseIf Trim(txtName.Text = "") Then
-                            MsgBox("Please Enter the Sub Category Data ", 64, Clinic)
+                            MsgBox("Please Enter the Sub Category Data ", MsgBoxStyle.Information, Clinic)
                             tvExpenses.Nodes.Clear()
                             Fill_TreeView(tvExpenses)
                             txtName.Text = ""
@@ -245,7 +245,7 @@ Public Class frmExpensesCat
         Catch ex As System.NullReferenceException
             Throw
         Catch ex As System.IndexOutOfRangeException
-            MsgBox("You Should Select Category First To add or delete or edit it..", 64, Clinic)
+            MsgBox("You Should Select Category First To add or delete or edit it..", MsgBoxStyle.Information, Clinic)
         End Try
     End Sub
     ''' <summary>
@@ -486,10 +486,10 @@ Public Class frmExpensesCat
 
         State()
         If Trim(txtName1.Text) = "" Then
-            MsgBox("I Couldnot Change Sub Category Name With no data ...", 64, Clinic)
+            MsgBox("I Couldnot Change Sub Category Name With no data ...", MsgBoxStyle.Information, Clinic)
             Exit Sub
         ElseIf Trim(txtName1.Text).Equals(SelectedNode.Text) Then
-            MsgBox("The Selected Category Name Doesnot Changed...", 64, Clinic)
+            MsgBox("The Selected Category Name Doesnot Changed...", MsgBoxStyle.Information, Clinic)
             Exit Sub
         End If
         Dim allPar As String = getAllParentsCode(SelectedNode)
@@ -649,7 +649,7 @@ Public Class frmExpensesCat
                 Exit Sub
             End If
         Catch ex As System.NullReferenceException
-            MsgBox("You Should Select Category First To add or delete or edit it..", 64, Clinic)
+            MsgBox("You Should Select Category First To add or delete or edit it..", MsgBoxStyle.Information, Clinic)
             Exit Sub
         Catch ex As Exception
             If SelectedNode.Text = "" Then
@@ -661,7 +661,7 @@ Public Class frmExpensesCat
             getCode_ParentNodes(ParentOne, SelectedNode)
         End Try
         If Trim(txtName.Text) = "" Then
-            MsgBox("Please Fill Sub Category With Data....", 64, Clinic)
+            MsgBox("Please Fill Sub Category With Data....", MsgBoxStyle.Information, Clinic)
             txtName.Focus()
         Else
             Dim smallParentC As Integer = 3
@@ -738,7 +738,7 @@ Public Class frmExpensesCat
         Dr.Close()
 
         If Trim(txtCategory.Text).Equals("") Then
-            MsgBox("Please Enter the Category Data ", 64, Clinic)
+            MsgBox("Please Enter the Category Data ", MsgBoxStyle.Information, Clinic)
             Exit Sub
         Else
             Sql = "Insert into Cat_Test(Exp_Code,Exp_Name,Exp_ParentId,Exp_status) values(?,?,0,1)"
@@ -776,7 +776,7 @@ Public Class frmExpensesCat
             ParentOne = False
             getCode_ParentNodes(ParentOne, SelectedNode)
         Catch ex As System.NullReferenceException
-            MsgBox("You Should Select Category First To Delete it..", 64, Clinic)
+            MsgBox("You Should Select Category First To Delete it..", MsgBoxStyle.Information, Clinic)
             Exit Sub
         Catch ex As Exception
             If SelectedNode.Text = "" Then
