@@ -368,7 +368,7 @@ Partial Public Class frmApp
             Next
             If IsHoliday Then
                 With grd_Apps
-                    For i = CInt(0) To (.Rows - 1)
+                    For i = 0 To .Rows - 1
                         If i = 0 Then
                             .Row = 0
                             .Col = colop
@@ -376,7 +376,7 @@ Partial Public Class frmApp
                         Else
                             .TextMatrix(i, colop) = "Holiday"
                             .MergeCol(colop) = True
-                            .MergeCells = 3
+                            .MergeCells = MergeCellsSettings.flexMergeRestrictColumns
                             .FixedAlignment(1) = 1
                             .Col = colop
                             .Row = i

@@ -377,8 +377,7 @@ Partial Public Class Main
 
     Private Sub OptionToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionToolStripMenuItem.Click, OptionToolStripMenuItem1.Click
         closeall()
-        Dim frm As Form = frmOption
-        frm.MdiParent = CType(Me, Form)
+        frmOption.MdiParent = Me
         frmOption.Show()
 
     End Sub
