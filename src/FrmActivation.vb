@@ -42,7 +42,7 @@ Public Class FrmActivation
 
     ''' <summary>
     ''' Activation: the licence server is asked for this machine's row of product 70006, as the
-    ''' update check does (Main.5.vb). Basic accepts any row; the other versions also need
+    ''' update check does (Main.UpdateCheck.vb). Basic accepts any row; the other versions also need
     ''' Purchase_Status and Status to be 1; the row must have Exp_Value = 1. Any failure, an
     ''' unreachable server included, leaves the copy as it is.
     ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Shown by the update check (Main.5.vb, Timer2_Tick and Check For Update) when a newer version
+''' Shown by the update check (Main.UpdateCheck.vb, Timer2_Tick and Check For Update) when a newer version
 ''' is published for a licensed copy. Download points UpdateFilePath at the new version and opens
 ''' DownloadUPdate, which reads the path when it is constructed; Later closes without it.
 ''' </summary>

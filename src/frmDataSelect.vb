@@ -30,7 +30,7 @@ Public Class frmDataSelect
 
     ''' <summary>
     ''' Local is the database shipped beside the program, written exactly as Main_Load tells Local
-    ''' from Server (Main.2.vb:267); Server is the chosen file. appPath and DataPath take the full
+    ''' from Server (Main.ShowDatabaseLocation); Server is the chosen file. appPath and DataPath take the full
     ''' path only once the file opens as the program's database.
     ''' </summary>
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
