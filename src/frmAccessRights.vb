@@ -185,14 +185,7 @@ Public Class frmAccessRights
             Me.ChkSearch.Checked = Dr("emp_Search")
             Me.ChkDelete.Checked = Dr("emp_delete")
             Me.CheckBox3.Checked = Dr("emp_All")
-            Dim docs As Object = Split(CStr(Dr("All_Doctors")), ",")
-            Dim allDocs As Boolean = IIf(docs(0) = 0, True, False)
-            For j As Integer = 0 To Me.clbDoctors.Items.Count - 1
-                Me.clbDoctors.SetItemChecked(j, allDocs)
-            Next
-            For j As Integer = 0 To UBound(docs)
-                CheckItem(Me.clbDoctors, True, CInt(docs(j)), "")
-            Next
+            CheckDoctors(CStr(Dr("All_Doctors")))
 
 
             If Dr.IsClosed = False Then Dr.Close()
@@ -216,12 +209,22 @@ Public Class frmAccessRights
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Me.Close()
     End Sub
+    ''' <summary>
+    ''' Ticks the doctors of a login's All_Doctors list; a list starting with 0 ticks them all.
+    ''' </summary>
+    Private Sub CheckDoctors(ByVal allDoctors As String)
+        Dim docs As Object = Split(allDoctors, ",")
+        Dim allDocs As Boolean = IIf(docs(0) = 0, True, False)
+        For i As Integer = 0 To Me.clbDoctors.Items.Count - 1
+            Me.clbDoctors.SetItemChecked(i, allDocs)
+        Next
+        For i As Integer = 0 To UBound(docs)
+            CheckItem(Me.clbDoctors, True, CInt(docs(i)), "")
+        Next
+    End Sub
     Private Sub gridEmployee_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gridEmployee.CellClick
-        Dim i As Object
-        Dim CB_CHECK As Boolean
         Dim _Pass As String
         Dim insuPrice As Object
-        Dim temp As Object
 
         Try
             With Me.gridEmployee
@@ -258,14 +261,7 @@ Public Class frmAccessRights
                 Me.ChkDelete.Checked = .Rows(row).Cells(27).Value
                 Me.CheckBox3.Checked = .Rows(row).Cells(28).Value
 
-                temp = Split(CStr(.Rows(row).Cells(29).Value), ",")
-                CB_CHECK = IIf(temp(0) = 0, True, False)
-                For i = 0 To Me.clbDoctors.Items.Count - 1
-                    Me.clbDoctors.SetItemChecked(i, CB_CHECK)
-                Next
-                For i = 0 To UBound(temp)
-                    CheckItem(Me.clbDoctors, True, CInt(temp(i)), "")
-                Next
+                CheckDoctors(CStr(.Rows(row).Cells(29).Value))
                 User_Groups = .Rows(row).Cells(30).Value.ToString()
                 User_Pro_Cat = .Rows(row).Cells(31).Value.ToString()
                 User_Products = .Rows(row).Cells(32).Value.ToString()
