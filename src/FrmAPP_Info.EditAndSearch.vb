@@ -181,7 +181,7 @@ Partial Public Class FrmAPP_Info
                             End If
                         End If
                     End If
-                    If Dates(3) <= Dates(2) Then
+                    If Dates(0) < Dates(2) Then
                         If ISEDIT = True Then
                             If dr1 <> TXTFORM Then
                                 MsgBox("This Employee Has An Appointment with Customer,please select another time", MsgBoxStyle.Critical, Clinic)

@@ -324,7 +324,7 @@ Partial Public Class FrmAPP_Info
                     If mAppTimes(1) >= mAppTimes(0) Then
                         MsgBox("This Employee Has An Appointment with Another Customer,please select another time", MsgBoxStyle.Critical, Clinic)
                         Exit Sub
-                    ElseIf mAppTimes(3) <= mAppTimes(2) Then
+                    ElseIf mAppTimes(0) < mAppTimes(2) Then
                         MsgBox("This Employee Has An Appointment with Another Customer,please select another time", MsgBoxStyle.Critical, Clinic)
                         Exit Sub
                     End If

@@ -191,6 +191,37 @@ Public Class AppointmentTests
     End Sub
 
     <Fact>
+    Public Sub A_booking_or_edit_over_the_end_of_the_employees_appointment_is_refused()
+        Dim db = TestDb.UseCopy()
+        Dim color As Integer
+        Dim appId = BookedDay(db, color)
+        Sql(db, "update appointments set app_time_from='1899-12-30 10:30:00', app_time_to='1899-12-30 11:30:00'")
+        Sql(db, "insert into PATIENT_DETAILS (Pet_Owner_SP, patient_firstname, patient_lastname, patient_mobile, patient_doctor, patient_status) values (0, 'Bob', 'Ray', '0666', 1, 1)")
+        Dim grid = OpenDailyAppointments().grd_Apps
+        Try
+            Assert.Equal(0, ClickCell(grid, 2, 1))
+            Dim info = MyProject.Forms.FrmAPP_Info
+            info.txtPatient.Text = "Ray"
+            TestDb.ClickCell(info.gridResult, 0)
+            info.CmbStatus.SelectedIndex = 2
+            info.CmbFrom.Text = "11:00"
+            info.CmbTo.Text = "12:00"
+            Assert.Equal(1, TestDb.Answered(Sub() info.cmdSave.PerformClick()))
+            info.CmbFrom.Text = "09:30"
+            Assert.Equal(1, TestDb.Answered(Sub() info.cmdSave.PerformClick()))
+            ' Bob's 09:30 booking moved to 11:00-12:00 is refused as well.
+            Assert.Equal(0, ClickCell(grid, 2, 1))
+            info = MyProject.Forms.FrmAPP_Info
+            info.CmbFrom.Text = "11:00"
+            info.CmbTo.Text = "12:00"
+            Assert.Equal(1, TestDb.Answered(Sub() info.cmdEdit.PerformClick()))
+            Assert.Equal("1899-12-30 09:30:00", Sql(db, "select group_concat(app_time_from) from appointments where appId<>?", appId))
+        Finally
+            MyProject.Forms.frmApp.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub A_follow_up_partly_overlapping_the_customers_booking_is_refused()
         Dim db = TestDb.UseCopy()
         Dim color As Integer
