@@ -164,6 +164,10 @@ Public Class frmfollowupcall
 
             End If
         End If
+        If ptid = 0 Then
+            MsgBox("Please select the customer from the list", vbInformation, msgTitle)
+            Exit Sub
+        End If
 
         State()
         selstr = "insert into followup_call(follow_patientid,follow_doctorid,follow_date,follow_time,follow_notes) "
@@ -227,10 +231,14 @@ Public Class frmfollowupcall
                 Exit Sub
             End If
         End If
+        If ptid = 0 Then
+            MsgBox("Please select the customer from the list", vbInformation, msgTitle)
+            Exit Sub
+        End If
 
         State()
-        ' ptid and docid come from the last row click, customer pick or employee change, not from
-        ' what the fields show now.
+        ' ptid comes from the last row click or customer pick (a changed name clears it), docid
+        ' from the last row click or employee change.
         Sql = "update followup_call set follow_date='" & Format(Dtdate.Value, LocalFormat) & "',follow_time='" & dttime.Value.ToShortTimeString & "',follow_patientid=" & ptid & ",follow_doctorid =" & docid & ",follow_Notes=? where follow_id=" & folloid
         cmd.CommandText = Sql
         cmd.Parameters.Clear()
@@ -337,6 +345,8 @@ Public Class frmfollowupcall
 
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
+        ' A changed name no longer names the picked customer.
+        ptid = 0
         SearchCustomers()
     End Sub
     Private Sub SearchCustomers()

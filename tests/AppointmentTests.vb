@@ -264,6 +264,26 @@ Public Class AppointmentTests
     End Sub
 
     <Fact>
+    Public Sub A_follow_up_under_a_typed_name_that_was_not_picked_is_refused()
+        Dim db = TestDb.UseCopy()
+        Sql(db, "insert into PATIENT_DETAILS (Pet_Owner_SP, patient_firstname, patient_lastname, patient_doctor, patient_status) values (0, 'Ann', 'Lee', 1, 1)")
+        TestDb.LogIn()
+        MyProject.Forms.Main.FollowUpCallsToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmfollowupcall
+        Try
+            f.TextBox1.Text = "Lee"
+            TestDb.ClickCell(f.DataGridView1, 0)
+            f.TextBox1.Text = "Ray"
+            f.cmbdoctor.SelectedIndex = 1
+            f.Dtdate.Value = Date.Today.AddDays(1)
+            Assert.Equal(1, TestDb.Answered(Sub() f.cmdsave.PerformClick()))
+            Assert.Equal(0L, Sql(db, "select count(*) from followup_call"))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Start_pops_up_pending_reminders_and_a_click_opens_Reminders()
         Dim db = TestDb.UseCopy()
         Dim emp As Integer = CInt(Sql(db, "select empId from Rights where rightsId=1"))
