@@ -164,8 +164,8 @@ Public Class frmfollowupcall
 
             End If
         End If
-        If ptid = 0 Then
-            MsgBox("Please select the customer from the list", vbInformation, msgTitle)
+        If ptid = 0 Or docid = 0 Then
+            MsgBox("Please select the customer from the list and the employee", vbInformation, msgTitle)
             Exit Sub
         End If
 
@@ -231,8 +231,8 @@ Public Class frmfollowupcall
                 Exit Sub
             End If
         End If
-        If ptid = 0 Then
-            MsgBox("Please select the customer from the list", vbInformation, msgTitle)
+        If ptid = 0 Or docid = 0 Then
+            MsgBox("Please select the customer from the list and the employee", vbInformation, msgTitle)
             Exit Sub
         End If
 

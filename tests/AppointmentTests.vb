@@ -264,7 +264,7 @@ Public Class AppointmentTests
     End Sub
 
     <Fact>
-    Public Sub A_follow_up_under_a_typed_name_that_was_not_picked_is_refused()
+    Public Sub A_follow_up_needs_a_customer_picked_from_the_list_and_an_employee()
         Dim db = TestDb.UseCopy()
         Sql(db, "insert into PATIENT_DETAILS (Pet_Owner_SP, patient_firstname, patient_lastname, patient_doctor, patient_status) values (0, 'Ann', 'Lee', 1, 1)")
         TestDb.LogIn()
@@ -276,6 +276,10 @@ Public Class AppointmentTests
             f.TextBox1.Text = "Ray"
             f.cmbdoctor.SelectedIndex = 1
             f.Dtdate.Value = Date.Today.AddDays(1)
+            Assert.Equal(1, TestDb.Answered(Sub() f.cmdsave.PerformClick()))
+            f.TextBox1.Text = "Lee"
+            TestDb.ClickCell(f.DataGridView1, 0)
+            f.cmbdoctor.SelectedIndex = 0
             Assert.Equal(1, TestDb.Answered(Sub() f.cmdsave.PerformClick()))
             Assert.Equal(0L, Sql(db, "select count(*) from followup_call"))
         Finally
