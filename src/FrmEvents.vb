@@ -9,6 +9,11 @@ Public Class FrmEvents
     ''' Key of the row picked in the grid. 0 means no row has been picked, and Delete does nothing.
     ''' </summary>
     Dim ev_id As Integer
+    ''' <summary>
+    ''' True while CellClick loads the picked row into the fields, so their change handlers do not
+    ''' refill the grid under it.
+    ''' </summary>
+    Dim loading_row As Boolean
 
 
     Private Sub FrmEvents_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -124,13 +129,14 @@ Public Class FrmEvents
         Try
             Dim row As Int16
 
+            loading_row = True
             With gridevent
                 row = .CurrentCell.RowIndex
                 ' Cell indexes follow the SELECT column order in gridevents: 0 evid, 1 ev_name, 2
                 ' ev_alarm_date, 3 ev_alarm_time, 4 ev_alarm_option, 5 ev_notes, 6 empid.
                 ev_id = .Rows(row).Cells(0).Value.ToString
-                ' Setting TxtName, TxtNotes and DtPicker raises their change handlers, which
-                ' rebind the grid while this row is still being read.
+                ' Setting TxtName, TxtNotes and DtPicker raises their change handlers; loading_row
+                ' keeps them from rebinding the grid while this row is still being read.
                 TxtName.Text = .Rows(row).Cells(1).Value.ToString
                 TxtNotes.Text = .Rows(row).Cells(5).Value.ToString
                 DtPicker.Value = .Rows(row).Cells(2).Value
@@ -161,6 +167,8 @@ Public Class FrmEvents
             Dr = cmd.ExecuteReader
             Dr.Read()
         Catch ex As Exception
+        Finally
+            loading_row = False
         End Try
         ' These run after the Try block, so Edit and Delete are enabled even if loading the row
         ' failed. They also run after FormValidate(Me), so these states are the final ones.
@@ -226,6 +234,7 @@ Public Class FrmEvents
         End If
     End Sub
     Private Sub gridevents()
+        If loading_row Then Exit Sub
         State()
 
         ' The old table is removed before Fill, so each refill replaces the grid rows instead of

@@ -288,6 +288,25 @@ Public Class AppointmentTests
     End Sub
 
     <Fact>
+    Public Sub Events_a_clicked_row_fills_the_fields_with_that_event()
+        Dim db = TestDb.UseCopy()
+        Dim emp As Integer = CInt(Sql(db, "select empId from Rights where rightsId=1"))
+        For Each name In {"ALPHA", "BETA", "GAMMA"}
+            Sql(db, "insert into events (ev_name, ev_alarm_date, ev_alarm_time, ev_alarm_option, ev_notes, empid) values (?, ?, '1899-12-30 09:30:00', 5, ?, ?)",
+                name, Date.Today.ToString("yyyy-MM-dd 00:00:00"), "notes of " & name, emp)
+        Next
+        TestDb.LogIn()
+        MyProject.Forms.Main.EventsToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.FrmEvents
+        Try
+            TestDb.ClickCell(f.gridevent, 2)
+            Assert.Equal("notes of GAMMA", f.TxtNotes.Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Start_pops_up_pending_reminders_and_a_click_opens_Reminders()
         Dim db = TestDb.UseCopy()
         Dim emp As Integer = CInt(Sql(db, "select empId from Rights where rightsId=1"))
