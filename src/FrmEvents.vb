@@ -167,11 +167,13 @@ Public Class FrmEvents
             Dr = cmd.ExecuteReader
             Dr.Read()
         Catch ex As Exception
+            Exit Sub
         Finally
             loading_row = False
         End Try
-        ' These run after the Try block, so Edit and Delete are enabled even if loading the row
-        ' failed. They also run after FormValidate(Me), so these states are the final ones.
+        ' These run only when the row loaded, so a failed load (the blank new row, an empty grid)
+        ' leaves Edit and Delete as they were. They also run after FormValidate(Me), so these
+        ' states are the final ones.
         CmdEdit.Enabled = True
         CmdDelete.Enabled = True
         FormValidate(Me)

@@ -288,7 +288,7 @@ Public Class AppointmentTests
     End Sub
 
     <Fact>
-    Public Sub Events_a_clicked_row_fills_the_fields_with_that_event()
+    Public Sub Events_a_clicked_row_fills_the_fields_with_that_event_and_the_blank_row_none()
         Dim db = TestDb.UseCopy()
         Dim emp As Integer = CInt(Sql(db, "select empId from Rights where rightsId=1"))
         For Each name In {"ALPHA", "BETA", "GAMMA"}
@@ -301,6 +301,10 @@ Public Class AppointmentTests
         Try
             TestDb.ClickCell(f.gridevent, 2)
             Assert.Equal("notes of GAMMA", f.TxtNotes.Text)
+            ' The blank new row loads nothing, so Edit and Delete stay off after Clear.
+            f.cmdClear.PerformClick()
+            TestDb.ClickCell(f.gridevent, 3)
+            Assert.False(f.CmdDelete.Enabled)
         Finally
             f.Close()
         End Try
