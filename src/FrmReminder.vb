@@ -120,7 +120,7 @@ Public Class FrmReminder
 
 
             ' GrdInvoice
-            Sql = "SELECT invoices.inv_number,  invoices.inv_date, inv_amounts.inv_amount, invoices.inv_id, Sum((([inv_amounts].[inv_amount]-(([inv_amounts].[inv_amount]*[invoices].[inv_discount])/100))-([inv_payments].[inv_pay_pat]+[inv_payments].[inv_pay_ins]))) AS Balance," & _
+            Sql = "SELECT invoices.inv_number,  invoices.inv_date, inv_amounts.inv_amount, invoices.inv_id, ([inv_amounts].[inv_amount]-(([inv_amounts].[inv_amount]*[invoices].[inv_discount])/100))-IIf(IsNull(Sum([inv_payments].[inv_pay_pat]+[inv_payments].[inv_pay_ins])),0,Sum([inv_payments].[inv_pay_pat]+[inv_payments].[inv_pay_ins])) AS Balance," & _
                 "IIf(PATIENT_DETAILS.[Pet_Owner_SP]=0,PATIENT_DETAILS.patient_firstname+' '+PATIENT_DETAILS.patient_lastname,PATIENT_DETAILS.patient_firstname) AS PatName, invoices.inv_notes, invoices.Inv_Inv, PATIENT_DETAILS.patientId,PATIENT_DETAILS.patient_email,PATIENT_DETAILS.patient_phone,PATIENT_DETAILS.patient_mobile FROM (((invoices LEFT JOIN inv_payments ON invoices.inv_id = inv_payments.inv_id)" & _
                 " INNER JOIN EMPLOYEES ON invoices.inv_doctorid = EMPLOYEES.empId) INNER JOIN PATIENT_DETAILS ON invoices.inv_patientid = PATIENT_DETAILS.patientId) INNER JOIN inv_amounts ON invoices.inv_id = inv_amounts.inv_id "
             Dim F, G

@@ -42,6 +42,9 @@ Public Class DatabaseTests
              "insert into invoices(inv_id, inv_number, inv_patientid, inv_doctorid, inv_date, inv_discount, Inv_Inv) values (901, 'INV-901', 901, 1, " & Stored(today) & ", 10, 0)",
              "insert into inv_amounts(inv_id, inv_amount) values (901, 100)",
              "insert into inv_payments(inv_id, inv_pay_pat, inv_pay_ins) values (901, 25, 5)",
+             "insert into inv_payments(inv_id, inv_pay_pat, inv_pay_ins) values (901, 10, 0)",
+             "insert into invoices(inv_id, inv_number, inv_patientid, inv_doctorid, inv_date, inv_discount, Inv_Inv) values (902, 'INV-902', 901, 1, " & Stored(today) & ", 0, 0)",
+             "insert into inv_amounts(inv_id, inv_amount) values (902, 40)",
              "insert into followup_call(follow_patientid, follow_doctorid, follow_date, follow_time) values (901, 1, " & Stored(today) & ", '1899-12-30 09:30:00')",
              "insert into followup_call(follow_patientid, follow_doctorid, follow_date, follow_time) values (902, 1, " & Stored(today.AddDays(1)) & ", '1899-12-30 10:00:00')",
              "insert into Pharmacy_CATEGORY(CatId, Exp_Name) values (901, 'Tablets')",
@@ -67,11 +70,15 @@ Public Class DatabaseTests
             Assert.Equal("Ann Lee", birthday("PName"))
             Assert.Equal(today.AddYears(-30), birthday("patient_dob"))
 
-            Dim invoice As DataRow = Assert.Single(Rows(f.GrdInvoice))
+            ' INV-901: 100 less 10 % less two payments of 30 and 10; INV-902 has no payment yet.
+            Dim invoices As DataRow() = Rows(f.GrdInvoice)
+            Assert.Equal(2, invoices.Length)
+            Dim invoice As DataRow = invoices(0)
             Assert.Equal("INV-901", invoice("inv_number"))
             Assert.Equal(today, invoice("inv_date"))
-            Assert.Equal(60.0, CDbl(invoice("Balance")), 6)
+            Assert.Equal(50.0, CDbl(invoice("Balance")), 6)
             Assert.Equal("Ann Lee", invoice("PatName"))
+            Assert.Equal(90.0, CDbl(f.TextBox1.Text), 6)
 
             Dim follow As DataRow = Assert.Single(Rows(f.GRDFollow))
             Assert.Equal("Ann Lee", follow("name"))

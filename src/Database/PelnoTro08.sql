@@ -775,7 +775,7 @@ GROUP BY RX.rx_patient, RX.rx_doctor;
 
 CREATE VIEW r_Inv_View AS
 SELECT invoices.inv_number, invoices.inv_date, inv_amounts.inv_amount, invoices.inv_id,
-       Sum(((inv_amounts.inv_amount - ((inv_amounts.inv_amount * invoices.inv_discount) / 100)) - (inv_payments.inv_pay_pat + inv_payments.inv_pay_ins))) AS Balance,
+       (inv_amounts.inv_amount - ((inv_amounts.inv_amount * invoices.inv_discount) / 100)) - iif(Sum(inv_payments.inv_pay_pat + inv_payments.inv_pay_ins) IS NULL, 0, Sum(inv_payments.inv_pay_pat + inv_payments.inv_pay_ins)) AS Balance,
        iif(PATIENT_DETAILS.Pet_Owner_SP = 0, PATIENT_DETAILS.patient_firstname || ' ' || PATIENT_DETAILS.patient_lastname, PATIENT_DETAILS.patient_firstname) AS PatName,
        invoices.inv_notes, invoices.Inv_Inv, PATIENT_DETAILS.patientId, PATIENT_DETAILS.patient_email,
        PATIENT_DETAILS.patient_phone, PATIENT_DETAILS.patient_mobile
