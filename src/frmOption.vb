@@ -48,9 +48,9 @@ Public Class frmOption
             End If
 
             State()
-            ' Yes and No write different rows (3 and 4), so picking one does not reset the other.
+            ' Yes and No write the same row (4): 1 lets the user re-select the database, 0 does not.
             If rbyes.Checked = True Then
-                Sql = "update settings set setting_value='' where settingId=3"
+                Sql = "update settings set setting_value=1 where settingId=4"
             Else
                 Sql = "update settings set setting_value=0 where settingid=4"
             End If

@@ -101,15 +101,17 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub Options_opens_inside_Main_and_its_save_tells_Local_from_Server()
+    Public Sub Options_opens_inside_Main_and_its_save_tells_Local_from_Server_and_keeps_the_re_select_answer()
         Dim main = LoggedInMain()
         Try
             TestDb.Answered(Sub() main.OptionToolStripMenuItem.PerformClick())
             Dim options = MyProject.Forms.frmOption
             Assert.True(options.Visible)
             Assert.Same(main, options.MdiParent)
+            options.rbyes.Checked = True
             TestDb.Answered(Sub() options.cmdSave.PerformClick())
             Assert.EndsWith("DataBase Location:Server", main.StatusStrip.Items("DatabaseLocation").Text)
+            Assert.Equal("1", CStr(TestDb.Scalar("select setting_value from settings where settingId=4")))
 
             ' The shipped database beside the program counts as Local.
             Dim local = AppDomain.CurrentDomain.BaseDirectory & "Database/PelnoTro08.mdb"

@@ -950,8 +950,8 @@ GROUP BY RX.rx_pres, CAST(strftime('%m', rx_visited_date) AS INTEGER), CAST(strf
 -- ---------------------------------------------------------------------------------------------
 -- Rows the program needs
 -- ---------------------------------------------------------------------------------------------
--- Settings 3/4: Local/Server re-select (frmOption); 5: date style (0 month-first, 1 day-first);
--- 6: 0 until the first start has set 5 from the system's date format.
+-- Settings 3: unused; 4: Local/Server re-select (frmOption, 1 Yes, 0 No); 5: date style (0 month-first,
+-- 1 day-first); 6: 0 until the first start has set 5 from the system's date format.
 INSERT INTO Settings (settingId, setting_value) VALUES (3, '');
 INSERT INTO Settings (settingId, setting_value) VALUES (4, '0');
 INSERT INTO Settings (settingId, setting_value) VALUES (5, '0');
