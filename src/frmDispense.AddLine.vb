@@ -252,7 +252,10 @@ Partial Public Class frmDispense
                     Dispense_Id = cmd.ExecuteScalar + 1
                 End If
             End If
-        Catch ex As Exception
+            ' Max over an empty Dispense is Null, and Null + 1 fails with InvalidCastException:
+            ' only then, on the first sale, are both tables started afresh. Other errors are not
+            ' caught here, so stored sales are never dropped.
+        Catch ex As InvalidCastException
             If Dr.IsClosed = False Then Dr.Close()
             cmd.CommandText = "drop table Dispense_Category"
             cmd.ExecuteNonQuery()
