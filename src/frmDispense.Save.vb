@@ -57,7 +57,7 @@ Partial Public Class frmDispense
             Price = Temp_Price
             Total = Units * Price
             Sql = "Update Temp_Dispense set Quantity=" & Units _
-                   & ",Price=" & Price & ",Total= " & Total _
+                   & ",Price=" & Str(Price) & ",Total= " & Str(Total) _
                    & " where temp_Id=" & Temp_Id
 
             cmd.CommandText = Sql
@@ -99,7 +99,7 @@ Partial Public Class frmDispense
 
             TxtPrice.Text = .Rows(i).Cells(3).Value.ToString
 
-            Temp_Price = TxtPrice.Text
+            Temp_Price = .Rows(i).Cells(3).Value
 
             TxtAmount.Text = .Rows(i).Cells(4).Value.ToString
             Temp_Units = TxtAmount.Text

@@ -151,4 +151,31 @@ Public Class InventoryTests
             f.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub SalesOrder_PartRemoveUnderACommaCultureKeepsTheCents()
+        TestDb.UseCopy()
+        TestDb.LogIn()
+        Dim aspirin = AddProduct("Aspirin", 1)
+        Dim day = "'" & Today.ToString("yyyy-MM-dd") & " 00:00:00'"
+        Scalar("insert into Dispense(Dispense_Number,Patient_Id,Emp_Id,Total,Discount,Date_Created,Tax) values('00001',0,1,7.5,0," & day & ",0)")
+        Scalar("insert into Dispense_Category(Product_Id,Product,Price,Quantity,Total,Dispense_Id) values(" & aspirin & ",'Aspirin',2.5,3,7.5,1)")
+        Scalar("insert into Dispense_Payment(Dispense_Id,Total,Paid,Balance,Date_Created) values(1,7.5,7.5,0," & day & ")")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        MyProject.Forms.Main.DispenseToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmDispense
+        Try
+            ClickCell(f.DispenseGrid, 0)
+            ClickCell(f.GRDT, 0, 2)
+            f.TxtAmount.Text = "1"
+            Click(f.LBLRemove)
+
+            Assert.Equal(2.5, CDbl(Scalar("Select Price from Temp_Dispense")))
+            Assert.Equal(5.0, CDbl(Scalar("Select Total from Temp_Dispense")))
+        Finally
+            f.Close()
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
 End Class
