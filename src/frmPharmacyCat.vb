@@ -783,6 +783,8 @@ Public Class frmPharmacyCat
         Dr.Close()
         If Trim(txtCategory.Text).Equals("") Then
             MsgBox("Please Enter the Category Data ", MsgBoxStyle.Information, Clinic)
+            ' The arrays were emptied above; reloading them lets the next add count the rows.
+            Fill_TreeView(Me.tvExpenses)
             Exit Sub
         End If
 

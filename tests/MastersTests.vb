@@ -105,6 +105,24 @@ Public Class MastersTests
     End Sub
 
     <Fact>
+    Public Sub ProductCategory_AddAfterAnEmptyAddTakesTheNextCode()
+        Dim db = TestDb.UseCopy()
+        Sql(db, "insert into Pharmacy_CATEGORY(CatId,Exp_Code,Exp_Name,Exp_ParentId,Exp_status) values(1,'0|0','Painkillers',0,1)")
+        TestDb.LogIn()
+        MyProject.Forms.Main.PharmacyCategoryToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmPharmacyCat
+        Try
+            TestDb.Answered(Sub() f.cmdAddCat.PerformClick(), DialogResult.OK)
+            f.txtCategory.Text = "BANDAGES"
+            f.cmdAddCat.PerformClick()
+
+            Assert.Equal("0|1", CStr(Sql(db, "select Exp_Code from Pharmacy_CATEGORY where Exp_Name = 'BANDAGES'")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SalesLeads_CountryAddButtonAddsTheCountryToBothLists()
         Dim db = TestDb.UseCopy()
         TestDb.LogIn()
