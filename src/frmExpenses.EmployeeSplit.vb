@@ -161,8 +161,8 @@ Partial Public Class frmExpenses
                             Label14.Text = "  " & allValues(allValues.Length() - 1)
                             Label15.Text = "  " & txtTotal.Text - allValues(allValues.Length() - 1)
                         Else
-                            Label14.Text = "  " & Math.Round(allValues(allValues.Length() - 1) / txtTotal.Text, 1) * 100
-                            Label15.Text = "  " & Math.Round((txtTotal.Text - allValues(allValues.Length() - 1)) / txtTotal.Text, 1) * 100
+                            Label14.Text = "  " & Math.Round(allValues(allValues.Length() - 1) / txtTotal.Text, 4) * 100
+                            Label15.Text = "  " & Math.Round((txtTotal.Text - allValues(allValues.Length() - 1)) / txtTotal.Text, 4) * 100
                         End If
 
                         AccountOfCheck = False
@@ -173,8 +173,8 @@ Partial Public Class frmExpenses
                             Label14.Text = "  " & allValues(allValues.Length() - 1)
                             Label15.Text = "  " & txtTotal.Text - allValues(allValues.Length() - 1)
                         Else
-                            Label14.Text = "  " & Math.Round(allValues(allValues.Length() - 1) / txtTotal.Text, 1) * 100
-                            Label15.Text = "  " & Math.Round((txtTotal.Text - allValues(allValues.Length() - 1)) / txtTotal.Text, 1) * 100
+                            Label14.Text = "  " & Math.Round(allValues(allValues.Length() - 1) / txtTotal.Text, 4) * 100
+                            Label15.Text = "  " & Math.Round((txtTotal.Text - allValues(allValues.Length() - 1)) / txtTotal.Text, 4) * 100
                         End If
 
                         For n = 0 To allValues.Length - 2
@@ -219,8 +219,8 @@ Partial Public Class frmExpenses
                             Label14.Text = "  " & allValues(allValues.Length() - 1)
                             Label15.Text = "  " & txtTotal.Text - allValues(allValues.Length() - 1)
                         Else
-                            Label14.Text = "  " & Math.Round(allValues(allValues.Length() - 1) / txtTotal.Text, 1) * 100
-                            Label15.Text = "  " & Math.Round((txtTotal.Text - allValues(allValues.Length() - 1)) / txtTotal.Text, 1) * 100
+                            Label14.Text = "  " & Math.Round(allValues(allValues.Length() - 1) / txtTotal.Text, 4) * 100
+                            Label15.Text = "  " & Math.Round((txtTotal.Text - allValues(allValues.Length() - 1)) / txtTotal.Text, 4) * 100
                         End If
 
                         AccountOfCheck = False
@@ -232,8 +232,8 @@ Partial Public Class frmExpenses
                             Label14.Text = "  " & allValues(allValues.Length() - 1)
                             Label15.Text = "  " & txtTotal.Text - allValues(allValues.Length() - 1)
                         Else
-                            Label14.Text = "  " & Math.Round(allValues(allValues.Length() - 1) / txtTotal.Text, 1) * 100
-                            Label15.Text = "  " & Math.Round((txtTotal.Text - allValues(allValues.Length() - 1)) / txtTotal.Text, 1) * 100
+                            Label14.Text = "  " & Math.Round(allValues(allValues.Length() - 1) / txtTotal.Text, 4) * 100
+                            Label15.Text = "  " & Math.Round((txtTotal.Text - allValues(allValues.Length() - 1)) / txtTotal.Text, 4) * 100
                         End If
 
                         For n = 0 To allValues.Length - 2
@@ -276,8 +276,8 @@ Partial Public Class frmExpenses
                             Label14.Text = "  " & allValues(allValues.Length() - 1)
                             Label15.Text = "  " & txtTotal.Text - allValues(allValues.Length() - 1)
                         Else
-                            Label14.Text = "  " & Math.Round(allValues(allValues.Length() - 1) / txtTotal.Text, 1) * 100
-                            Label15.Text = "  " & Math.Round((txtTotal.Text - allValues(allValues.Length() - 1)) / txtTotal.Text, 1) * 100
+                            Label14.Text = "  " & Math.Round(allValues(allValues.Length() - 1) / txtTotal.Text, 4) * 100
+                            Label15.Text = "  " & Math.Round((txtTotal.Text - allValues(allValues.Length() - 1)) / txtTotal.Text, 4) * 100
                         End If
 
                         AccountOfCheck = False
@@ -288,8 +288,8 @@ Partial Public Class frmExpenses
                             Label14.Text = "  " & allValues(allValues.Length() - 1)
                             Label15.Text = "  " & txtTotal.Text - allValues(allValues.Length() - 1)
                         Else
-                            Label14.Text = "  " & Math.Round(allValues(allValues.Length() - 1) / txtTotal.Text, 1) * 100
-                            Label15.Text = "  " & Math.Round((txtTotal.Text - allValues(allValues.Length() - 1)) / txtTotal.Text, 1) * 100
+                            Label14.Text = "  " & Math.Round(allValues(allValues.Length() - 1) / txtTotal.Text, 4) * 100
+                            Label15.Text = "  " & Math.Round((txtTotal.Text - allValues(allValues.Length() - 1)) / txtTotal.Text, 4) * 100
                         End If
                         For n = 0 To allValues.Length - 2
                             Sql = "Update Emp_Expenses set Partial_Expenses = " & Str(allValues(n)) & " where Emp_ExpID = " & n + 1

@@ -122,6 +122,23 @@ Public Class ExpensesTests
     End Sub
 
     <Fact>
+    Public Sub PercentShareEditedAgainShowsItsPercentages()
+        Dim f = OpenWithExpense()
+        Try
+            f.cmdAccount.PerformClick()
+            f.rbP.Checked = True
+            EditCell(f.gridEmpExpenses, 4, "10")
+            EditCell(f.gridEmpExpenses, 4, "25")
+
+            Assert.Equal("  25", f.Label14.Text)
+            Assert.Equal("  75", f.Label15.Text)
+        Finally
+            Closer.Stop()
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ExpenseNotSharedAmongEmployeesIsNotSaved()
         Dim f = OpenWithExpense()
         Try
