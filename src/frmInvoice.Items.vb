@@ -313,7 +313,9 @@ Partial Public Class frmInvoice
         State()
         Sql = "Select Sum(Amount) from TeMP_Treate"
         cmd.CommandText = Sql
-        txtFees.Text = cmd.ExecuteScalar
+        ' Sum over an empty table returns NULL, so the box shows 0 once the last line is gone.
+        Dim Fees As Object = cmd.ExecuteScalar
+        txtFees.Text = IIf(IsDBNull(Fees), 0, Fees)
     End Sub
 #End Region
 

@@ -54,6 +54,24 @@ Public Class InvoicesTests
     End Sub
 
     <Fact>
+    Public Sub LastChargeTakenOffThroughTheQuantityPanelLeavesFeesAtZero()
+        Dim f = OpenInvoices()
+        Try
+            f.CmbTreat.SelectedIndex = 2
+            Click(f.LBLAdd)
+            ClickCell(f.GRDT, 0)
+            Click(f.LBLQTY)
+            f.TxtQTY.Text = "1"
+            TestDb.Answered(Sub() Click(f.Label31))
+
+            Assert.Equal(0L, CLng(Scalar("select count(*) from TeMP_Treate")))
+            Assert.Equal("0", f.txtFees.Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PartlyPaidInvoiceSavesOnTheFirstClickAfterAFixAndIsFoundAsPartiallyPaid()
         Dim f = OpenInvoices()
         Try
