@@ -268,7 +268,7 @@ NewPayment:
                                 ' Opening_Stock takes the product quantity read before the
                                 ' Products update, so it is the level before this edit's change.
                                 Sql += "'" & Format(Date.Today, LocalFormat) & "'," & PrID & "," & qunt & ","
-                                Sql += "0," & EditTreat & ",0,0," & closing_stock + EditTreat & ",0," & inv_ID & ",0)"
+                                Sql += "0," & EditTreat & ",0,0," & qunt - EditTreat & ",0," & inv_ID & ",0)"
                                 cmd.CommandText = Sql
                                 cmd.ExecuteNonQuery()
                             ElseIf EditTreat < 0 Then
@@ -276,7 +276,7 @@ NewPayment:
                                 Sql += ",Dispense_Qty,Purchase_Return,Dispense_Return,Closing_Stock"
                                 Sql += ",Purchase_Id,Dispense_Id,Status) values("
                                 Sql += "'" & Format(Date.Today, LocalFormat) & "'," & PrID & "," & qunt & ","
-                                Sql += EditTreat & ",0,0,0," & closing_stock - EditTreat & "," & inv_ID & ",0 ,0)"
+                                Sql += EditTreat & ",0,0,0," & qunt - EditTreat & "," & inv_ID & ",0 ,0)"
                                 cmd.CommandText = Sql
                                 cmd.ExecuteNonQuery()
                             End If

@@ -124,6 +124,31 @@ Public Class InvoicesTests
     End Sub
 
     <Fact>
+    Public Sub ChargeWithAProductAddedInAnEditClosesItsStockAtWhatIsLeft()
+        Dim f = OpenInvoices()
+        Try
+            Scalar("insert into Products(Cat_Id,Item_Name,Item_Price,Retail_Price,Quantity,Sup_Id,Date_Created) values(1,'Aspirin',5,20,20,1,'2025-03-01 00:00:00')")
+            Scalar("update Treatments set Product_Id=(select max(Product_Id) from Products) where treatId=1")
+            f.TextBox1.Text = "Lee"
+            ClickCell(f.DataGridView1, 0)
+            f.CmbTreat.SelectedIndex = 2
+            Click(f.LBLAdd)
+            f.cmbPayMode.SelectedIndex = 1
+            TestDb.Answered(Sub() f.cmdSave.PerformClick())
+            ClickCell(f.gridViewInv, 0)
+            f.CmbTreat.SelectedIndex = 1
+            f.TxtAmount.Text = "2"
+            Click(f.LBLAdd)
+            TestDb.Answered(Sub() f.cmdEdit.PerformClick())
+
+            Assert.Equal(18, CInt(Scalar("select Quantity from Products")))
+            Assert.Equal(18, CInt(Scalar("select Closing_Stock from Stock")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub BalancePaidByCustomerAndInsurerLeavesWhatNeitherPaid()
         Dim f = OpenInvoices()
         Try
