@@ -43,7 +43,17 @@ Partial Public Class frmInvoice
                     cmd.CommandText = Sql
                     Dr = cmd.ExecuteReader
                     If Dr.Read Then pQty = IIf(IsDBNull(Dr("Quantity")), 0, Dr("Quantity"))
-                    ' When stock is short, the quantity box is lowered to the stock on hand and
+                    ' The service's lines already on the draft count against the stock too, less
+                    ' what an edited record took from it when it was saved.
+                    For Each dg As DataGridViewRow In GRDT.Rows
+                        If dg.Cells(3).Value = GetItemData(CmbTreat, -1) Then pQty -= dg.Cells(5).Value
+                    Next
+                    If cmdEdit.Enabled Then
+                        For Each Rwo In MyTempDt.Rows
+                            If Rwo(3) = GetItemData(CmbTreat, -1) Then pQty += Rwo(5)
+                        Next
+                    End If
+                    ' When stock is short, the quantity box is lowered to what is left of it and
                     ' nothing is written, so the user must press Add again.
                     If pQty < Val(TxtAmount.Text) Then
                         MsgBox("Sorry the available quantity is only (" & pQty & ")", MsgBoxStyle.Critical, Clinic)

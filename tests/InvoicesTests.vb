@@ -149,6 +149,26 @@ Public Class InvoicesTests
     End Sub
 
     <Fact>
+    Public Sub ChargeAddedAgainIsRefusedPastTheStockOfItsProduct()
+        Dim f = OpenInvoices()
+        Try
+            Scalar("insert into Products(Cat_Id,Item_Name,Item_Price,Retail_Price,Quantity,Sup_Id,Date_Created) values(1,'Aspirin',5,20,5,1,'2025-03-01 00:00:00')")
+            Scalar("update Treatments set Product_Id=(select max(Product_Id) from Products) where treatId=1")
+            f.CmbTreat.SelectedIndex = 1
+            f.TxtAmount.Text = "3"
+            Click(f.LBLAdd)
+            f.CmbTreat.SelectedIndex = 1
+            f.TxtAmount.Text = "3"
+
+            Assert.Equal(1, TestDb.Answered(Sub() Click(f.LBLAdd)))
+            Assert.Equal("2", f.TxtAmount.Text)
+            Assert.Equal(3, CInt(Scalar("select inv_qty from TeMP_Treate")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub BalancePaidByCustomerAndInsurerLeavesWhatNeitherPaid()
         Dim f = OpenInvoices()
         Try
