@@ -296,6 +296,12 @@ Partial Public Class frmInvoice
                 TxtQTY.Text = TTreas
                 TxtQTY.Focus()
             Else
+                cmd.CommandText = "Select Product_Id from Treatments where treatId = ?"
+                cmd.Parameters.Clear()
+                cmd.Parameters.AddWithValue("?", GetItemData(CmbTreat, -1))
+                Dim pid As Object = cmd.ExecuteScalar
+                cmd.Parameters.Clear()
+                If Not IsDBNull(pid) AndAlso pid IsNot Nothing Then AProduct.Remove(CInt(pid))
                 Dim T As Double = TTreas * TPrice
                 txtFees.Text = Val(txtFees.Text) - T
                 Sql = "Delete from Temp_Treate where Id=" & Temp_ID
