@@ -326,10 +326,10 @@ Partial Public Class frmExpenses
     End Sub
 
     Private Function SqlNumber(ByVal value As String) As String
-        ' Parsing and formatting both use the invariant culture, so the SQL always gets "." as the
-        ' decimal separator. "R" writes the value back without losing digits. Float does not allow
-        ' thousands separators, so "1,5", empty or non-numeric text throws FormatException.
-        Return Double.Parse(value, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture).ToString("R", System.Globalization.CultureInfo.InvariantCulture)
+        ' The text is read in the current culture, as the form's totals are, and written in the
+        ' invariant culture, so the SQL always gets "." as the decimal separator. "R" writes the
+        ' value back without losing digits.
+        Return CDbl(value).ToString("R", System.Globalization.CultureInfo.InvariantCulture)
     End Function
 
 End Class

@@ -122,6 +122,29 @@ Public Class ExpensesTests
     End Sub
 
     <Fact>
+    Public Sub ExpenseWithCentsTypedWithADecimalCommaIsSaved()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Dim f = OpenWithExpense()
+        Try
+            f.txtUnits.Text = "1"
+            f.txtPrice.Text = "2,5"
+            f.txtPaid.Text = "2,5"
+            f.cmdAccount.PerformClick()
+            EditCell(f.gridEmpExpenses, 3, "2,5")
+            EditCell(f.gridEmpExpenses, 5, "2,5")
+            f.cmdSave.PerformClick()
+            Application.DoEvents()
+
+            Assert.Equal(2.5, CDbl(Scalar("select exp_price from expenses")))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            Closer.Stop()
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PercentShareEditedAgainShowsItsPercentages()
         Dim f = OpenWithExpense()
         Try
