@@ -120,12 +120,12 @@ NewPayment:
                             If TxtInsPaid.Text = "" Then
                                 InsPayment = 0
                             Else
-                                InsPayment = CDbl(TxtInsPaid.Text)
+                                InsPayment = Val(TxtInsPaid.Text)
                             End If
                             If TxtPpaid.Text = "" Then
                                 PayPayment = 0
                             Else
-                                PayPayment = CDbl(TxtPpaid.Text)
+                                PayPayment = Val(TxtPpaid.Text)
                             End If
                             ' A payment row is added only when the paid amount still equals
                             ' PayEdit. A blank box counts as 0.
@@ -140,8 +140,7 @@ NewPayment:
                             End If
                         End If
                     End If
-                    ' Any error in this block, such as non-numeric text in a payment box, skips
-                    ' the payment insert with no message.
+                    ' The payment boxes are read with Val, as the balance shown from them is.
                     If CDbl(txtPaid.Text) = PayEdit Then
                         ' These jumps go back past the both-filled check, so a payment row is also
                         ' written when only one of the two boxes has a value. PPaid set on that

@@ -186,6 +186,12 @@ Public Class InvoicesTests
             TestDb.Answered(Sub() f.cmdEdit.PerformClick())
 
             Assert.Equal(10.0, CDbl(Scalar("select Inv_Balance from invoices")))
+            ' A typo in the box is paid as the balance reads it.
+            ClickCell(f.gridViewInv, 0)
+            f.cmbScrType.SelectedIndex = 3
+            f.TxtPpaid.Text = "5O"
+            TestDb.Answered(Sub() f.cmdEdit.PerformClick())
+            Assert.Equal(50.0, CDbl(Scalar("select (select sum(inv_pay_pat + inv_pay_ins) from inv_payments) + Inv_Balance from invoices")))
         Finally
             f.Close()
         End Try
