@@ -303,8 +303,7 @@ NewPayment:
                 Exit Sub
             End If
             If Dr.IsClosed = False Then Dr.Close()
-            ' The insert stores today's date in inv_date, while the update path stores
-            ' dtpDate.Value.
+            ' The insert stores dtpDate.Value in inv_date, as the update path does.
             cmd.CommandText _
                     = "insert into invoices(" _
                     & "inv_number,inv_patientid," _
@@ -314,7 +313,7 @@ NewPayment:
                     & ") values(" _
                     & "'" & Replace(txtinvoice.Text, "'", "''") & "'," & patientid & "" _
                     & "," & GetItemData(cmbDoctor) & "," _
-                    & "0,0,'" & Format(Date.Today, LocalFormat) & "'" _
+                    & "0,0,'" & Format(dtpDate.Value, LocalFormat) & "'" _
                     & "," & GetItemData(cmbPayMode) & "," & GetItemData(cmbMadeBy) _
                     & ",?" _
                     & ",?" _
@@ -343,10 +342,10 @@ NewPayment:
             If cmbScrType.SelectedIndex = 2 Then
             End If
             Dim chkdiscount As Boolean = False
-            ' An opening payment row is always written, with insurance set to 0 and the patient
-            ' amount taken from txtPaid.
+            ' An opening payment row is always written on dtpDate.Value, with insurance set to 0 and
+            ' the patient amount taken from txtPaid.
             cmd.CommandText = "insert into inv_payments(inv_id,inv_pay_date,inv_pay_notes,inv_pay_pat,inv_pay_ins,inv_pay_modeid,inv_pay_madebyid,inv_pay_date_created,inv_pay_date_modified) values(" & inv_ID & _
-                                        ",#" & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#,'" & Replace(txtNotes.Text, "'", "''") & "',?," & 0 & "," & _
+                                        ",#" & dtpDate.Value.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#,'" & Replace(txtNotes.Text, "'", "''") & "',?," & 0 & "," & _
                                         GetItemData(cmbPayMode) & ",'" & GetItemData(cmbMadeBy) _
                                         & "','" & Format(Date.Today, LocalFormat) & "','" & Format(Date.Today, LocalFormat) & "')"
             cmd.Parameters.Clear()

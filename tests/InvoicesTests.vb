@@ -169,6 +169,29 @@ Public Class InvoicesTests
     End Sub
 
     <Fact>
+    Public Sub QuotationMadeAnInvoiceTakesThePickedDate()
+        Dim f = OpenInvoices()
+        Try
+            f.cmbScrType.SelectedIndex = 1
+            f.TextBox1.Text = "Lee"
+            ClickCell(f.DataGridView1, 0)
+            f.CmbTreat.SelectedIndex = 1
+            Click(f.LBLAdd)
+            f.cmbPayMode.SelectedIndex = 1
+            TestDb.Answered(Sub() f.cmdSave.PerformClick())
+            ClickCell(f.gridViewInv, 0)
+            f.cmbScrType.SelectedIndex = 0
+            f.dtpDate.Value = Date.Today.AddDays(-7)
+            TestDb.Answered(Sub() f.cmdEdit.PerformClick())
+
+            Assert.Equal(Date.Today.AddDays(-7), CDate(Scalar("select inv_date from invoices where Inv_Inv = 0")))
+            Assert.Equal(Date.Today.AddDays(-7), CDate(Scalar("select inv_pay_date from inv_payments")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub BalancePaidByCustomerAndInsurerLeavesWhatNeitherPaid()
         Dim f = OpenInvoices()
         Try
