@@ -279,9 +279,9 @@ Partial Public Class frmDoctorStuff
         If strSearch <> "" Then
             Sql = Sql & " where (" & strSearch & ")" & " ORDER BY Employees.emp_firstname"
         Else
-            ' With an empty search box there is no filter, so all employees are listed by first
-            ' name in descending order.
-            Sql = Sql & " ORDER BY Employees.emp_firstname Desc"
+            ' With an empty search box only the ids in All_Doctors filter the list, by first name
+            ' in descending order.
+            Sql = Sql & " where Employees.empId in (" & All_Doctors & ") ORDER BY Employees.emp_firstname Desc"
 
         End If
         cmd.CommandText = Sql

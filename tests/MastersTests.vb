@@ -83,6 +83,23 @@ Public Class MastersTests
     End Sub
 
     <Fact>
+    Public Sub EmployeesStaff_SearchClearedListsOnlyTheLoginsEmployees()
+        Dim db = TestDb.UseCopy()
+        Sql(db, "insert into EMPLOYEES(empId,emp_title,emp_firstname,emp_lastname,emp_designation,emp_dayoff) values(2,1,'Mary','Byrne',1,'')")
+        TestDb.LogIn()
+        MyProject.Forms.Main.DoctorsStuffToolStripMenuItem.PerformClick()
+        Dim f = MyProject.Forms.frmDoctorStuff
+        Try
+            f.txtNameSearch.Text = "S"
+            f.txtNameSearch.Text = ""
+
+            Assert.Equal(New Integer() {1}, CType(f.gridse_Doc.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray())
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ProductCategory_DeleteRemovesAllItsProducts()
         Dim db = TestDb.UseCopy()
         Sql(db, "insert into Pharmacy_CATEGORY(CatId,Exp_Code,Exp_Name,Exp_ParentId,Exp_status) values(1,'0|0','Painkillers',0,1)")
