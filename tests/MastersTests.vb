@@ -54,6 +54,8 @@ Public Class MastersTests
             Assert.Equal(7.5, CDbl(Sql(db, "select Setup_Tax1 from setup")))
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = culture
+            ' The saved tax stays in memory for the screens that later tests open.
+            DordaNix.Doctors_Ava.PublicTax1 = 0
             f.Close()
         End Try
     End Sub
