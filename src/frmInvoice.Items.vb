@@ -58,6 +58,7 @@ Partial Public Class frmInvoice
                     If pQty < Val(TxtAmount.Text) Then
                         MsgBox("Sorry the available quantity is only (" & pQty & ")", MsgBoxStyle.Critical, Clinic)
                         TxtAmount.Text = pQty.ToString
+                        Dr.Close()
                         Exit Sub
                     End If
                     IsExist = True
